@@ -1,0 +1,4 @@
+Partial Class MainDashboard
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+End Class

@@ -1,0 +1,6 @@
+Imports DevExpress.XtraBars.Ribbon
+
+Partial Public Class MainDashboard
+    Inherits RibbonForm
+
+End Class
