@@ -1,0 +1,3 @@
+' Stand-in for DevExpress: namespace root.
+Namespace DevExpress.Utils
+End Namespace
