@@ -1,3 +1,0 @@
-' Stand-in for DevExpress: namespace root.
-Namespace DevExpress.Utils
-End Namespace
