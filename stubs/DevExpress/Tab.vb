@@ -20,6 +20,7 @@ Namespace DevExpress.XtraTab
         Private _showTabHeader As DevExpress.Utils.DefaultBoolean = DevExpress.Utils.DefaultBoolean.Default
         Private _shownItemSize As Size
         Private _last As TabPage
+        Private _busy As Boolean
         ' Every page ever added, in order, so a hidden page goes back to its place.
         Private ReadOnly _order As New List(Of TabPage)
 
@@ -78,24 +79,48 @@ Namespace DevExpress.XtraTab
             CheckPageChanged()
         End Sub
 
-        Protected Overrides Sub OnControlRemoved(e As ControlEventArgs)
-            MyBase.OnControlRemoved(e)
+        ''' <summary>Removes the page, or puts it back at its place among the shown pages; the selected page stays
+        ''' selected while it is shown.</summary>
+        Friend Sub SetPageVisible(page As XtraTabPage, visible As Boolean)
+            Dim selected = CurrentPage()
+            Dim selectedIndex = Math.Max(TabPages.IndexOf(selected), 0)
+            _busy = True
+            Try
+                If Not visible Then
+                    TabPages.Remove(page)
+                ElseIf Not TabPages.Contains(page) Then
+                    TabPages.Insert(_order.TakeWhile(Function(p) p IsNot page).Count(Function(p) TabPages.Contains(p)), page)
+                End If
+                If selected IsNot Nothing AndAlso TabPages.Contains(selected) Then
+                    SelectedTab = selected
+                ElseIf TabPages.Count > 0 Then
+                    Me.SelectedIndex = Math.Min(selectedIndex, TabPages.Count - 1)
+                End If
+            Finally
+                _busy = False
+            End Try
             CheckPageChanged()
         End Sub
 
-        ''' <summary>Removes the page, or puts it back at its place among the shown pages.</summary>
-        Friend Sub SetPageVisible(page As XtraTabPage, visible As Boolean)
-            If Not visible Then
-                TabPages.Remove(page)
-            ElseIf Not TabPages.Contains(page) Then
-                Dim index = _order.TakeWhile(Function(p) p IsNot page).Count(Function(p) TabPages.Contains(p))
-                TabPages.Insert(index, page)
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            ' Hidden pages are not among the controls, so they are disposed here.
+            If disposing Then
+                For Each p In _order.Where(Function(x) x.Parent Is Nothing).ToList()
+                    p.Dispose()
+                Next
             End If
-            CheckPageChanged()
+            MyBase.Dispose(disposing)
         End Sub
+
+        Private Function CurrentPage() As TabPage
+            Dim i = SelectedIndex
+            If i < 0 OrElse i >= TabPages.Count Then Return Nothing
+            Return TabPages(i)
+        End Function
 
         Private Sub CheckPageChanged()
-            Dim page = SelectedTab
+            If _busy Then Return
+            Dim page = CurrentPage()
             If page Is _last Then Return
             Dim prev = _last
             _last = page

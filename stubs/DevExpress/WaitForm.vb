@@ -25,7 +25,7 @@ Namespace DevExpress.XtraWaitForm
     Public Class ProgressPanel
         Inherits UserControl
 
-        Private Const BarHeight As Integer = 8
+        Private Const BarHeight As Integer = 12
         Private ReadOnly _caption As New System.Windows.Forms.Label With {.Text = "Please Wait", .AutoEllipsis = True}
         Private ReadOnly _description As New System.Windows.Forms.Label With {.Text = "Loading ...", .AutoEllipsis = True}
         Private ReadOnly _bar As New System.Windows.Forms.ProgressBar With {.Style = ProgressBarStyle.Marquee, .MarqueeAnimationSpeed = 30}
