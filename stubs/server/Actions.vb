@@ -577,7 +577,7 @@ Partial Public Class JspServer
         If Rows("results").Any(Function(r) Str(r, "gameid") = Str(g, "gameid") AndAlso Str(r, "datedraw") = Str(g, "datedraw") AndAlso Str(r, "draw") = Str(g, "drawsched")) Then
             Return Fail("A result for " & Str(g, "datedraw") & " " & Str(g, "drawsched") & " has already been posted.", "exists")
         End If
-        Dim res As String = String.Join("-", parts.Select(Function(p) CInt(p).ToString(Inv)))
+        Dim res As String = String.Join("-", parts.Select(Function(p) CInt(p).ToString(If(Dbl(g, "maxdigit") > 9, "00", "0"), Inv)))
         Arr("results").Add(Obj("id", NextId("", "id", "results"), "gameid", Str(g, "gameid"), "datedraw", Str(g, "datedraw"), "draw", Str(g, "drawsched"),
                              "result", res, "status", "PENDING", "dateposted", Stamp()))
         Log("post_result", Str(g, "gameid") & " " & Str(g, "datedraw") & " " & Str(g, "drawsched") & " result " & res)
@@ -729,7 +729,7 @@ Partial Public Class JspServer
 
     Private Function load_activity_logs(f As NameValueCollection) As JObject
         Return Ok("", "activity_logs", ToArr(Rows("activity_logs").Where(Function(l) InRange(Left(Str(l, "datelog"), 10), Arg(f, "date_from"), Arg(f, "date_to"))).
-                                               OrderByDescending(Function(l) Str(l, "datelog")).
+                                               OrderByDescending(Function(l) Str(l, "datelog")).ThenByDescending(Function(l) CInt(Str(l, "id"))).
                                                Select(Function(l) Obj("id", Str(l, "id"), "datelog", Str(l, "datelog"), "username", Str(l, "username"), "action", Str(l, "action"), "details", Str(l, "details")))))
     End Function
 
