@@ -556,7 +556,7 @@ Partial Public Class JspServer
     ' ================================================================ xResult.jsp
 
     Private Function load_game_result(f As NameValueCollection) As JObject
-        Return Ok("", "game_result", ToArr(Rows("results").Where(Function(r) Str(r, "gameid") = Arg(f, "gameid") AndAlso InRange(Str(r, "datedraw"), Arg(f, "date_from"), Arg(f, "date_to"))).
+        Return Ok("", "game_result", ToArr(Rows("results").Where(Function(r) (Arg(f, "gameid") = "" OrElse Str(r, "gameid") = Arg(f, "gameid")) AndAlso InRange(Str(r, "datedraw"), Arg(f, "date_from"), Arg(f, "date_to"))).
                                            OrderByDescending(Function(r) Str(r, "datedraw")).ThenByDescending(Function(r) Str(r, "draw")).Select(Function(r) ResultRow(r))))
     End Function
 

@@ -171,10 +171,10 @@ Partial Public Class JspServer
             Dim template As JObject = Nothing
             If endpoint = "xreport.jsp" AndAlso route Is Nothing Then
                 template = Rows("report_templates").FirstOrDefault(Function(t) Str(t, "reportid") = action OrElse Str(t, "reportname") = action)
+                If template Is Nothing Then Return Fail("Unknown report '" & action & "'.", "action")
             ElseIf route Is Nothing OrElse Not route.StartsWith(endpoint & " ") Then
                 Return Fail("Unknown action '" & action & "' for " & endpoint & ".", "action")
             End If
-            If endpoint = "xreport.jsp" AndAlso route Is Nothing AndAlso template Is Nothing Then Return Fail("Unknown report '" & action & "'.", "action")
             If action <> "check_license" AndAlso action <> "add_root_account" AndAlso action <> "login_admin" Then
                 Dim a As JObject = Find("admins", "id", Arg(f, "userid"))
                 If a Is Nothing OrElse Arg(f, "sessionid") = "" OrElse Str(a, "sessionid") <> Arg(f, "sessionid") Then Return Fail("Your session has expired. Please log in again.", "session")
