@@ -215,14 +215,53 @@ Namespace DevExpress.XtraEditors.Controls
         End Sub
     End Class
 
-    Public Class EditorButtonCollection
-        Inherits System.Collections.ObjectModel.Collection(Of EditorButton)
+    ''' <summary>A list that tells its owner (through Changed) when items are added, set or removed.</summary>
+    Public Class EditorItemCollection(Of T)
+        Inherits System.Collections.ObjectModel.Collection(Of T)
 
-        Public Sub AddRange(buttons As EditorButton())
-            For Each b In buttons
-                Add(b)
-            Next
+        Private _batch As Boolean
+
+        Public Event Changed As EventHandler
+
+        Public Sub AddRange(items As IEnumerable(Of T))
+            _batch = True
+            Try
+                For Each x In items
+                    Add(x)
+                Next
+            Finally
+                _batch = False
+            End Try
+            OnChanged()
         End Sub
+
+        Protected Overrides Sub InsertItem(index As Integer, item As T)
+            MyBase.InsertItem(index, item)
+            OnChanged()
+        End Sub
+
+        Protected Overrides Sub SetItem(index As Integer, item As T)
+            MyBase.SetItem(index, item)
+            OnChanged()
+        End Sub
+
+        Protected Overrides Sub RemoveItem(index As Integer)
+            MyBase.RemoveItem(index)
+            OnChanged()
+        End Sub
+
+        Protected Overrides Sub ClearItems()
+            MyBase.ClearItems()
+            OnChanged()
+        End Sub
+
+        Private Sub OnChanged()
+            If Not _batch Then RaiseEvent Changed(Me, EventArgs.Empty)
+        End Sub
+    End Class
+
+    Public Class EditorButtonCollection
+        Inherits EditorItemCollection(Of EditorButton)
     End Class
 
     Public Class ButtonPressedEventArgs
@@ -281,10 +320,16 @@ Namespace DevExpress.XtraEditors.Repository
             RaiseEvent PropertiesChanged(Me, EventArgs.Empty)
         End Sub
 
+        ''' <summary>True between BeginInit and EndInit, while the designer code fills the settings;
+        ''' the editors raise no change events meanwhile.</summary>
+        Public ReadOnly Property IsLoading As Boolean
+
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            _IsLoading = True
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+            _IsLoading = False
             OnPropertiesChanged()
         End Sub
     End Class
@@ -296,6 +341,8 @@ Namespace DevExpress.XtraEditors.Repository
         Private _maxLength As Integer
         Private _casing As CharacterCasing = CharacterCasing.Normal
         Private _password As Boolean
+        Private _regexMask As String
+        Private _regex As DevExpress.XtraEditors.Mask.MaskRegex
 
         Public ReadOnly Property Mask As New DevExpress.XtraEditors.Mask.MaskProperties
         Public Property NullValuePrompt As String = ""
@@ -330,16 +377,31 @@ Namespace DevExpress.XtraEditors.Repository
             End Set
         End Property
 
-        ''' <summary>True when the text may stand in the editor under the mask.</summary>
+        ''' <summary>True when the text may stand in the editor under the mask: for a RegEx or Regular
+        ''' mask, when more typing can still make it match (so "12:" passes under \d\d:\d\d:\d\d).</summary>
         Public Function IsTextAllowed(text As String) As Boolean
             Select Case Mask.MaskType
                 Case DevExpress.XtraEditors.Mask.MaskType.RegEx, DevExpress.XtraEditors.Mask.MaskType.Regular
                     If Mask.EditMask = "" OrElse text = "" Then Return True
-                    Return System.Text.RegularExpressions.Regex.IsMatch(text, "^(?:" & Mask.EditMask & ")$")
+                    If _regexMask <> Mask.EditMask Then
+                        _regexMask = Mask.EditMask
+                        Try
+                            _regex = New DevExpress.XtraEditors.Mask.MaskRegex(_regexMask)
+                        Catch ex As Exception
+                            _regex = Nothing   ' a pattern this stand-in cannot read restricts nothing
+                        End Try
+                    End If
+                    Return _regex Is Nothing OrElse _regex.CanComplete(text)
                 Case DevExpress.XtraEditors.Mask.MaskType.Numeric
                     If text = "" OrElse text = "-" Then Return True
+                    Dim culture = Globalization.CultureInfo.CurrentCulture
+                    ' A mask without decimals ("n0", "d", "#,##0") takes no decimal separator.
+                    Dim m = Mask.EditMask.Trim()
+                    Dim noDecimals = m Like "[nNdDfFcC]0" OrElse m Like "[dD]" OrElse (m <> "" AndAlso Not Char.IsLetter(m(0)) AndAlso Not m.Contains("."))
+                    If noDecimals AndAlso text.Contains(culture.NumberFormat.NumberDecimalSeparator) Then Return False
                     Dim d As Decimal
-                    Return Decimal.TryParse(text, Globalization.NumberStyles.Number, Globalization.CultureInfo.CurrentCulture, d)
+                    Return Decimal.TryParse(text, Globalization.NumberStyles.Number, culture, d) OrElse
+                           Decimal.TryParse(text & "0", Globalization.NumberStyles.Number, culture, d)
                 Case Else
                     Return True
             End Select
