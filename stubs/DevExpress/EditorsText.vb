@@ -250,13 +250,14 @@ Namespace DevExpress.XtraEditors
             Dim list = Properties.Buttons.ToList()
             If list.Count = 0 AndAlso HasPopup Then list.Add(New EditorButton(ButtonPredefines.Combo))
             For Each eb In list.Where(Function(x) x.Visible)
-                Dim b As New Button With {.Dock = If(eb.IsLeft, DockStyle.Left, DockStyle.Right), .Width = If(eb.Width > 0, eb.Width, 22),
-                    .Enabled = eb.Enabled, .TabStop = False, .FlatStyle = FlatStyle.Flat, .Cursor = Cursors.Default, .Tag = eb}
-                b.FlatAppearance.BorderSize = 0
+                Dim b As New Button With {.Dock = If(eb.IsLeft, DockStyle.Left, DockStyle.Right), .Width = If(eb.Width > 0, eb.Width, 20),
+                    .Enabled = eb.Enabled, .TabStop = False, .Cursor = Cursors.Default, .Tag = eb, .Padding = Padding.Empty}
                 If eb.ImageOptions IsNot Nothing AndAlso eb.ImageOptions.Image IsNot Nothing Then
                     b.Image = eb.ImageOptions.Image
+                ElseIf eb.Caption <> "" Then
+                    b.Text = eb.Caption
                 Else
-                    b.Text = If(eb.Caption <> "", eb.Caption, GlyphOf(eb.Kind))
+                    b.Image = GlyphOf(eb.Kind)
                 End If
                 Dim pressed = eb
                 AddHandler b.Click, Sub() OnButtonClick(pressed)
@@ -265,13 +266,25 @@ Namespace DevExpress.XtraEditors
             Next
         End Sub
 
-        Private Shared Function GlyphOf(kind As ButtonPredefines) As String
-            Select Case kind
-                Case ButtonPredefines.Combo, ButtonPredefines.DropDown : Return ChrW(&H25BC)
-                Case ButtonPredefines.Delete, ButtonPredefines.Close, ButtonPredefines.Clear : Return ChrW(&H2715)
-                Case ButtonPredefines.OK : Return ChrW(&H2713)
-                Case Else : Return "..."
-            End Select
+        ''' <summary>A small picture for a button without image or caption (drawn, as a text may not fit).</summary>
+        Private Shared Function GlyphOf(kind As ButtonPredefines) As Image
+            Dim bmp As New Bitmap(9, 9)
+            Using g = Graphics.FromImage(bmp)
+                Select Case kind
+                    Case ButtonPredefines.Combo, ButtonPredefines.DropDown
+                        g.FillPolygon(Brushes.Black, {New Point(0, 2), New Point(9, 2), New Point(4, 7)})
+                    Case ButtonPredefines.Delete, ButtonPredefines.Close, ButtonPredefines.Clear
+                        g.DrawLine(Pens.Black, 1, 1, 7, 7)
+                        g.DrawLine(Pens.Black, 7, 1, 1, 7)
+                    Case ButtonPredefines.OK
+                        g.DrawLines(Pens.Black, {New Point(1, 4), New Point(3, 7), New Point(8, 1)})
+                    Case Else
+                        For x = 0 To 6 Step 3
+                            g.FillRectangle(Brushes.Black, x, 6, 2, 2)
+                        Next
+                End Select
+            End Using
+            Return bmp
         End Function
 
         Protected Overridable Sub OnButtonClick(button As EditorButton)
@@ -294,11 +307,13 @@ Namespace DevExpress.XtraEditors
         ''' <summary>Shows content in a drop-down under the box.</summary>
         Protected Sub ShowDropDown(content As Control)
             If _drop Is Nothing Then
-                _drop = New ToolStripDropDown With {.Padding = Padding.Empty}
+                _drop = New ToolStripDropDown With {.Padding = Padding.Empty, .AutoSize = False}
                 _drop.Items.Add(New ToolStripControlHost(content) With {.Margin = Padding.Empty, .Padding = Padding.Empty, .AutoSize = False})
             End If
             _drop.Items(0).Size = content.Size
+            _drop.Size = content.Size + New Size(2, 2)
             _drop.Show(Me, New Point(0, Height))
+            content.Location = Point.Empty   ' the host may have centred it on an older size
             content.Focus()
         End Sub
 
@@ -340,7 +355,7 @@ Namespace DevExpress.XtraEditors
     End Class
 
     ''' <summary>A date box: EditValue is a DateTime, or Nothing when empty; Text shows it in
-    ''' Properties.Mask.EditMask ("MMMM dd, yyyy"). Typed text is read when the box is left.</summary>
+    ''' Properties.Mask.EditMask ("MMMM dd, yyyy"); a calendar drops down to pick one.</summary>
     Public Class DateEdit
         Inherits ButtonEdit
 
@@ -414,8 +429,14 @@ Namespace DevExpress.XtraEditors
             NotifyEditValue()
         End Sub
 
-        ''' <summary>Typing changes only the text; the value follows when the box is left.</summary>
+        ''' <summary>Typed text that reads as a whole date becomes the value at once; anything else
+        ''' is settled when the box is left.</summary>
         Protected Overrides Sub OnTextEdited()
+            Dim d = ParseDate(MyBase.Text)
+            If d IsNot Nothing AndAlso Not d.Equals(_value) Then
+                _value = d
+                NotifyEditValue()
+            End If
         End Sub
 
         Protected Overrides Sub OnLeave(e As EventArgs)
