@@ -6,11 +6,6 @@ Imports DevExpress.XtraBars.Ribbon
 Partial Public Class MainDashboard
     Inherits RibbonForm
 
-    Private WithEvents bs_admin As BindingSource
-    Private WithEvents bs_operator As BindingSource
-    Private WithEvents bs_agent As BindingSource
-    Private WithEvents bs_games As BindingSource
-
     ''' <summary>
     ''' Closing the dashboard always ends in sign-out or a cancelled close. Any close path,
     ''' including the Sign Out menu, reaches this handler.

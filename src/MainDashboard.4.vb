@@ -6,9 +6,6 @@ Imports Newtonsoft.Json.Linq
 Partial Public Class MainDashboard
     Inherits DevExpress.XtraBars.Ribbon.RibbonForm
 
-    Private Property bs_agent As BindingSource
-    Private Property bs_games As BindingSource
-
     ''' <summary>
     ''' Fetch True pulls fresh data through Agents.FetchAgents. Fetch False rebuilds the grid from
     ''' the MainModule.DataAgents table already held in memory.
