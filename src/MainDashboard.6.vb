@@ -418,10 +418,6 @@ Partial Public Class MainDashboard
         End Try
     End Sub
 
-    ' LoadReports attaches this to grid_report; the report grid's menu is left as it is.
-    Private Sub gridview_PopupMenuShowing(sender As Object, e As DevExpress.XtraGrid.Views.Grid.PopupMenuShowingEventArgs)
-    End Sub
-
     Private Sub cmdLoadReport_Click(sender As Object, e As EventArgs) Handles cmdLoadReport.Click
         LoadReports(True)
     End Sub
