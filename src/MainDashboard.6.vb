@@ -380,6 +380,18 @@ Partial Public Class MainDashboard
 
         End If
     End Sub
+
+    ''' <summary>
+    ''' The report grid's menu (cms_menu) acts on one report row, so it opens only over a row,
+    ''' and that row is focused first. Over the column headers or empty space it stays closed.
+    ''' </summary>
+    Private Sub gridview_PopupMenuShowing(sender As Object, e As DevExpress.XtraGrid.Views.Grid.PopupMenuShowingEventArgs)
+        If e.HitInfo.RowHandle >= 0 Then
+            grid_report.FocusedRowHandle = e.HitInfo.RowHandle
+        Else
+            e.Allow = False
+        End If
+    End Sub
     Private Sub grid_report_RowCellStyle(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowCellStyleEventArgs) Handles grid_report.RowCellStyle
         Try
             Dim View As DevExpress.XtraGrid.Views.Grid.GridView = CType(sender, DevExpress.XtraGrid.Views.Grid.GridView)
