@@ -26,7 +26,7 @@ Namespace My
                         ' If settings fail to load, MainForm stays Intro rather than opening
                         ' login.
                         If LoadGeneralSettings(obj) Then
-                            Me.MainForm = New frmLogin()
+                            Me.MainForm = My.Forms.frmLogin
                         End If
 
                     End If
