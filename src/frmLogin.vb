@@ -16,7 +16,7 @@ Public Class frmLogin
     ''' </summary>
     Private Sub XtraForm1_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
-        End
+        Application.Exit()
     End Sub
 
     Private Sub XtraForm1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
