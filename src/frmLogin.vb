@@ -49,6 +49,9 @@ Public Class frmLogin
 
                         MainDashboard.Lbl_Username.Caption = "Username: " & globalUsername
                         MainDashboard.txtDateLogin.Caption = "Date Login: " & ProperDate(Now) & " " & ConvertTime(Now)
+                        If JsonToken(json, "message") <> "" Then
+                            XtraMessage(JsonToken(json, "message"), MessageBoxIcon.Information)
+                        End If
                         txtPassword.Text = ""
                         Me.Hide()
                         MainDashboard.Show()
