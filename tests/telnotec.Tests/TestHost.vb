@@ -16,6 +16,7 @@ Public Module TestHost
     Private Function StartServer() As StandIn.JspServer
         Dim s As New StandIn.JspServer()
         s.Start("127.0.0.1", 0)
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() s.Stop()
         Return s
     End Function
 
@@ -48,9 +49,14 @@ Public Module TestHost
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
-    ''' <summary>A fresh server state, the program pointed at it, and no session.</summary>
+    ''' <summary>A fresh server state, the program pointed at it, no session, no cached tables and no
+    ''' dashboard window left from an earlier test.</summary>
     Public Sub Begin()
         Server.Reset()
+        For Each f In GetType(MainModule).GetFields().Where(Function(x) x.FieldType Is GetType(DataTable))
+            f.SetValue(Nothing, Nothing)
+        Next
+        If telnotec.My.MyProject.Forms.MainDashboard IsNot Nothing Then OnUi(Sub() telnotec.My.MyProject.Forms.MainDashboard = Nothing)
         globalServerURL = Server.Url
         globaluserid = ""
         globalSessionid = ""
@@ -71,6 +77,11 @@ Public Module TestHost
         Dim j = Login.LoginRequest("root", password)
         Login.LoadProfileInformation(j)
         Return j
+    End Function
+
+    ''' <summary>The dashboard's default instance, as the program's own code reaches it.</summary>
+    Public Function Dashboard() As MainDashboard
+        Return telnotec.My.MyProject.Forms.MainDashboard
     End Function
 
     ''' <summary>The last message shown, or "" when none.</summary>
