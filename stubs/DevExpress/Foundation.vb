@@ -378,8 +378,9 @@ Namespace DevExpress.XtraEditors.Repository
         End Property
 
         ''' <summary>True when the text may stand in the editor under the mask: for a RegEx or Regular
-        ''' mask, when more typing can still make it match (so "12:" passes under \d\d:\d\d:\d\d).</summary>
-        Public Function IsTextAllowed(text As String) As Boolean
+        ''' mask, when more typing can still make it match (so "12:" passes under \d\d:\d\d:\d\d), or
+        ''' with complete, only when it matches whole (a value being committed).</summary>
+        Public Function IsTextAllowed(text As String, Optional complete As Boolean = False) As Boolean
             Select Case Mask.MaskType
                 Case DevExpress.XtraEditors.Mask.MaskType.RegEx, DevExpress.XtraEditors.Mask.MaskType.Regular
                     If Mask.EditMask = "" OrElse text = "" Then Return True
@@ -391,7 +392,7 @@ Namespace DevExpress.XtraEditors.Repository
                             _regex = Nothing   ' a pattern this stand-in cannot read restricts nothing
                         End Try
                     End If
-                    Return _regex Is Nothing OrElse _regex.CanComplete(text)
+                    Return _regex Is Nothing OrElse If(complete, _regex.IsMatch(text), _regex.CanComplete(text))
                 Case DevExpress.XtraEditors.Mask.MaskType.Numeric
                     If text = "" OrElse text = "-" Then Return True
                     Dim culture = Globalization.CultureInfo.CurrentCulture

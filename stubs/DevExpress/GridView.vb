@@ -227,6 +227,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private _lastFocused As Integer = InvalidRowHandle
         Private _suspended As Boolean
         Private _moving As Boolean
+        Private _focusColumn As DataGridViewColumn
+        Private _cellLost As Boolean
         Private _validating As DataGridView
         Private _rowHeight As Integer = -1
 
@@ -361,17 +363,24 @@ Namespace DevExpress.XtraGrid.Views.Grid
             ApplyLayout()
             For Each c In VisibleColumns
                 If c.DgvColumn Is Nothing Then Continue For
-                Try
-                    Dim w = c.DgvColumn.GetPreferredWidth(DataGridViewAutoSizeColumnMode.AllCells, True)
-                    If Grid.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill Then
-                        c.DgvColumn.FillWeight = Math.Max(w, 10)
-                    Else
-                        c.DgvColumn.Width = w
-                    End If
-                Catch ex As Exception
-                End Try
+                Dim w = PreferredWidth(c)
+                If Grid.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill Then
+                    c.DgvColumn.FillWeight = w
+                Else
+                    c.DgvColumn.Width = w
+                End If
             Next
         End Sub
+
+        ''' <summary>The widest of the caption (with room for the sort glyph) and the cell texts shown, in their fonts.</summary>
+        Private Function PreferredWidth(c As GridColumn) As Integer
+            Dim w = TextRenderer.MeasureText(c.DgvColumn.HeaderText, If(Grid.ColumnHeadersDefaultCellStyle.Font, Grid.Font)).Width + 24
+            Dim font = If(c.DgvColumn.DefaultCellStyle.Font, If(Grid.DefaultCellStyle.Font, Grid.Font))
+            For i = 0 To RowCount - 1
+                w = Math.Max(w, TextRenderer.MeasureText(GetRowCellDisplayText(i, c), font).Width + 10)
+            Next
+            Return w
+        End Function
 
         Public Sub RefreshData()
             ApplyLayout()
@@ -425,7 +434,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             AddHandler dgv.CellEndEdit, AddressOf OnCellEndEdit
             AddHandler dgv.DataError, AddressOf OnDataError
             AddHandler dgv.EditingControlShowing, AddressOf OnEditingControlShowing
-            AddHandler dgv.CurrentCellChanged, Sub() If Not _moving Then RaiseFocusedRowChanged(False)
+            AddHandler dgv.CurrentCellChanged, AddressOf OnCurrentCellChanged
             AddHandler dgv.Leave, AddressOf OnLeave
             If NewItemRow IsNot Nothing Then
                 AddHandler NewItemRow.CellValidating, AddressOf OnCellValidating
@@ -545,6 +554,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 c.DgvColumn.Visible = VisibleColumns.Contains(c)
                 c.ApplyLooks()
             Next
+            ' A focus left on a hidden column goes to the first shown one.
+            If Bound AndAlso Grid.CurrentCell IsNot Nothing AndAlso Not Grid.CurrentCell.OwningColumn.Visible Then MoveFocus(Grid.CurrentCell.RowIndex)
             If _gridControl IsNot Nothing Then _gridControl.ApplyView(Me)
         End Sub
 
@@ -734,7 +745,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If text = FormatValue(col, g(e.ColumnIndex, e.RowIndex).Value) Then Return
             Dim errorText = ""
             Dim edit = TryCast(col.ColumnEdit, RepositoryItemTextEdit)
-            If edit IsNot Nothing AndAlso Not edit.IsTextAllowed(text) Then
+            If edit IsNot Nothing AndAlso Not edit.IsTextAllowed(text, True) Then
                 errorText = "Invalid value"
             Else
                 Dim args As New BaseContainerValidateEditorEventArgs(text)
@@ -771,6 +782,19 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim edit = TryCast(TryCast(g.Columns(g.CurrentCell.ColumnIndex).Tag, GridColumn)?.ColumnEdit, RepositoryItemTextEdit)
             box.MaxLength = If(edit IsNot Nothing AndAlso edit.MaxLength > 0, edit.MaxLength, 32767)
             box.CharacterCasing = If(edit IsNot Nothing, edit.CharacterCasing, CharacterCasing.Normal)
+            RemoveHandler box.KeyPress, AddressOf OnCellKeyPress
+            AddHandler box.KeyPress, AddressOf OnCellKeyPress
+        End Sub
+
+        ''' <summary>As in the editors, a typed character that leaves text the column's mask can never accept is refused.</summary>
+        Private Sub OnCellKeyPress(sender As Object, e As KeyPressEventArgs)
+            Dim box = CType(sender, TextBox)
+            Dim g = TryCast(sender, IDataGridViewEditingControl)?.EditingControlDataGridView
+            If g Is Nothing OrElse g.CurrentCell Is Nothing OrElse Char.IsControl(e.KeyChar) Then Return
+            Dim edit = TryCast(TryCast(g.Columns(g.CurrentCell.ColumnIndex).Tag, GridColumn)?.ColumnEdit, RepositoryItemTextEdit)
+            Dim start = Math.Min(box.SelectionStart, box.Text.Length)
+            Dim after = box.Text.Remove(start, Math.Min(box.SelectionLength, box.Text.Length - start)).Insert(start, e.KeyChar)
+            If edit IsNot Nothing AndAlso Not edit.IsTextAllowed(after) Then e.Handled = True
         End Sub
 
         ''' <summary>Leaving the grid commits the row being edited, so a typed new row lands in the table.</summary>
@@ -780,6 +804,38 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Try
                 CType(Grid.BindingContext(Grid.DataSource), CurrencyManager).EndCurrentEdit()
             Catch ex As Exception
+            End Try
+        End Sub
+
+        ''' <summary>
+        ''' When the rows are rebuilt (sort, filter) the runtime puts the current cell back in the grid's first
+        ''' column, whatever its place, and scrolls to it: the focus then goes back to the column it was in (or
+        ''' the first shown one), once the runtime is done.
+        ''' </summary>
+        Private Sub OnCurrentCellChanged(sender As Object, e As EventArgs)
+            Dim cell = Grid.CurrentCell
+            If cell IsNot Nothing AndAlso _cellLost AndAlso Not _moving Then
+                Dim target = If(_focusColumn IsNot Nothing AndAlso _focusColumn.DataGridView Is Grid AndAlso _focusColumn.Visible, _focusColumn, FirstVisibleCell(cell.RowIndex)?.OwningColumn)
+                If target IsNot Nothing AndAlso target IsNot cell.OwningColumn Then
+                    Dim refocus = Sub() FocusColumn(target)
+                    If Grid.IsHandleCreated Then Grid.BeginInvoke(refocus) Else refocus()
+                End If
+            End If
+            _cellLost = Grid.CurrentCell Is Nothing
+            If Not _cellLost Then _focusColumn = Grid.CurrentCell.OwningColumn
+            If Not _moving Then RaiseFocusedRowChanged(False)
+        End Sub
+
+        Private Sub FocusColumn(col As DataGridViewColumn)
+            Dim cell = Grid.CurrentCell
+            If cell Is Nothing OrElse col.DataGridView IsNot Grid OrElse Not col.Visible OrElse cell.OwningColumn Is col Then Return
+            _moving = True
+            Try
+                Grid.CurrentCell = Grid(col.Index, cell.RowIndex)
+                If FirstVisibleCell(cell.RowIndex)?.OwningColumn Is col Then Grid.FirstDisplayedScrollingColumnIndex = col.Index
+            Catch ex As InvalidOperationException
+            Finally
+                _moving = False
             End Try
         End Sub
 
