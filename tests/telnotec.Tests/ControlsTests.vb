@@ -1,0 +1,217 @@
+' The editor and grid behaviour the jobs rest on, driven as a user drives the program's own forms: keys typed
+' one by one, lookups chosen in their drop-downs, rows typed into the grids.
+Public Class ControlsTests
+    <Fact>
+    Public Sub NumericMasksTakeOnlyNumbersAndGiveTheNumbersTheGameSaveSends()
+        SignInRoot()
+        OnUi(Sub()
+                 Dim f As New frmGameInfo
+                 f.Show()
+                 TypeKeys(f.gameid, "4D")
+                 TypeKeys(f.gamename, "FOUR DIGIT")
+                 ' A blank n0 box reads 0, which the form takes for no digit.
+                 f.digit.Text = ""
+                 Assert.Equal(0D, CDec(f.digit.EditValue))
+                 f.cmdSave.PerformClick()
+                 Assert.Equal("Error Message: Please enter game digit", LastMessage())
+                 ' Letters, and a decimal point under n0, are refused as they are typed.
+                 TypeKeys(f.digit, "x4.")
+                 Assert.Equal("4", f.digit.Text)
+                 Assert.IsType(Of Decimal)(f.digit.EditValue)
+                 Assert.Equal(4D, CDec(f.digit.EditValue))
+                 TypeKeys(f.maxdigit, "9")
+                 TypeKeys(f.winamount, "1250.5.0a")
+                 Assert.Equal("1250.50", f.winamount.Text)
+                 Assert.Equal(1250.5D, CDec(f.winamount.EditValue))
+                 f.cmdSave.PerformClick()
+                 Assert.Equal("Message: Game added.", LastMessage())
+                 Dim saved = DataGameList.Select("gameid = '4D'").Single()
+                 Assert.Equal({4.0, 0, 9, 1250.5}, {"digit", "mindigit", "maxdigit", "winamount"}.Select(Function(c) CDbl(saved(c))))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RegExMasksRefuseWhatCanNeverMatchWhileTypingAndIncompleteCells()
+        SignInRoot()
+        OnUi(Sub()
+                 Dim a As New frmAccountInfo
+                 a.Show()
+                 TypeKeys(a.txtUsername, "new user")
+                 Assert.Equal("newuser", a.txtUsername.Text)
+                 ' Pasted text the mask refuses is undone.
+                 a.txtUsername.SelectedText = " x"
+                 Assert.Equal("newuser", a.txtUsername.Text)
+                 TypeKeys(a.txtEmail, "me@@town.gov")
+                 Assert.Equal("me@town.gov", a.txtEmail.Text)
+                 a.Close()
+
+                 Dim s As New frmDrawSchedule With {.gameid = "3D"}
+                 s.Show()
+                 Dim g = Grid(s.gridControl1)
+                 Assert.Equal("06:00:00", s.gridView1.GetRowCellValue(0, "cutoffbegin"))
+                 Assert.False(TypeCell(g, 0, "cutoffbegin", "07:3"))
+                 Assert.Equal("Invalid value", g.CurrentCell.ErrorText)
+                 Assert.True(TypeCell(g, 0, "cutoffbegin", "0a7:3 0:x00"))
+                 Assert.Equal("07:30:00", s.gridView1.GetRowCellValue(0, "cutoffbegin"))
+                 Assert.True(TypeCell(g, 0, "drawname", "1pM"))
+                 Assert.Equal("1M", s.gridView1.GetRowCellValue(0, "drawname"))
+                 s.Close()
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheReportSendsTheTypedDatesAndOnlyTheCheckedDraws()
+        selectedgame = "3D" ' the game last chosen
+        SignInRoot()
+        OnUi(Sub()
+                 Dim d = Dashboard()
+                 d.Show()
+                 d.main_reports.PerformClick()
+                 d.txtReportTemplate.EditValue = "agent_sales_report"
+                 d.cb_reports_viewall.Checked = True
+                 d.txtReportGame.EditValue = "3D"
+                 Assert.Equal("2PM, 5PM, 9PM", d.txtReportDraw.EditValue)
+                 TypeKeys(d.txtReportDateFrom, Today.AddDays(-3).ToString("MMMM dd, yyyy"))
+                 TypeKeys(d.txtReportDateTo, Today.AddDays(-2).ToString("MMMM dd, yyyy"))
+                 Assert.Equal(Today.AddDays(-2), Assert.IsType(Of Date)(d.txtReportDateTo.EditValue))
+                 Dim draws = CType(GetType(DevExpress.XtraEditors.CheckedComboBoxEdit).GetField("_list", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(d.txtReportDraw), CheckedListBox)
+                 draws.SetItemChecked(1, False)
+                 Assert.Equal("2PM, 9PM", d.txtReportDraw.EditValue)
+                 d.cmdLoadReport.PerformClick()
+                 Dim g = d.grid_report
+                 Assert.True(g.RowCount > 2)
+                 Assert.Equal({"2PM", "9PM"}, Column(g, "Draw").Distinct().OrderBy(Function(x) x))
+                 Assert.Equal({ConvertDate(Today.AddDays(-3)), ConvertDate(Today.AddDays(-2))}, Column(g, "Date Draw").Distinct().OrderBy(Function(x) x))
+                 draws.SetItemChecked(0, False)
+                 draws.SetItemChecked(2, False)
+                 d.cmdLoadReport.PerformClick()
+                 Assert.Equal("Error Message: Please select draw schedule", LastMessage())
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LookupsListOnlyTheirFilteredRowsAndGiveTheChosenRowsValue()
+        SignInRoot()
+        OnUi(Sub()
+                 Dim f As New frmAgentInfo With {.mode = "add"}
+                 f.Show()
+                 ' Spill-over and inactive operators are not offered.
+                 Assert.Equal({"OP1", "OP2"}, Column(f.grid_operator, "companyid"))
+                 Dim drop = OpenDropDown(f.txtMunicipal)
+                 ClickRow(drop, Column(f.grid_municipal, "municipal").ToList().IndexOf("San Isidro"))
+                 Assert.False(drop.Visible)
+                 Assert.Equal("M1", f.txtMunicipal.EditValue)
+                 Assert.Equal({"B1", "B2", "B3"}, Column(f.grid_barangay, "brgycode").OrderBy(Function(x) x))
+                 drop = OpenDropDown(f.txtBarangay)
+                 drop.Controls("Search").Text = "roque"
+                 Assert.Equal(1, f.grid_barangay.RowCount)
+                 ClickRow(drop, 0)
+                 Assert.Equal("B2", f.txtBarangay.EditValue)
+                 Assert.Equal("San Roque", f.txtBarangay.Text)
+                 Assert.Equal(3, f.grid_barangay.RowCount)
+                 ' No municipal chosen: no focused row, no value, so the barangays stay as they were.
+                 f.txtMunicipal.EditValue = Nothing
+                 Assert.Null(f.grid_municipal.GetFocusedRowCellValue("muncode"))
+                 Assert.Equal(3, f.grid_barangay.RowCount)
+                 f.txtMunicipal.EditValue = "M3"
+                 Assert.Equal({"B6", "B7"}, Column(f.grid_barangay, "brgycode").OrderBy(Function(x) x))
+                 f.Close()
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ARowTypedIntoTheNewRowStripIsAddedUnderTheGamesMaskAndSaved()
+        SignInRoot()
+        OnUi(Sub()
+                 Dim d = Dashboard()
+                 d.Show()
+                 d.main_operator.PerformClick()
+                 selectedgame = ""
+                 d.grid_operators.FocusedRowHandle = 1
+                 Assert.Equal("OP2", d.grid_operators.GetFocusedRowCellValue("companyid"))
+                 d.context_game_limit.PerformClick()
+                 Dim f = telnotec.My.MyProject.Forms.frmGameLimit
+                 f.txtGame.EditValue = "2D"
+                 Assert.Equal("2", QuerySingleDataTable(DataGameList, "gameid", "2D", "digit"))
+                 Assert.Equal(1, f.gridView1.RowCount)
+                 Dim strip = f.gridControl1.Controls.OfType(Of DataGridView)().Single(Function(x) x.Name = "NewItemRow")
+                 Assert.True(strip.Visible)
+                 ' The 2D mask is \d\d-\d\d: the dashes of a 3D combination are refused and the rest is incomplete.
+                 Assert.False(TypeCell(strip, 0, "combination", "1-2-3"))
+                 Assert.Equal("12-3", strip.EditingControl.Text)
+                 Assert.True(TypeCell(strip, 0, "combination", "12-34"))
+                 Assert.True(TypeCell(strip, 0, "straight", "50"))
+                 Assert.True(TypeCell(strip, 0, "rumble", "20"))
+                 GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(strip, {New KeyEventArgs(Keys.Enter)})
+                 Assert.Equal({"07-12", "12-34"}, Column(f.gridView1, "combination"))
+                 Assert.Equal(50.0, CDbl(f.gridView1.GetRowCellValue(1, "straight")))
+                 f.cmdSave.PerformClick()
+                 Assert.Equal("Message: Game limits saved.", LastMessage())
+                 f.Close()
+                 Assert.Equal({"07-12", "12-34"}, Column(Games.FetchGameLimit("OP2", "2D"), "combination"))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RowActionsOnAGridSearchedEmptyDoNothing()
+        SignInRoot()
+        OnUi(Sub()
+                 Dim d = Dashboard()
+                 d.Show()
+                 d.sub_agent_management.PerformClick()
+                 Messages.Clear()
+                 d.txtAgentSearch.Text = "zz'[q"
+                 Assert.Equal(0, d.grid_agents.RowCount)
+                 Assert.Null(d.grid_agents.GetFocusedRowCellValue("accountid"))
+                 For Each item As ToolStripItem In {d.context_edit1, d.context_block_agent, d.context_agent_reset_password}
+                     item.PerformClick()
+                 Next
+                 Assert.Empty(Messages)
+                 d.txtAgentSearch.Text = ""
+                 Assert.Equal(CStr(DataAgents.Rows(0)("accountid")), CStr(d.grid_agents.GetRowCellValue(0, "accountid")))
+             End Sub)
+    End Sub
+
+    ''' <summary>Types the characters one key at a time over the selected text; a key the editor refuses changes nothing.</summary>
+    Private Shared Sub TypeKeys(box As TextBox, keys As String)
+        Dim press = GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        box.SelectAll()
+        For Each ch In keys
+            Dim e As New KeyPressEventArgs(ch)
+            press.Invoke(box, {e})
+            If Not e.Handled Then box.SelectedText = ch
+        Next
+    End Sub
+
+    ''' <summary>Types into a cell's editor and commits it; False when the grid refuses the value.</summary>
+    Private Shared Function TypeCell(g As DataGridView, row As Integer, field As String, text As String) As Boolean
+        Dim cell = g(g.Columns(field).Index, row)
+        If g.CurrentCell IsNot cell Then g.CurrentCell = cell
+        If Not g.IsCurrentCellInEditMode Then g.BeginEdit(True)
+        TypeKeys(CType(g.EditingControl, TextBox), text)
+        Return g.EndEdit()
+    End Function
+
+    Private Shared Function Grid(g As DevExpress.XtraGrid.GridControl) As DataGridView
+        Return g.Controls.OfType(Of DataGridView)().First(Function(x) x.Name <> "NewItemRow")
+    End Function
+
+    ''' <summary>Opens a lookup's drop-down with its button; the drop-down window.</summary>
+    Private Shared Function OpenDropDown(edit As Control) As Form
+        edit.Controls.OfType(Of Button)().Single(Function(b) b.Name = "DropDown").PerformClick()
+        Return Application.OpenForms.Cast(Of Form)().Single(Function(x) x.Visible AndAlso x.FormBorderStyle = FormBorderStyle.None AndAlso x.Controls.OfType(Of DataGridView)().Any())
+    End Function
+
+    Private Shared Sub ClickRow(drop As Form, row As Integer)
+        Dim g = drop.Controls.OfType(Of DataGridView)().Single()
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New DataGridViewCellEventArgs(0, row)})
+    End Sub
+
+    Private Shared Function Column(v As DevExpress.XtraGrid.Views.Grid.GridView, field As String) As String()
+        Return Enumerable.Range(0, v.RowCount).Select(Function(i) CStr(v.GetRowCellValue(i, field))).ToArray()
+    End Function
+
+    Private Shared Function Column(t As DataTable, field As String) As String()
+        Return t.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(field))).ToArray()
+    End Function
+End Class
