@@ -1,0 +1,81 @@
+' The program's helper modules as the jobs use them: the receipt's lines, the receipt printer, and the
+' character strip of the dashboard's search boxes.
+Public Class ModulesTests
+    <Fact>
+    Public Sub ReceiptLinesAreCentredOrSpreadAcrossThePaperWidth()
+        Login.LoadGeneralSettings(SignInRoot())
+        Dim header = POSPrinterSetup.PageHeader().Split({Environment.NewLine}, StringSplitOptions.None)
+        Assert.Equal(Space((42 - GlobalCompanyName.Length) \ 2) & GlobalCompanyName, header(0))
+        Assert.StartsWith(Space(11) & Now.ToString("MM/dd/yyyy "), header(1))
+        Assert.Equal(Space(11) & "Winning Bets Summary", POSPrinterSetup.PrintCenterText("Winning Bets Summary"))
+        Dim wide = New String("x"c, 45)
+        Assert.Equal(wide, POSPrinterSetup.PrintCenterText(wide))
+        Assert.Equal("Account #" & Space(17) & "Combination Bets", POSPrinterSetup.PrintLeftRigthText("Account #", "Combination Bets"))
+        ' Sides too long for one line keep one space between them.
+        Assert.Equal("Total No. of Winners " & wide, POSPrinterSetup.PrintLeftRigthText("Total No. of Winners", wide))
+        Assert.Equal(New String("-"c, 42), POSPrinterSetup.PrintSpaceLine())
+    End Sub
+
+    <Fact>
+    Public Sub AReceiptGoesToTheQueueNamedBesideTheProgramAndComesOutAsAPdf()
+        Dim lpstat As Process = Nothing
+        Try
+            lpstat = Process.Start(New ProcessStartInfo("lpstat", "-p PDF") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+            lpstat.WaitForExit(10000)
+        Catch ex As ComponentModel.Win32Exception
+        End Try
+        If lpstat Is Nothing OrElse Not lpstat.HasExited OrElse lpstat.ExitCode <> 0 Then Assert.Skip("No CUPS queue ""PDF"" on this machine (lpstat -p PDF fails); .ci/run sets one up.")
+        Dim outDir = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim started = DateTime.UtcNow.AddSeconds(-1)
+        ' telnotec.printer beside the program; beside the test runner here, named after it.
+        Dim settings = Path.Combine(Application.StartupPath, Path.GetFileName(file_PrinterSettings.Replace("\"c, "/"c)))
+        Try
+            Begin()
+            File.WriteAllText(settings, "NoSuchQueue" & Environment.NewLine)
+            OnUi(Sub() POSPrinterSetup.POSPrint("x", "receipt-test"))
+            Assert.Equal("Message: Printer NoSuchQueue was not found.", LastMessage())
+            Messages.Clear()
+            File.WriteAllText(settings, "PDF" & Environment.NewLine)
+            OnUi(Sub() POSPrinterSetup.POSPrint(POSPrinterSetup.PrintCenterText("Receipt Test") & vbCrLf & New String("7"c, 50), "receipt-test-" & Guid.NewGuid().ToString("N")))
+            Assert.Empty(Messages)
+            ' A line longer than the paper goes on the next line.
+            Dim lines = CType(GetType(MainModule).Assembly.GetType("telnotec.POSPrinterSetup").GetField("printLines", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), List(Of String))
+            Assert.Equal({New String("7"c, 42), New String("7"c, 8)}, lines.Skip(1))
+            Dim pdf As String = Nothing
+            Dim deadline = DateTime.UtcNow.AddSeconds(60)
+            Do While pdf Is Nothing AndAlso DateTime.UtcNow < deadline
+                Threading.Thread.Sleep(500)
+                If Directory.Exists(outDir) Then pdf = Directory.GetFiles(outDir, "*.pdf").FirstOrDefault(Function(x) File.GetLastWriteTimeUtc(x) >= started AndAlso New FileInfo(x).Length > 0)
+            Loop
+            Assert.True(pdf IsNot Nothing, "No new PDF in " & outDir & " within 60 s")
+        Finally
+            File.Delete(settings)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SearchBoxesDropQuotesBracketsAndWildcardsAndStillNarrowTheGrid()
+        SignInRoot()
+        OnUi(Sub()
+                 Dim d = Dashboard()
+                 d.Show()
+                 d.main_game.PerformClick()
+                 Assert.Equal(3, d.grid_games.RowCount)
+                 d.txtGameSearch.Text = "[express'"
+                 Assert.Equal({"3DX"}, Ids(d.grid_games, "gameid"))
+                 d.txtGameSearch.Text = "%*'"
+                 Assert.Equal(3, d.grid_games.RowCount)
+                 d.main_operator.PerformClick()
+                 d.txtOperatorSearch.Text = "bay'side"
+                 Assert.Equal({"OP2"}, Ids(d.grid_operators, "companyid"))
+                 d.sub_agent_management.PerformClick()
+                 d.txtAgentSearch.Text = "dela ""cruz"
+                 Assert.Equal({"1001"}, Ids(d.grid_agents, "accountid"))
+             End Sub)
+        Assert.Empty(Messages)
+    End Sub
+
+    Private Shared Function Ids(v As DevExpress.XtraGrid.Views.Grid.GridView, field As String) As String()
+        Return Enumerable.Range(0, v.RowCount).Select(Function(i) CStr(v.GetRowCellValue(i, field))).ToArray()
+    End Function
+End Class
