@@ -34,6 +34,8 @@ Namespace DevExpress.XtraGrid
             NewItemRow.AllowUserToResizeRows = False
             NewItemRow.ScrollBars = ScrollBars.None
             NewItemRow.BackgroundColor = SystemColors.Window
+            NewItemRow.DefaultCellStyle.SelectionBackColor = SystemColors.Window
+            NewItemRow.DefaultCellStyle.SelectionForeColor = SystemColors.ControlText
             _footer.Dock = DockStyle.Bottom
             _footer.Height = 24
             _footer.Visible = False

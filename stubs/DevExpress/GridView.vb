@@ -421,11 +421,12 @@ Namespace DevExpress.XtraGrid.Views.Grid
             _popup = popup
             dgv.AutoGenerateColumns = False
             AddHandler dgv.CellFormatting, AddressOf OnCellFormatting
+            AddHandler dgv.CellPainting, AddressOf OnCellPainting
             AddHandler dgv.CellValidating, AddressOf OnCellValidating
             AddHandler dgv.CellEndEdit, AddressOf OnCellEndEdit
             AddHandler dgv.DataError, AddressOf OnDataError
             AddHandler dgv.EditingControlShowing, AddressOf OnEditingControlShowing
-            AddHandler dgv.CurrentCellChanged, Sub() If Not _moving Then RaiseFocusedRowChanged(False)
+            AddHandler dgv.CurrentCellChanged, AddressOf OnCurrentCellChanged
             AddHandler dgv.Leave, AddressOf OnLeave
             If NewItemRow IsNot Nothing Then
                 AddHandler NewItemRow.CellValidating, AddressOf OnCellValidating
@@ -545,6 +546,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 c.DgvColumn.Visible = VisibleColumns.Contains(c)
                 c.ApplyLooks()
             Next
+            ' Hiding the current cell's column drops the focus; it comes back to the same row.
+            If Bound AndAlso Grid.CurrentCell Is Nothing AndAlso _focused >= 0 AndAlso _focused < RowCount Then MoveFocus(_focused)
             If _gridControl IsNot Nothing Then _gridControl.ApplyView(Me)
         End Sub
 
@@ -693,6 +696,12 @@ Namespace DevExpress.XtraGrid.Views.Grid
             RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, now))
         End Sub
 
+        Private Sub OnCurrentCellChanged(sender As Object, e As EventArgs)
+            If _moving Then Return
+            If Grid.CurrentCell IsNot Nothing Then _focused = Grid.CurrentCell.RowIndex
+            RaiseFocusedRowChanged(False)
+        End Sub
+
         Private Function ColumnAt(index As Integer) As GridColumn
             If index < 0 OrElse index >= Grid.Columns.Count Then Return Nothing
             Return TryCast(Grid.Columns(index).Tag, GridColumn)
@@ -701,10 +710,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private Sub OnCellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs)
             Dim col = ColumnAt(e.ColumnIndex)
             If col Is Nothing Then Return
-            If e.RowIndex < 0 Then
-                e.CellStyle.Alignment = ToAlignment(col.AppearanceHeader.TextOptions.HAlignment, e.CellStyle.Alignment)
-                Return
-            End If
+            If e.RowIndex < 0 Then Return
             If TypeOf Grid.Columns(e.ColumnIndex) IsNot DataGridViewCheckBoxColumn Then
                 e.Value = FormatValue(col, e.Value)
                 e.FormattingApplied = True
@@ -721,6 +727,21 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End If
             If look.BackColor <> Color.Empty Then e.CellStyle.BackColor = look.BackColor
             If look.Font IsNot Nothing AndAlso look.Font IsNot font Then e.CellStyle.Font = look.Font
+        End Sub
+
+        ''' <summary>Header text drawn with the column's header alignment (not every runtime applies the header style).</summary>
+        Private Sub OnCellPainting(sender As Object, e As DataGridViewCellPaintingEventArgs)
+            If e.RowIndex <> -1 Then Return
+            Dim col = ColumnAt(e.ColumnIndex)
+            If col Is Nothing OrElse col.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Default Then Return
+            e.Paint(e.ClipBounds, DataGridViewPaintParts.All And Not DataGridViewPaintParts.ContentForeground)
+            Dim flags = TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis Or TextFormatFlags.NoPrefix
+            Select Case col.AppearanceHeader.TextOptions.HAlignment
+                Case HorzAlignment.Center : flags = flags Or TextFormatFlags.HorizontalCenter
+                Case HorzAlignment.Far : flags = flags Or TextFormatFlags.Right
+            End Select
+            TextRenderer.DrawText(e.Graphics, col.HeaderText, e.CellStyle.Font, Rectangle.Inflate(e.CellBounds, -4, 0), e.CellStyle.ForeColor, flags)
+            e.Handled = True
         End Sub
 
         ''' <summary>Before an edited cell is committed: the column's mask first, then ValidatingEditor.</summary>
