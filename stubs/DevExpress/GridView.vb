@@ -214,7 +214,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Inherits BaseView
 
         Friend Const InvalidRowHandle As Integer = Integer.MinValue
-        Friend Const NewItemRowHandle As Integer = Integer.MinValue + 1
 
         Friend Grid As DataGridView
         Friend NewItemRow As DataGridView
@@ -276,22 +275,16 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End Set
         End Property
 
-        ''' <summary>Data rows shown (after filtering), without the row being added.</summary>
+        ''' <summary>Data rows shown (after filtering); the new-item row is not one of them.</summary>
         Public ReadOnly Property RowCount As Integer
             Get
-                If Data Is Nothing Then Return 0
-                Dim n = Data.Count
-                If n > 0 AndAlso Data(n - 1).IsNew Then n -= 1
-                Return n
+                Return If(Data Is Nothing, 0, Data.Count)
             End Get
         End Property
 
         Public Property FocusedRowHandle As Integer
             Get
-                If Bound AndAlso Grid.CurrentCell IsNot Nothing Then
-                    Dim r = Grid.CurrentCell.RowIndex
-                    Return If(r < RowCount, r, NewItemRowHandle)
-                End If
+                If Bound AndAlso Grid.CurrentCell IsNot Nothing Then Return Grid.CurrentCell.RowIndex
                 If _focused >= 0 AndAlso _focused >= RowCount Then Return If(RowCount > 0, RowCount - 1, InvalidRowHandle)
                 Return _focused
             End Get
@@ -356,20 +349,19 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If Bound Then Grid.ClearSelection()
         End Sub
 
+        ''' <summary>Sizes each shown column to its caption and the widest text of its first 500 rows.</summary>
         Public Sub BestFitColumns()
             If Not Bound Then Return
             ApplyLayout()
+            Dim font = If(Grid.DefaultCellStyle.Font, Grid.Font)
+            Dim headerFont = If(Grid.ColumnHeadersDefaultCellStyle.Font, font)
             For Each c In VisibleColumns
-                If c.DgvColumn Is Nothing Then Continue For
-                Try
-                    Dim w = c.DgvColumn.GetPreferredWidth(DataGridViewAutoSizeColumnMode.AllCells, True)
-                    If Grid.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill Then
-                        c.DgvColumn.FillWeight = Math.Max(w, 10)
-                    Else
-                        c.DgvColumn.Width = w
-                    End If
-                Catch ex As Exception
-                End Try
+                If c.DgvColumn Is Nothing OrElse c.DgvColumn.DataGridView IsNot Grid Then Continue For
+                Dim w = TextRenderer.MeasureText(c.HeaderText, headerFont).Width + 24
+                For i = 0 To Math.Min(RowCount, 500) - 1
+                    w = Math.Max(w, TextRenderer.MeasureText(FormatValue(c, Data(i)(c.FieldName)), font).Width + 10)
+                Next
+                If Grid.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill Then c.DgvColumn.FillWeight = w Else c.DgvColumn.Width = w
             Next
         End Sub
 
@@ -453,8 +445,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
                                 Columns.Add(New GridColumn With {.FieldName = dc.ColumnName, .Name = "col" & dc.ColumnName, .Caption = dc.ColumnName, .Visible = True})
                             Next
                         End Sub)
+            Else
+                BuildGridColumns()
             End If
-            BuildGridColumns()
             MoveFocus(If(RowCount > 0, 0, InvalidRowHandle))
             RaiseFocusedRowChanged(True)
         End Sub
