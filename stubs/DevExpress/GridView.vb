@@ -214,7 +214,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Inherits BaseView
 
         Friend Const InvalidRowHandle As Integer = Integer.MinValue
-        Friend Const NewItemRowHandle As Integer = Integer.MinValue + 1
 
         Friend Grid As DataGridView
         Friend NewItemRow As DataGridView
@@ -276,22 +275,16 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End Set
         End Property
 
-        ''' <summary>Data rows shown (after filtering), without the row being added.</summary>
+        ''' <summary>Data rows shown (after filtering); the new-item row is not one of them.</summary>
         Public ReadOnly Property RowCount As Integer
             Get
-                If Data Is Nothing Then Return 0
-                Dim n = Data.Count
-                If n > 0 AndAlso Data(n - 1).IsNew Then n -= 1
-                Return n
+                Return If(Data Is Nothing, 0, Data.Count)
             End Get
         End Property
 
         Public Property FocusedRowHandle As Integer
             Get
-                If Bound AndAlso Grid.CurrentCell IsNot Nothing Then
-                    Dim r = Grid.CurrentCell.RowIndex
-                    Return If(r < RowCount, r, NewItemRowHandle)
-                End If
+                If Bound AndAlso Grid.CurrentCell IsNot Nothing Then Return Grid.CurrentCell.RowIndex
                 If _focused >= 0 AndAlso _focused >= RowCount Then Return If(RowCount > 0, RowCount - 1, InvalidRowHandle)
                 Return _focused
             End Get
@@ -356,20 +349,19 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If Bound Then Grid.ClearSelection()
         End Sub
 
+        ''' <summary>Sizes each shown column to its caption and the widest text of its first 500 rows.</summary>
         Public Sub BestFitColumns()
             If Not Bound Then Return
             ApplyLayout()
+            Dim font = If(Grid.DefaultCellStyle.Font, Grid.Font)
+            Dim headerFont = If(Grid.ColumnHeadersDefaultCellStyle.Font, font)
             For Each c In VisibleColumns
-                If c.DgvColumn Is Nothing Then Continue For
-                Try
-                    Dim w = c.DgvColumn.GetPreferredWidth(DataGridViewAutoSizeColumnMode.AllCells, True)
-                    If Grid.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill Then
-                        c.DgvColumn.FillWeight = Math.Max(w, 10)
-                    Else
-                        c.DgvColumn.Width = w
-                    End If
-                Catch ex As Exception
-                End Try
+                If c.DgvColumn Is Nothing OrElse c.DgvColumn.DataGridView IsNot Grid Then Continue For
+                Dim w = TextRenderer.MeasureText(c.HeaderText, headerFont).Width + 24
+                For i = 0 To Math.Min(RowCount, 500) - 1
+                    w = Math.Max(w, TextRenderer.MeasureText(FormatValue(c, Data(i)(c.FieldName)), font).Width + 10)
+                Next
+                If Grid.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill Then c.DgvColumn.FillWeight = w Else c.DgvColumn.Width = w
             Next
         End Sub
 
@@ -421,11 +413,12 @@ Namespace DevExpress.XtraGrid.Views.Grid
             _popup = popup
             dgv.AutoGenerateColumns = False
             AddHandler dgv.CellFormatting, AddressOf OnCellFormatting
+            AddHandler dgv.CellPainting, AddressOf OnCellPainting
             AddHandler dgv.CellValidating, AddressOf OnCellValidating
             AddHandler dgv.CellEndEdit, AddressOf OnCellEndEdit
             AddHandler dgv.DataError, AddressOf OnDataError
             AddHandler dgv.EditingControlShowing, AddressOf OnEditingControlShowing
-            AddHandler dgv.CurrentCellChanged, Sub() If Not _moving Then RaiseFocusedRowChanged(False)
+            AddHandler dgv.CurrentCellChanged, AddressOf OnCurrentCellChanged
             AddHandler dgv.Leave, AddressOf OnLeave
             If NewItemRow IsNot Nothing Then
                 AddHandler NewItemRow.CellValidating, AddressOf OnCellValidating
@@ -452,8 +445,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
                                 Columns.Add(New GridColumn With {.FieldName = dc.ColumnName, .Name = "col" & dc.ColumnName, .Caption = dc.ColumnName, .Visible = True})
                             Next
                         End Sub)
+            Else
+                BuildGridColumns()
             End If
-            BuildGridColumns()
             MoveFocus(If(RowCount > 0, 0, InvalidRowHandle))
             RaiseFocusedRowChanged(True)
         End Sub
@@ -545,6 +539,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 c.DgvColumn.Visible = VisibleColumns.Contains(c)
                 c.ApplyLooks()
             Next
+            ' Hiding the current cell's column drops the focus; it comes back to the same row.
+            If Bound AndAlso Grid.CurrentCell Is Nothing AndAlso _focused >= 0 AndAlso _focused < RowCount Then MoveFocus(_focused)
             If _gridControl IsNot Nothing Then _gridControl.ApplyView(Me)
         End Sub
 
@@ -693,6 +689,12 @@ Namespace DevExpress.XtraGrid.Views.Grid
             RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, now))
         End Sub
 
+        Private Sub OnCurrentCellChanged(sender As Object, e As EventArgs)
+            If _moving Then Return
+            If Grid.CurrentCell IsNot Nothing Then _focused = Grid.CurrentCell.RowIndex
+            RaiseFocusedRowChanged(False)
+        End Sub
+
         Private Function ColumnAt(index As Integer) As GridColumn
             If index < 0 OrElse index >= Grid.Columns.Count Then Return Nothing
             Return TryCast(Grid.Columns(index).Tag, GridColumn)
@@ -701,10 +703,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private Sub OnCellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs)
             Dim col = ColumnAt(e.ColumnIndex)
             If col Is Nothing Then Return
-            If e.RowIndex < 0 Then
-                e.CellStyle.Alignment = ToAlignment(col.AppearanceHeader.TextOptions.HAlignment, e.CellStyle.Alignment)
-                Return
-            End If
+            If e.RowIndex < 0 Then Return
             If TypeOf Grid.Columns(e.ColumnIndex) IsNot DataGridViewCheckBoxColumn Then
                 e.Value = FormatValue(col, e.Value)
                 e.FormattingApplied = True
@@ -721,6 +720,21 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End If
             If look.BackColor <> Color.Empty Then e.CellStyle.BackColor = look.BackColor
             If look.Font IsNot Nothing AndAlso look.Font IsNot font Then e.CellStyle.Font = look.Font
+        End Sub
+
+        ''' <summary>Header text drawn with the column's header alignment (not every runtime applies the header style).</summary>
+        Private Sub OnCellPainting(sender As Object, e As DataGridViewCellPaintingEventArgs)
+            If e.RowIndex <> -1 Then Return
+            Dim col = ColumnAt(e.ColumnIndex)
+            If col Is Nothing OrElse col.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Default Then Return
+            e.Paint(e.ClipBounds, DataGridViewPaintParts.All And Not DataGridViewPaintParts.ContentForeground)
+            Dim flags = TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis Or TextFormatFlags.NoPrefix
+            Select Case col.AppearanceHeader.TextOptions.HAlignment
+                Case HorzAlignment.Center : flags = flags Or TextFormatFlags.HorizontalCenter
+                Case HorzAlignment.Far : flags = flags Or TextFormatFlags.Right
+            End Select
+            TextRenderer.DrawText(e.Graphics, col.HeaderText, e.CellStyle.Font, Rectangle.Inflate(e.CellBounds, -4, 0), e.CellStyle.ForeColor, flags)
+            e.Handled = True
         End Sub
 
         ''' <summary>Before an edited cell is committed: the column's mask first, then ValidatingEditor.</summary>
