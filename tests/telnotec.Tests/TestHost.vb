@@ -34,6 +34,10 @@ Public Module TestHost
 
     ''' <summary>Runs the work on the UI thread and waits for it; its exception is rethrown here.</summary>
     Public Sub OnUi(work As Action)
+        If Threading.Thread.CurrentThread Is UiThread Then
+            work()
+            Return
+        End If
         Dim failure As Exception = Nothing
         Using done As New Threading.ManualResetEventSlim()
             TestHost.Work.Add(Sub()
@@ -56,7 +60,7 @@ Public Module TestHost
         For Each f In GetType(MainModule).GetFields().Where(Function(x) x.FieldType Is GetType(DataTable))
             f.SetValue(Nothing, Nothing)
         Next
-        If telnotec.My.MyProject.Forms.MainDashboard IsNot Nothing Then OnUi(Sub() telnotec.My.MyProject.Forms.MainDashboard = Nothing)
+        OnUi(Sub() If telnotec.My.MyProject.Forms.MainDashboard IsNot Nothing Then telnotec.My.MyProject.Forms.MainDashboard = Nothing)
         globalServerURL = Server.Url
         globaluserid = ""
         globalSessionid = ""
@@ -70,16 +74,20 @@ Public Module TestHost
             End Function
     End Sub
 
-    ''' <summary>Creates the root account and signs in with it through the program's own Login module.</summary>
+    ''' <summary>Creates the root account and signs in with it through the program's own Login module, on
+    ''' the UI thread (default form instances are per thread).</summary>
     Public Function SignInRoot(Optional password As String = "rootpass") As JObject
         Begin()
-        Login.AddRootAccount("Root Admin", "Town Hall", "09171234567", "root@example.com", password)
-        Dim j = Login.LoginRequest("root", password)
-        Login.LoadProfileInformation(j)
+        Dim j As JObject = Nothing
+        OnUi(Sub()
+                 Login.AddRootAccount("Root Admin", "Town Hall", "09171234567", "root@example.com", password)
+                 j = Login.LoginRequest("root", password)
+                 Login.LoadProfileInformation(j)
+             End Sub)
         Return j
     End Function
 
-    ''' <summary>The dashboard's default instance, as the program's own code reaches it.</summary>
+    ''' <summary>The dashboard's default instance, as the program's own code reaches it on the UI thread.</summary>
     Public Function Dashboard() As MainDashboard
         Return telnotec.My.MyProject.Forms.MainDashboard
     End Function
