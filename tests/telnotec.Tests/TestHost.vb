@@ -89,7 +89,9 @@ Public Module TestHost
 
     ''' <summary>The dashboard's default instance, as the program's own code reaches it on the UI thread.</summary>
     Public Function Dashboard() As MainDashboard
-        Return telnotec.My.MyProject.Forms.MainDashboard
+        Dim d As MainDashboard = Nothing
+        OnUi(Sub() d = telnotec.My.MyProject.Forms.MainDashboard)
+        Return d
     End Function
 
     ''' <summary>The last message shown, or "" when none.</summary>
