@@ -36,6 +36,7 @@ Public Class frmAdminInfo
                     If DataAdmins.Rows(x)("id").ToString() = id Then
                         txtFullname.Text = DataAdmins.Rows(x)("fullname").ToString()
                         txtMobile.Text = DataAdmins.Rows(x)("mobilenumber").ToString()
+                        txtEmail.Text = DataAdmins.Rows(x)("emailaddress").ToString()
                         txtUsername.Text = DataAdmins.Rows(x)("username").ToString()
                         ' Setting superadmin raises its CheckedChanged handler, which forces or
                         ' clears the add, edit and delete rights and all module access. It runs
