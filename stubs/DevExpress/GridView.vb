@@ -362,7 +362,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             For Each c In VisibleColumns
                 If c.DgvColumn Is Nothing Then Continue For
                 Try
-                    Dim w = c.DgvColumn.GetPreferredWidth(DataGridViewAutoSizeColumnMode.AllCells, True)
+                    Dim w = Math.Max(c.DgvColumn.GetPreferredWidth(DataGridViewAutoSizeColumnMode.AllCells, True), FitWidth(c.DgvColumn))
                     If Grid.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill Then
                         c.DgvColumn.FillWeight = Math.Max(w, 10)
                     Else
@@ -372,6 +372,15 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 End Try
             Next
         End Sub
+
+        ''' <summary>The widest of the header and the shown texts of the first rows (Mono's GetPreferredWidth gives none).</summary>
+        Private Function FitWidth(d As DataGridViewColumn) As Integer
+            Dim w = TextRenderer.MeasureText(d.HeaderText, If(Grid.ColumnHeadersDefaultCellStyle.Font, Grid.Font)).Width + 24
+            For Each r In Grid.Rows.Cast(Of DataGridViewRow)().Take(500)
+                w = Math.Max(w, TextRenderer.MeasureText(If(r.Cells(d.Index).FormattedValue, "").ToString(), Grid.Font).Width + 10)
+            Next
+            Return w
+        End Function
 
         Public Sub RefreshData()
             ApplyLayout()
