@@ -156,6 +156,7 @@ Public Class DashboardTests
                  f.txtEmail.Text = ""
                  f.cmdSave.PerformClick()
                  Assert.Equal("Error Message: Please enter email address", LastMessage())
+                 Dim session = globalSessionid
                  f.txtEmail.Text = "mayor@example.com"
                  f.txtFullname.Text = "Root Mayor"
                  f.txtUsername.Text = "root"
@@ -163,7 +164,10 @@ Public Class DashboardTests
                  Assert.Equal("Message: Profile updated.", LastMessage())
                  Assert.Equal("Root Mayor", globalFullname)
                  Assert.Equal("mayor@example.com", globalEmailAddress)
+                 Assert.Equal(session, globalSessionid)
                  Assert.True(Dashboard().main_admin.Available)
+                 Dashboard().cmdAdminDashboard.PerformClick()
+                 Assert.Equal("Root Mayor", Dashboard().grid_admin.GetRowCellValue(0, "fullname"))
                  f.Close()
              End Sub)
     End Sub
