@@ -193,12 +193,30 @@ Module DevModule
     ''' line). columnNames are GridColumn names in display order; hidden columns are left out.
     ''' </summary>
     Public Sub PrintDXDatagridview(title As String, subtitle As String, header As String, view As DevExpress.XtraGrid.Views.Grid.GridView, columnNames As String(), owner As Form)
+        Dim page = PrintGridLayout(title, subtitle, header, view, columnNames)
+        Dim aligns = page.Columns.Select(Function(c) If(c.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Default AndAlso c.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric, DevExpress.Utils.HorzAlignment.Far, c.AppearanceCell.TextOptions.HAlignment)).ToArray
+
+        Dim doc As New System.Drawing.Printing.PrintDocument With {.DocumentName = title}
+        doc.DefaultPageSettings.Landscape = page.Columns.Count > 6
+        Dim nextRow As Integer = 1
+        AddHandler doc.BeginPrint, Sub() nextRow = 1
+        AddHandler doc.PrintPage, Sub(sender, e) nextRow = PrintGridPage(e, page.Heading, page.Rows, aligns, page.HasTotals, nextRow)
+        ShowPrintPreview(doc, owner)
+    End Sub
+
+    ''' <summary>
+    ''' What PrintDXDatagridview lays out, top to bottom: the heading (the title, then the subtitle and
+    ''' the header lines, blank ones left out) and the table rows (the column captions, the shown rows,
+    ''' then the totals when a column has any). Columns are the shown ones, in columnNames order.
+    ''' </summary>
+    Friend Function PrintGridLayout(title As String, subtitle As String, header As String, view As DevExpress.XtraGrid.Views.Grid.GridView, columnNames As String()) As (Heading As String(), Columns As List(Of DevExpress.XtraGrid.Columns.GridColumn), Rows As List(Of String()), HasTotals As Boolean)
         Dim columns As New List(Of DevExpress.XtraGrid.Columns.GridColumn)
         For Each name In columnNames
             Dim column = view.Columns.FirstOrDefault(Function(c) c.Name = name)
             If column IsNot Nothing AndAlso column.Visible AndAlso Not columns.Contains(column) Then columns.Add(column)
         Next
-        Dim lines = System.Text.RegularExpressions.Regex.Split(If(header, ""), "<\s*/?\s*br\s*/?\s*>", System.Text.RegularExpressions.RegexOptions.IgnoreCase).Where(Function(l) l.Trim <> "").ToArray
+        Dim lines = System.Text.RegularExpressions.Regex.Split(If(header, ""), "<\s*/?\s*br\s*/?\s*>", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+        Dim heading = {title}.Concat({subtitle}.Concat(lines).Where(Function(l) If(l, "").Trim <> "")).ToArray
         Dim rows As New List(Of String())
         rows.Add(columns.Select(Function(c) If(c.Caption <> "", c.Caption, c.FieldName)).ToArray)
         For r As Integer = 0 To view.RowCount - 1
@@ -207,15 +225,8 @@ Module DevModule
         Next
         Dim hasTotals = columns.Any(Function(c) c.SummaryText <> "")
         If hasTotals Then rows.Add(columns.Select(Function(c) c.SummaryText).ToArray)
-        Dim aligns = columns.Select(Function(c) If(c.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Default AndAlso c.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric, DevExpress.Utils.HorzAlignment.Far, c.AppearanceCell.TextOptions.HAlignment)).ToArray
-
-        Dim doc As New System.Drawing.Printing.PrintDocument With {.DocumentName = title}
-        doc.DefaultPageSettings.Landscape = columns.Count > 6
-        Dim nextRow As Integer = 1
-        AddHandler doc.BeginPrint, Sub() nextRow = 1
-        AddHandler doc.PrintPage, Sub(sender, e) nextRow = PrintGridPage(e, title, subtitle, lines, rows, aligns, hasTotals, nextRow)
-        ShowPrintPreview(doc, owner)
-    End Sub
+        Return (heading, columns, rows, hasTotals)
+    End Function
 
     ''' <summary>The one place the print preview is made: not modal, owned by the form.</summary>
     Private Sub ShowPrintPreview(doc As System.Drawing.Printing.PrintDocument, owner As Form)
@@ -225,10 +236,11 @@ Module DevModule
     End Sub
 
     ''' <summary>
-    ''' Draws one page: the title block on the first page, the column captions (rows(0)) on each page,
-    ''' then data rows from firstRow; the totals row, when there is one, is bold. Returns the next row.
+    ''' Draws one page: the heading on the first page (its first line, the title, large), the column
+    ''' captions (rows(0)) on each page, then data rows from firstRow; the totals row, when there is
+    ''' one, is bold. Returns the next row.
     ''' </summary>
-    Private Function PrintGridPage(e As System.Drawing.Printing.PrintPageEventArgs, title As String, subtitle As String, lines As String(), rows As List(Of String()), aligns As DevExpress.Utils.HorzAlignment(), hasTotals As Boolean, firstRow As Integer) As Integer
+    Private Function PrintGridPage(e As System.Drawing.Printing.PrintPageEventArgs, heading As String(), rows As List(Of String()), aligns As DevExpress.Utils.HorzAlignment(), hasTotals As Boolean, firstRow As Integer) As Integer
         Dim g = e.Graphics
         Dim area = e.MarginBounds
         Dim y As Single = area.Top
@@ -236,10 +248,9 @@ Module DevModule
         Using titleFont As New Font("Arial", 14, FontStyle.Bold), textFont As New Font("Arial", 8), boldFont As New Font("Arial", 8, FontStyle.Bold),
               format As New StringFormat With {.Trimming = StringTrimming.EllipsisCharacter, .FormatFlags = StringFormatFlags.NoWrap, .LineAlignment = StringAlignment.Center}
             If firstRow = 1 Then
-                g.DrawString(title, titleFont, Brushes.Black, area.Left, y)
+                g.DrawString(heading(0), titleFont, Brushes.Black, area.Left, y)
                 y += titleFont.GetHeight(g)
-                For Each line In {subtitle}.Concat(lines)
-                    If line = "" Then Continue For
+                For Each line In heading.Skip(1)
                     g.DrawString(line, textFont, Brushes.Black, area.Left, y)
                     y += textFont.GetHeight(g)
                 Next
@@ -290,7 +301,7 @@ Module DevModule
         End Try
     End Sub
 
-    Private Sub SaveGridToXlsx(filename As String, title As String, view As DevExpress.XtraGrid.Views.Grid.GridView)
+    Friend Sub SaveGridToXlsx(filename As String, title As String, view As DevExpress.XtraGrid.Views.Grid.GridView)
         Dim columns = view.Columns.Where(Function(c) c.Visible).OrderBy(Function(c) c.VisibleIndex).ToList
         Using book As New ClosedXML.Excel.XLWorkbook()
             Dim sheetName As String = Left(CStr(RemoveFilenameCharacter(title)).Trim, 31).Trim

@@ -307,6 +307,7 @@ Partial Class frmConfirmResult
         Me.cmdConfirm.Appearance.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmdConfirm.Appearance.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
         Me.cmdConfirm.Appearance.Options.UseFont = True
+        Me.cmdConfirm.Enabled = False
         Me.cmdConfirm.Location = New System.Drawing.Point(100, 325)
         Me.cmdConfirm.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
         Me.cmdConfirm.Name = "cmdConfirm"
