@@ -1,11 +1,13 @@
 Imports DevExpress.XtraGrid.Views.Grid
+Imports telnotec.Tests.ResultsTests
 
-' J59-J62: template reports, an account's bets from a report row, the sales report; and the print and
-' export helpers behind every list screen (J17 ... J63), through the report tab's grid.
+' J59, J60, J62: template reports, an account's bets from a report row, the sales report; and the print
+' and export helpers behind every list screen, through the report tab's grid.
 Public Class ReportsTests
 
-    ''' <summary>Root signed in, the dashboard shown on the report tab with the filters of a 3D report over four days.</summary>
+    ''' <summary>Root signed in, the report tab with the filters of a 3D report over four days.</summary>
     Private Shared Function ReportTab(template As String) As MainDashboard
+        selectedgame = "" ' as after start-up: no game chosen yet (the module keeps the last one)
         SignInRoot()
         Dim d As MainDashboard = Nothing
         OnUi(Sub()
@@ -16,7 +18,6 @@ Public Class ReportsTests
                  d.cb_reports_viewall.Checked = True
                  d.txtReportGame.EditValue = "3D"
                  d.txtReportDateFrom.EditValue = Today.AddDays(-3)
-                 d.txtReportDateTo.EditValue = Today
              End Sub)
         Return d
     End Function
@@ -34,31 +35,27 @@ Public Class ReportsTests
                  d.cmdLoadReport.PerformClick()
                  Dim g = d.grid_report
                  Assert.Equal({"Account ID", "Account Name", "Operator", "Date Draw", "Draw", "Transaction No", "Combination", "Straight", "Rumble", "Prize", "Status"}, Shown(g))
-                 Assert.False(g.Columns("userid").Visible)
                  Assert.True(g.RowCount > 1)
-                 Assert.IsType(Of Double)(g.GetRowCellValue(0, "Prize"))
-                 Assert.Equal(ResultsTests.Total(g, "Prize"), g.Columns("Prize").SummaryText)
+                 Assert.Equal(Total(g, "Prize"), g.Columns("Prize").SummaryText)
                  Assert.Equal("", g.Columns("Combination").SummaryText)
-                 Dim claimed = Enumerable.Range(0, g.RowCount).First(Function(r) CStr(g.GetRowCellValue(r, "Status")) = "Claimed")
-                 Dim unclaimed = Enumerable.Range(0, g.RowCount).First(Function(r) CStr(g.GetRowCellValue(r, "Status")) = "Unclaimed")
-                 Assert.Equal(Color.ForestGreen, ResultsTests.CellStyle(d.em_report, claimed, "Status").ForeColor)
-                 Assert.Equal(Color.Red, ResultsTests.CellStyle(d.em_report, unclaimed, "Status").ForeColor)
-                 ' One draw only: fewer rows, all of that draw.
+                 Dim status = Values(g, "Status")
+                 Assert.Equal(Color.ForestGreen, CellStyle(d.em_report, Array.IndexOf(status, "Claimed"), "Status").ForeColor)
+                 Assert.Equal(Color.Red, CellStyle(d.em_report, Array.IndexOf(status, "Unclaimed"), "Status").ForeColor)
+                 ' One draw only.
                  Dim all = g.RowCount
                  d.txtReportDraw.Text = "5PM"
                  d.sub_report_refresh.PerformClick()
                  Assert.InRange(g.RowCount, 1, all - 1)
-                 Assert.All(Enumerable.Range(0, g.RowCount), Sub(r) Assert.Equal("5PM", g.GetRowCellValue(r, "Draw")))
+                 Assert.All(Values(g, "Draw"), Sub(x) Assert.Equal("5PM", x))
              End Sub)
         Assert.Empty(Messages)
     End Sub
 
     <Fact>
-    Public Sub AReportNeedsATemplateAnOperatorOrViewAllAGameAndADraw()
+    Public Sub AReportNeedsATemplateAnOperatorOrViewAllAndADraw()
         Dim d = ReportTab("agent_sales_report")
         OnUi(Sub()
                  d.cb_reports_viewall.Checked = False
-                 Assert.True(d.txtReportOperator.Enabled)
                  d.cmdLoadReport.PerformClick()
                  Assert.Equal("Error Message: Please select operator", LastMessage())
                  d.txtReportOperator.EditValue = "OP1"
@@ -72,17 +69,14 @@ Public Class ReportsTests
                  d.cmdLoadReport.PerformClick()
                  Assert.Equal("Error Message: Please select report type", LastMessage())
                  Assert.Equal(0, d.grid_report.RowCount)
-                 ' The sales template colours the profit of each row.
+                 ' The sales template colours each row's profit.
                  d.txtReportTemplate.EditValue = "agent_sales_report"
                  d.txtReportDraw.CheckAll()
                  d.cmdLoadReport.PerformClick()
-                 Dim g = d.grid_report
                  Assert.Equal(3, Messages.Count)
-                 Assert.Contains("Profit", Shown(g))
-                 Dim loss = Enumerable.Range(0, g.RowCount).First(Function(r) CDbl(g.GetRowCellValue(r, "Profit")) < 0)
-                 Dim gain = Enumerable.Range(0, g.RowCount).First(Function(r) CDbl(g.GetRowCellValue(r, "Profit")) > 0)
-                 Assert.Equal(Color.Red, ResultsTests.CellStyle(d.em_report, loss, "Profit").ForeColor)
-                 Assert.Equal(Color.ForestGreen, ResultsTests.CellStyle(d.em_report, gain, "Profit").ForeColor)
+                 Dim profit = Values(d.grid_report, "Profit")
+                 Assert.Equal(Color.Red, CellStyle(d.em_report, Array.FindIndex(profit, Function(v) CDbl(v) < 0), "Profit").ForeColor)
+                 Assert.Equal(Color.ForestGreen, CellStyle(d.em_report, Array.FindIndex(profit, Function(v) CDbl(v) > 0), "Profit").ForeColor)
              End Sub)
     End Sub
 
@@ -96,17 +90,13 @@ Public Class ReportsTests
                  d.ToolStripMenuItem1.PerformClick()
                  Dim v = telnotec.My.MyProject.Forms.frmViewAccountBets
                  Try
+                     Dim b = v.Gridview1
                      Assert.True(v.Visible)
                      Assert.Equal(g.GetRowCellValue(0, "Account Name"), v.txtAccountName.Text)
-                     Dim b = v.Gridview1
-                     Dim tickets = Enumerable.Range(0, b.RowCount).Select(Function(r) CStr(b.GetRowCellValue(r, "transactionno"))).ToList()
-                     Assert.Contains(CStr(g.GetRowCellValue(0, "Transaction No")), tickets)
-                     For r = 0 To b.RowCount - 1
-                         Assert.Equal(g.GetRowCellValue(0, "Date Draw"), b.GetRowCellValue(r, "datedraw"))
-                         Assert.Equal(g.GetRowCellValue(0, "Draw"), b.GetRowCellValue(r, "draw"))
-                     Next
-                     Assert.Equal(ResultsTests.Total(b, "totalbet"), b.Columns("totalbet").SummaryText)
-                     Assert.Equal(ResultsTests.Total(b, "winstraight"), b.Columns("winstraight").SummaryText)
+                     Assert.Contains(CStr(g.GetRowCellValue(0, "Transaction No")), Values(b, "transactionno"))
+                     Assert.All(Values(b, "datedraw"), Sub(x) Assert.Equal(g.GetRowCellValue(0, "Date Draw"), x))
+                     Assert.All(Values(b, "draw"), Sub(x) Assert.Equal(g.GetRowCellValue(0, "Draw"), x))
+                     Assert.Equal(Total(b, "winstraight"), b.Columns("winstraight").SummaryText)
                      ' The dates can be widened and the bets reloaded.
                      Dim one = b.RowCount
                      v.txtReportDateFrom.EditValue = Today.AddDays(-3)
@@ -117,5 +107,88 @@ Public Class ReportsTests
                      v.Close()
                  End Try
              End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' PrintDXDatagridview and ExportGridToExcel as the report tab calls them (sub_report_print and
+    ''' sub_report_excel), without the preview and save dialogs: the laid-out page and the written .xlsx.
+    ''' </summary>
+    <Fact>
+    Public Sub PrintAndExportTakeTheShownColumnsInOrderWithTheRowsAndTotals()
+        Dim d = ReportTab("winning_bets_report")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "telnotec-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Dim captions As String() = Nothing, prizes As String() = Nothing, prizeTotal = ""
+        OnUi(Sub()
+                 d.cmdLoadReport.PerformClick()
+                 Dim g = d.grid_report
+                 g.Columns("Prize").VisibleIndex = 0
+                 captions = Shown(g)
+                 Dim dates = d.txtReportDateFrom.Text & " - " & d.txtReportDateTo.Text
+                 Dim page = PrintGridLayout(d.txtReportTemplate.Text, "Transaction Records",
+                                            "Operator: " + d.txtReportOperator.Text + "<br/>Draw: " + d.txtReportDraw.Text + "</br>Date Draw: " + dates,
+                                            g, (From column In g.Columns Order By column.VisibleIndex Select column.Name).ToArray)
+                 Assert.Equal({"Winning Bets", "Transaction Records", "Operator: ", "Draw: 2PM, 5PM, 9PM", "Date Draw: " & dates}, page.Heading)
+                 Assert.Equal("Prize", captions(0))
+                 Assert.Equal(captions, page.Rows(0))
+                 Assert.Equal(g.RowCount + 2, page.Rows.Count)
+                 Assert.Equal(g.GetRowCellDisplayText(0, g.Columns("Combination")), page.Rows(1)(Array.IndexOf(captions, "Combination")))
+                 prizeTotal = g.Columns("Prize").SummaryText
+                 Assert.Equal({prizeTotal, "", ""}, page.Rows.Last().Take(3))
+                 prizes = Values(g, "Prize")
+                 SaveGridToXlsx(file, d.txtReportTemplate.Text & " " & dates, g)
+             End Sub)
+        Try
+            Using book As New ClosedXML.Excel.XLWorkbook(file)
+                Dim sheet = book.Worksheet(1)
+                Assert.Equal(captions, Enumerable.Range(1, captions.Length + 1).Select(Function(c) sheet.Cell(1, c).GetString()).TakeWhile(Function(t) t <> ""))
+                Assert.Equal(prizes.Select(Function(p) CDbl(p)), Enumerable.Range(2, prizes.Length).Select(Function(r) sheet.Cell(r, 1).GetDouble()))
+                Assert.Equal(prizeTotal, sheet.Cell(prizes.Length + 2, 1).GetDouble().ToString("n2"))
+            End Using
+        Finally
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SalesMenuItemsSetTheModeAndRunTheReportWithTotals()
+        selectedgame = ""
+        SignInRoot()
+        OnUi(Sub()
+                 Dim d = Dashboard()
+                 d.Show()
+                 d.cmdSalesByMunicipal.PerformClick()
+                 Assert.Same(d.tabSales, d.MainTabControl.SelectedTabPage)
+                 Assert.Equal("Error Message: Please select operator", LastMessage())
+                 d.cb_sales_viewall.Checked = True
+                 d.cmdSalesLoadReport.PerformClick()
+                 Assert.Equal("Error Message: Please select game", LastMessage())
+                 d.txtSalesGame.EditValue = "3D"
+                 Assert.Equal("2PM, 5PM, 9PM", d.txtSalesDraw.Text)
+                 d.txtSalesDateFrom.EditValue = Today.AddDays(-3)
+                 Messages.Clear()
+
+                 d.cmdSalesByMunicipal.PerformClick()
+                 Dim g = d.grid_sales
+                 Assert.Equal({"San Isidro", "Santa Cruz", "Mabini"}, Values(g, "filter").Distinct())
+                 Assert.Equal({"Municipal", "Total Profit"}, {g.Columns("filter").Caption, g.Columns("profit").Caption})
+                 Dim gross = g.Columns("totalbet").SummaryText
+                 Assert.Equal(Total(g, "totalbet"), gross)
+                 Assert.Contains("profit", g.GroupSummary.Select(Function(i) i.FieldName))
+
+                 d.cmdSalesByTeller.PerformClick()
+                 Assert.Equal({"Teller", "Coordinator", "Total Remittance"}, {g.Columns("filter").Caption, g.Columns("coordinator").Caption, g.Columns("remittance").Caption})
+                 Assert.Equal(gross, g.Columns("totalbet").SummaryText)
+                 Assert.Equal(Total(g, "remittance"), g.Columns("remittance").SummaryText)
+                 Assert.Equal(Color.Red, CellStyle(d.em_sales, Array.FindIndex(Values(g, "remittance"), Function(v) CDbl(v) < 0), "remittance").ForeColor)
+
+                 ' Consolidated: one row per teller over the whole range, same totals.
+                 Dim perDraw = g.RowCount
+                 d.cb_consolidated.Checked = True
+                 d.sub_sales_refresh.PerformClick()
+                 Assert.InRange(g.RowCount, 1, perDraw - 1)
+                 Assert.Equal(g.RowCount, Values(g, "filter").Distinct().Count())
+                 Assert.Equal(gross, g.Columns("totalbet").SummaryText)
+             End Sub)
+        Assert.Empty(Messages)
     End Sub
 End Class

@@ -1,0 +1,130 @@
+Imports telnotec.Tests.ResultsTests
+
+' J64-J66: the Tools menu: the maintenance switch, repairing a wrongly posted result, and moving a
+' whole draw's bets to another operator. The dialogs the menu opens with ShowDialog are shown here
+' without blocking, as the menu sets them up.
+Public Class ToolsTests
+
+    Private Shared Function Shown() As MainDashboard
+        Dim d As MainDashboard = Nothing
+        OnUi(Sub()
+                 d = Dashboard()
+                 d.Show()
+             End Sub)
+        Return d
+    End Function
+
+    <Fact>
+    Public Sub TheMaintenanceSwitchWarnsThenTurnsTheBannerAndCaptionOnAndOff()
+        Login.LoadGeneralSettings(SignInRoot())
+        Dim d = Shown()
+        OnUi(Sub()
+                 Assert.Equal("Enable Maintenance", d.cmdEmergencyDisableApp.Text)
+                 Assert.Equal(DevExpress.XtraBars.BarItemVisibility.Never, d.txtMaintenance.Visibility)
+                 Answer = DialogResult.No
+                 d.cmdEmergencyDisableApp.PerformClick()
+                 Assert.Equal({"Confirmation: Are you sure you want to continue app maintenance?" & vbCrLf & vbCrLf & "NOTE: This will disable all mobile app access"},
+                              Messages.Select(Function(m) m.Replace(Environment.NewLine, vbCrLf)))
+                 Assert.False(GlobalMaintainanceMode)
+                 Answer = DialogResult.Yes
+                 d.cmdEmergencyDisableApp.PerformClick()
+                 Assert.Equal("Message: Mobile app access has been disabled.", LastMessage())
+                 Assert.True(GlobalMaintainanceMode)
+                 Assert.Equal("Disable Maintenance", d.cmdEmergencyDisableApp.Text)
+                 Assert.Equal(DevExpress.XtraBars.BarItemVisibility.Always, d.txtMaintenance.Visibility)
+                 Messages.Clear()
+                 d.cmdEmergencyDisableApp.PerformClick()
+                 Assert.Equal({"Confirmation: Are you sure you want to continue?", "Message: Mobile app access has been enabled."}, Messages)
+                 Assert.False(GlobalMaintainanceMode)
+                 Assert.Equal("Enable Maintenance", d.cmdEmergencyDisableApp.Text)
+                 Assert.Equal(DevExpress.XtraBars.BarItemVisibility.Never, d.txtMaintenance.Visibility)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AWronglyPostedResultIsRemovedAndItsBetsRestored()
+        SignInRoot()
+        Shown()
+        Dim day = Today.AddDays(-1).ToString("yyyy-MM-dd")
+        OnUi(Sub()
+                 Dim f = telnotec.My.MyProject.Forms.frmErrorPostingResult
+                 Dim r As frmErrorRestoreBets = Nothing
+                 Try
+                     f.Show()
+                     f.txtResultGame.EditValue = "3D"
+                     f.txtResultDateFrom.EditValue = Today.AddDays(-3)
+                     f.cmdResultLoadReports.PerformClick()
+                     Dim g = f.grid_result
+                     Assert.Equal(10, g.RowCount)
+                     g.FocusedRowHandle = Array.IndexOf(Values(g, "id"), "8")
+                     Assert.True(CDbl(g.GetRowCellValue(g.FocusedRowHandle, "totalwin")) > 0)
+                     f.cmdRestorBets.PerformClick()
+                     r = telnotec.My.MyProject.Forms.frmErrorRestoreBets
+                     Assert.True(r.Visible)
+                     Assert.True(r.Gridview1.RowCount > 1)
+                     Assert.All(Values(r.Gridview1, "datedraw"), Sub(x) Assert.Equal(day, x))
+                     Assert.All(Values(r.Gridview1, "draw"), Sub(x) Assert.Equal("5PM", x))
+                     Answer = DialogResult.No
+                     r.cmdResultLoadReports.PerformClick()
+                     Assert.Equal(10, g.RowCount)
+                     Answer = DialogResult.Yes
+                     r.cmdResultLoadReports.PerformClick()
+                     Assert.Equal("Message: Bets of " & day & " 5PM restored; the result 0-1-4 was removed.", LastMessage())
+                     Assert.True(r.IsDisposed)
+                     Assert.Equal(9, g.RowCount)
+                     Assert.DoesNotContain("8", Values(g, "id"))
+                 Finally
+                     If r IsNot Nothing AndAlso Not r.IsDisposed Then r.Close()
+                     f.Close()
+                 End Try
+             End Sub)
+        ' The draw's bets carry no wins any more.
+        Dim lines = Bets.FetchResultBets("3D", day, "5PM")
+        Assert.True(lines.Rows.Count > 1)
+        Assert.All(lines.Rows.Cast(Of DataRow), Sub(b) Assert.Equal(0.0, CDbl(b("totalwin"))))
+    End Sub
+
+    <Fact>
+    Public Sub OnlyRootMovesADrawsBetsToAnotherOperator()
+        SignInRoot()
+        Assert.Equal("OK", JsonToken(Admin.setAdminAccount(False, "", "Clerk One", "09170000001", "clerk@example.com", "clerk1", "clerkpass", True, True, True, True, ""), "status"))
+        Dim d = Shown()
+        Dim day = Today.AddDays(-1).ToString("yyyy-MM-dd")
+        OnUi(Sub()
+                 Assert.True(d.cmdTransferOperatorBets.Available)
+                 Dim t = telnotec.My.MyProject.Forms.frmTransferOperatorBets
+                 Dim s As frmSelectOperator = Nothing
+                 Try
+                     t.Show()
+                     t.txtGame.EditValue = "3D"
+                     t.txtOperator.EditValue = "OP1"
+                     t.txtResultDateFrom.EditValue = Today.AddDays(-3)
+                     t.cmdResultLoadReports.PerformClick()
+                     Dim g = t.grid_result
+                     Dim draws = Values(g, "drawdate").Zip(Values(g, "draw"), Function(x, y) x & " " & y).ToList()
+                     Assert.Contains(day & " 5PM", draws)
+                     Assert.Equal(draws.Count, draws.Distinct().Count())
+                     g.FocusedRowHandle = draws.IndexOf(day & " 5PM")
+
+                     t.cmdSelectOperator.PerformClick()
+                     s = telnotec.My.MyProject.Forms.frmSelectOperator
+                     Assert.True(s.Visible)
+                     s.cmdSave.PerformClick()
+                     Assert.Equal("Error Message: Please select operator", LastMessage())
+                     s.txtOperator.EditValue = "OP2"
+                     s.cmdSave.PerformClick()
+                     Assert.Matches("^Message: \d+ bet\(s\) transferred from Northern Star Gaming Corp to Bayside Amusement Inc\.$", LastMessage())
+                     Assert.DoesNotContain(day & " 5PM", Values(g, "drawdate").Zip(Values(g, "draw"), Function(x, y) x & " " & y))
+                     Assert.Equal(draws.Count - 1, g.RowCount)
+                 Finally
+                     If s IsNot Nothing AndAlso Not s.IsDisposed Then s.Close()
+                     t.Close()
+                 End Try
+                 ' Another admin, even a super admin, is not offered the tool.
+                 telnotec.My.MyProject.Forms.MainDashboard = Nothing
+             End Sub)
+        Login.LoadProfileInformation(Login.LoginRequest("clerk1", "clerkpass"))
+        d = Shown()
+        OnUi(Sub() Assert.False(d.cmdTransferOperatorBets.Available))
+    End Sub
+End Class
