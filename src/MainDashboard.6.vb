@@ -233,9 +233,9 @@ Partial Public Class MainDashboard
         ExportGridToExcel("GAME RESULTS " + txtResultGame.Text + " " + txtResultDateFrom.Text + " - " + txtResultDateTo.Text, grid_result)
     End Sub
     Private Sub LoadDrawSched(gameid As String)
-        ' The schedule is fetched only when no table is cached; the cached table is then filtered
-        ' by gameid, so draws from other games are left out.
-        If DataGameSchedule Is Nothing Then Games.FetchGameSchedule(gameid)
+        ' The schedule is fetched only when the cached table has no draw of this game; the cached
+        ' table is then filtered by gameid, so draws from other games are left out.
+        If DataGameSchedule Is Nothing OrElse DataGameSchedule.Select("gameid ='" + gameid + "'").Length = 0 Then Games.FetchGameSchedule(gameid)
         If DataGameSchedule.Rows.Count > 0 Then
             txtReportDraw.Properties.Items.Clear()
             For Each dr As DataRow In DataGameSchedule.Select("gameid ='" + gameid + "'")

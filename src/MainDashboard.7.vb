@@ -35,9 +35,9 @@ Partial Public Class MainDashboard
     End Sub
 
     Private Sub LoadSalesDraw(gameid As String)
-        ' The schedule is fetched only when none is loaded yet, and rows for every game are kept.
-        ' The Select below narrows them to this game.
-        If DataGameSchedule Is Nothing Then
+        ' The schedule is fetched only when none of this game's rows is loaded yet; other screens
+        ' may have left one game's rows. The Select below narrows them to this game.
+        If DataGameSchedule Is Nothing OrElse DataGameSchedule.Select("gameid ='" & gameid & "'").Length = 0 Then
             Games.FetchGameSchedule(gameid)
         End If
         ' The draw list is cleared and refilled only when schedule rows exist. Otherwise the

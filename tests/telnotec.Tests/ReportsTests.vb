@@ -7,7 +7,7 @@ Public Class ReportsTests
 
     ''' <summary>Root signed in, the report tab with the filters of a 3D report over four days.</summary>
     Private Shared Function ReportTab(template As String) As MainDashboard
-        selectedgame = "" ' as after start-up: no game chosen yet (the module keeps the last one)
+        selectedgame = "2D" ' the game last chosen on another tab
         SignInRoot()
         Dim d As MainDashboard = Nothing
         OnUi(Sub()
@@ -151,7 +151,7 @@ Public Class ReportsTests
 
     <Fact>
     Public Sub SalesMenuItemsSetTheModeAndRunTheReportWithTotals()
-        selectedgame = ""
+        selectedgame = "2D"
         SignInRoot()
         OnUi(Sub()
                  Dim d = Dashboard()
@@ -160,6 +160,7 @@ Public Class ReportsTests
                  Assert.Same(d.tabSales, d.MainTabControl.SelectedTabPage)
                  Assert.Equal("Error Message: Please select operator", LastMessage())
                  d.cb_sales_viewall.Checked = True
+                 d.txtSalesGame.EditValue = Nothing
                  d.cmdSalesLoadReport.PerformClick()
                  Assert.Equal("Error Message: Please select game", LastMessage())
                  d.txtSalesGame.EditValue = "3D"
