@@ -110,19 +110,16 @@ Public Class ReportsTests
     End Sub
 
     ''' <summary>
-    ''' PrintDXDatagridview and ExportGridToExcel as the report tab calls them (sub_report_print and
-    ''' sub_report_excel), without the preview and save dialogs: the laid-out page and the written .xlsx.
+    ''' PrintDXDatagridview as sub_report_print calls it, without the preview: the page it lays out.
     ''' </summary>
     <Fact>
-    Public Sub PrintAndExportTakeTheShownColumnsInOrderWithTheRowsAndTotals()
+    Public Sub PrintLaysOutTheShownColumnsInOrderUnderTheHeadingLines()
         Dim d = ReportTab("winning_bets_report")
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "telnotec-" & Guid.NewGuid().ToString("N") & ".xlsx")
-        Dim captions As String() = Nothing, prizes As String() = Nothing, prizeTotal = ""
         OnUi(Sub()
                  d.cmdLoadReport.PerformClick()
                  Dim g = d.grid_report
                  g.Columns("Prize").VisibleIndex = 0
-                 captions = Shown(g)
+                 Dim captions = Shown(g)
                  Dim dates = d.txtReportDateFrom.Text & " - " & d.txtReportDateTo.Text
                  Dim page = PrintGridLayout(d.txtReportTemplate.Text, "Transaction Records",
                                             "Operator: " + d.txtReportOperator.Text + "<br/>Draw: " + d.txtReportDraw.Text + "</br>Date Draw: " + dates,
@@ -132,17 +129,32 @@ Public Class ReportsTests
                  Assert.Equal(captions, page.Rows(0))
                  Assert.Equal(g.RowCount + 2, page.Rows.Count)
                  Assert.Equal(g.GetRowCellDisplayText(0, g.Columns("Combination")), page.Rows(1)(Array.IndexOf(captions, "Combination")))
-                 prizeTotal = g.Columns("Prize").SummaryText
-                 Assert.Equal({prizeTotal, "", ""}, page.Rows.Last().Take(3))
+                 Assert.Equal({g.Columns("Prize").SummaryText, "", ""}, page.Rows.Last().Take(3))
+             End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' ExportGridToExcel as sub_report_excel calls it, without the save dialog: the .xlsx it writes.
+    ''' </summary>
+    <Fact>
+    Public Sub ExportWritesTheShownColumnsRowsAndTotalsToXlsx()
+        Dim d = ReportTab("winning_bets_report")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "telnotec-" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Dim captions As String() = Nothing, prizes As String() = Nothing, prizeTotal = ""
+        OnUi(Sub()
+                 d.cmdLoadReport.PerformClick()
+                 Dim g = d.grid_report
+                 captions = Shown(g)
                  prizes = Values(g, "Prize")
-                 SaveGridToXlsx(file, d.txtReportTemplate.Text & " " & dates, g)
+                 prizeTotal = g.Columns("Prize").SummaryText
+                 SaveGridToXlsx(file, d.txtReportTemplate.Text & " " & d.txtReportDateFrom.Text & " - " & d.txtReportDateTo.Text, g)
              End Sub)
         Try
             Using book As New ClosedXML.Excel.XLWorkbook(file)
-                Dim sheet = book.Worksheet(1)
+                Dim sheet = book.Worksheet(1), prize = Array.IndexOf(captions, "Prize") + 1
                 Assert.Equal(captions, Enumerable.Range(1, captions.Length + 1).Select(Function(c) sheet.Cell(1, c).GetString()).TakeWhile(Function(t) t <> ""))
-                Assert.Equal(prizes.Select(Function(p) CDbl(p)), Enumerable.Range(2, prizes.Length).Select(Function(r) sheet.Cell(r, 1).GetDouble()))
-                Assert.Equal(prizeTotal, sheet.Cell(prizes.Length + 2, 1).GetDouble().ToString("n2"))
+                Assert.Equal(prizes.Select(Function(p) CDbl(p)), Enumerable.Range(2, prizes.Length).Select(Function(r) sheet.Cell(r, prize).GetDouble()))
+                Assert.Equal(prizeTotal, sheet.Cell(prizes.Length + 2, prize).GetDouble().ToString("n2"))
             End Using
         Finally
             IO.File.Delete(file)

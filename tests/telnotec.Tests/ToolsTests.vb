@@ -19,25 +19,20 @@ Public Class ToolsTests
         Login.LoadGeneralSettings(SignInRoot())
         Dim d = Shown()
         OnUi(Sub()
-                 Assert.Equal("Enable Maintenance", d.cmdEmergencyDisableApp.Text)
-                 Assert.Equal(DevExpress.XtraBars.BarItemVisibility.Never, d.txtMaintenance.Visibility)
+                 Dim state = Function() d.cmdEmergencyDisableApp.Text & "/" & d.txtMaintenance.Visibility.ToString() & "/" & GlobalMaintainanceMode
+                 Assert.Equal("Enable Maintenance/Never/False", state())
                  Answer = DialogResult.No
                  d.cmdEmergencyDisableApp.PerformClick()
-                 Assert.Equal({"Confirmation: Are you sure you want to continue app maintenance?" & vbCrLf & vbCrLf & "NOTE: This will disable all mobile app access"},
-                              Messages.Select(Function(m) m.Replace(Environment.NewLine, vbCrLf)))
-                 Assert.False(GlobalMaintainanceMode)
+                 Assert.Equal({"Confirmation: Are you sure you want to continue app maintenance?" & Environment.NewLine & Environment.NewLine & "NOTE: This will disable all mobile app access"}, Messages)
+                 Assert.Equal("Enable Maintenance/Never/False", state())
                  Answer = DialogResult.Yes
                  d.cmdEmergencyDisableApp.PerformClick()
                  Assert.Equal("Message: Mobile app access has been disabled.", LastMessage())
-                 Assert.True(GlobalMaintainanceMode)
-                 Assert.Equal("Disable Maintenance", d.cmdEmergencyDisableApp.Text)
-                 Assert.Equal(DevExpress.XtraBars.BarItemVisibility.Always, d.txtMaintenance.Visibility)
+                 Assert.Equal("Disable Maintenance/Always/True", state())
                  Messages.Clear()
                  d.cmdEmergencyDisableApp.PerformClick()
                  Assert.Equal({"Confirmation: Are you sure you want to continue?", "Message: Mobile app access has been enabled."}, Messages)
-                 Assert.False(GlobalMaintainanceMode)
-                 Assert.Equal("Enable Maintenance", d.cmdEmergencyDisableApp.Text)
-                 Assert.Equal(DevExpress.XtraBars.BarItemVisibility.Never, d.txtMaintenance.Visibility)
+                 Assert.Equal("Enable Maintenance/Never/False", state())
              End Sub)
     End Sub
 
@@ -60,8 +55,7 @@ Public Class ToolsTests
                      Assert.True(CDbl(g.GetRowCellValue(g.FocusedRowHandle, "totalwin")) > 0)
                      f.cmdRestorBets.PerformClick()
                      r = telnotec.My.MyProject.Forms.frmErrorRestoreBets
-                     Assert.True(r.Visible)
-                     Assert.True(r.Gridview1.RowCount > 1)
+                     Assert.True(r.Visible AndAlso r.Gridview1.RowCount > 1)
                      Assert.All(Values(r.Gridview1, "datedraw"), Sub(x) Assert.Equal(day, x))
                      Assert.All(Values(r.Gridview1, "draw"), Sub(x) Assert.Equal("5PM", x))
                      Answer = DialogResult.No
@@ -108,7 +102,7 @@ Public Class ToolsTests
 
                      t.cmdSelectOperator.PerformClick()
                      s = telnotec.My.MyProject.Forms.frmSelectOperator
-                     Assert.True(s.Visible)
+                     Assert.Equal({"OP2", "OP3", "OP4"}, CType(s.txtOperator.Properties.DataSource, DataTable).AsEnumerable().Select(Function(x) CStr(x("companyid"))))
                      s.cmdSave.PerformClick()
                      Assert.Equal("Error Message: Please select operator", LastMessage())
                      s.txtOperator.EditValue = "OP2"
@@ -116,6 +110,9 @@ Public Class ToolsTests
                      Assert.Matches("^Message: \d+ bet\(s\) transferred from Northern Star Gaming Corp to Bayside Amusement Inc\.$", LastMessage())
                      Assert.DoesNotContain(day & " 5PM", Values(g, "drawdate").Zip(Values(g, "draw"), Function(x, y) x & " " & y))
                      Assert.Equal(draws.Count - 1, g.RowCount)
+                     t.txtOperator.EditValue = "OP2"
+                     t.cmdResultLoadReports.PerformClick()
+                     Assert.Contains(day & " 5PM", Values(g, "drawdate").Zip(Values(g, "draw"), Function(x, y) x & " " & y))
                  Finally
                      If s IsNot Nothing AndAlso Not s.IsDisposed Then s.Close()
                      t.Close()
