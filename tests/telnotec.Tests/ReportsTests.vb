@@ -9,10 +9,8 @@ Public Class ReportsTests
     Private Shared Function ReportTab(template As String) As MainDashboard
         selectedgame = "2D" ' the game last chosen on another tab
         SignInRoot()
-        Dim d As MainDashboard = Nothing
+        Dim d = ResultsTests.Shown()
         OnUi(Sub()
-                 d = Dashboard()
-                 d.Show()
                  d.main_reports.PerformClick()
                  d.txtReportTemplate.EditValue = template
                  d.cb_reports_viewall.Checked = True
@@ -22,7 +20,7 @@ Public Class ReportsTests
         Return d
     End Function
 
-    Private Shared Function Shown(view As GridView) As String()
+    Private Shared Function ShownCaptions(view As GridView) As String()
         Return view.Columns.Where(Function(c) c.Visible).OrderBy(Function(c) c.VisibleIndex).Select(Function(c) c.Caption).ToArray()
     End Function
 
@@ -34,7 +32,7 @@ Public Class ReportsTests
                  Assert.Equal("2PM, 5PM, 9PM", d.txtReportDraw.Text)
                  d.cmdLoadReport.PerformClick()
                  Dim g = d.grid_report
-                 Assert.Equal({"Account ID", "Account Name", "Operator", "Date Draw", "Draw", "Transaction No", "Combination", "Straight", "Rumble", "Prize", "Status"}, Shown(g))
+                 Assert.Equal({"Account ID", "Account Name", "Operator", "Date Draw", "Draw", "Transaction No", "Combination", "Straight", "Rumble", "Prize", "Status"}, ShownCaptions(g))
                  Assert.True(g.RowCount > 1)
                  Assert.Equal(Total(g, "Prize"), g.Columns("Prize").SummaryText)
                  Assert.Equal("", g.Columns("Combination").SummaryText)
@@ -119,7 +117,7 @@ Public Class ReportsTests
                  d.cmdLoadReport.PerformClick()
                  Dim g = d.grid_report
                  g.Columns("Prize").VisibleIndex = 0
-                 Dim captions = Shown(g)
+                 Dim captions = ShownCaptions(g)
                  Dim dates = d.txtReportDateFrom.Text & " - " & d.txtReportDateTo.Text
                  Dim page = PrintGridLayout(d.txtReportTemplate.Text, "Transaction Records",
                                             "Operator: " + d.txtReportOperator.Text + "<br/>Draw: " + d.txtReportDraw.Text + "</br>Date Draw: " + dates,
@@ -144,7 +142,7 @@ Public Class ReportsTests
         OnUi(Sub()
                  d.cmdLoadReport.PerformClick()
                  Dim g = d.grid_report
-                 captions = Shown(g)
+                 captions = ShownCaptions(g)
                  prizes = Values(g, "Prize")
                  prizeTotal = g.Columns("Prize").SummaryText
                  SaveGridToXlsx(file, d.txtReportTemplate.Text & " " & d.txtReportDateFrom.Text & " - " & d.txtReportDateTo.Text, g)
@@ -165,9 +163,8 @@ Public Class ReportsTests
     Public Sub SalesMenuItemsSetTheModeAndRunTheReportWithTotals()
         selectedgame = "2D"
         SignInRoot()
+        Dim d = ResultsTests.Shown()
         OnUi(Sub()
-                 Dim d = Dashboard()
-                 d.Show()
                  d.cmdSalesByMunicipal.PerformClick()
                  Assert.Same(d.tabSales, d.MainTabControl.SelectedTabPage)
                  Assert.Equal("Error Message: Please select operator", LastMessage())

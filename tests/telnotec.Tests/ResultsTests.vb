@@ -7,14 +7,22 @@ Public Class ResultsTests
     ''' <summary>Root signed in, the dashboard shown, the result tab loaded for 3D over the last four days.</summary>
     Private Shared Function ResultTab() As MainDashboard
         SignInRoot()
-        Dim d As MainDashboard = Nothing
+        Dim d = Shown()
         OnUi(Sub()
-                 d = Dashboard()
-                 d.Show()
                  d.main_result.PerformClick()
                  d.txtResultGame.EditValue = "3D"
                  d.txtResultDateFrom.EditValue = Today.AddDays(-3)
                  d.cmdResultLoadReports.PerformClick()
+             End Sub)
+        Return d
+    End Function
+
+    ''' <summary>The dashboard's default instance of the UI thread, shown.</summary>
+    Friend Shared Function Shown() As MainDashboard
+        Dim d As MainDashboard = Nothing
+        OnUi(Sub()
+                 d = Dashboard()
+                 d.Show()
              End Sub)
         Return d
     End Function

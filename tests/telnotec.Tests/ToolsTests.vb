@@ -5,15 +5,6 @@ Imports telnotec.Tests.ResultsTests
 ' without blocking, as the menu sets them up.
 Public Class ToolsTests
 
-    Private Shared Function Shown() As MainDashboard
-        Dim d As MainDashboard = Nothing
-        OnUi(Sub()
-                 d = Dashboard()
-                 d.Show()
-             End Sub)
-        Return d
-    End Function
-
     <Fact>
     Public Sub TheMaintenanceSwitchWarnsThenTurnsTheBannerAndCaptionOnAndOff()
         Login.LoadGeneralSettings(SignInRoot())
