@@ -62,6 +62,7 @@ Public Module TestHost
         Next
         OnUi(Sub() If telnotec.My.MyProject.Forms.MainDashboard IsNot Nothing Then telnotec.My.MyProject.Forms.MainDashboard = Nothing)
         globalServerURL = Server.Url
+        selectedgame = ""
         globaluserid = ""
         globalSessionid = ""
         globalUsername = ""
