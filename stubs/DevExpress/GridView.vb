@@ -214,7 +214,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Inherits BaseView
 
         Friend Const InvalidRowHandle As Integer = Integer.MinValue
-        Friend Const NewItemRowHandle As Integer = Integer.MinValue + 1
 
         Friend Grid As DataGridView
         Friend NewItemRow As DataGridView
@@ -278,22 +277,16 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End Set
         End Property
 
-        ''' <summary>Data rows shown (after filtering), without the row being added.</summary>
+        ''' <summary>Data rows shown (after filtering); the new-item row is not one of them.</summary>
         Public ReadOnly Property RowCount As Integer
             Get
-                If Data Is Nothing Then Return 0
-                Dim n = Data.Count
-                If n > 0 AndAlso Data(n - 1).IsNew Then n -= 1
-                Return n
+                Return If(Data Is Nothing, 0, Data.Count)
             End Get
         End Property
 
         Public Property FocusedRowHandle As Integer
             Get
-                If Bound AndAlso Grid.CurrentCell IsNot Nothing Then
-                    Dim r = Grid.CurrentCell.RowIndex
-                    Return If(r < RowCount, r, NewItemRowHandle)
-                End If
+                If Bound AndAlso Grid.CurrentCell IsNot Nothing Then Return Grid.CurrentCell.RowIndex
                 If _focused >= 0 AndAlso _focused >= RowCount Then Return If(RowCount > 0, RowCount - 1, InvalidRowHandle)
                 Return _focused
             End Get
@@ -358,29 +351,21 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If Bound Then Grid.ClearSelection()
         End Sub
 
+        ''' <summary>Sizes each shown column to its caption and the widest text of its first 500 rows.</summary>
         Public Sub BestFitColumns()
             If Not Bound Then Return
             ApplyLayout()
+            Dim font = If(Grid.DefaultCellStyle.Font, Grid.Font)
+            Dim headerFont = If(Grid.ColumnHeadersDefaultCellStyle.Font, font)
             For Each c In VisibleColumns
-                If c.DgvColumn Is Nothing Then Continue For
-                Dim w = PreferredWidth(c)
-                If Grid.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill Then
-                    c.DgvColumn.FillWeight = w
-                Else
-                    c.DgvColumn.Width = w
-                End If
+                If c.DgvColumn Is Nothing OrElse c.DgvColumn.DataGridView IsNot Grid Then Continue For
+                Dim w = TextRenderer.MeasureText(c.HeaderText, headerFont).Width + 24
+                For i = 0 To Math.Min(RowCount, 500) - 1
+                    w = Math.Max(w, TextRenderer.MeasureText(FormatValue(c, Data(i)(c.FieldName)), font).Width + 10)
+                Next
+                If Grid.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill Then c.DgvColumn.FillWeight = w Else c.DgvColumn.Width = w
             Next
         End Sub
-
-        ''' <summary>The widest of the caption (with room for the sort glyph) and the cell texts shown, in their fonts.</summary>
-        Private Function PreferredWidth(c As GridColumn) As Integer
-            Dim w = TextRenderer.MeasureText(c.DgvColumn.HeaderText, If(Grid.ColumnHeadersDefaultCellStyle.Font, Grid.Font)).Width + 24
-            Dim font = If(c.DgvColumn.DefaultCellStyle.Font, If(Grid.DefaultCellStyle.Font, Grid.Font))
-            For i = 0 To RowCount - 1
-                w = Math.Max(w, TextRenderer.MeasureText(GetRowCellDisplayText(i, c), font).Width + 10)
-            Next
-            Return w
-        End Function
 
         Public Sub RefreshData()
             ApplyLayout()
@@ -430,6 +415,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             _popup = popup
             dgv.AutoGenerateColumns = False
             AddHandler dgv.CellFormatting, AddressOf OnCellFormatting
+            AddHandler dgv.CellPainting, AddressOf OnCellPainting
             AddHandler dgv.CellValidating, AddressOf OnCellValidating
             AddHandler dgv.CellEndEdit, AddressOf OnCellEndEdit
             AddHandler dgv.DataError, AddressOf OnDataError
@@ -461,8 +447,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
                                 Columns.Add(New GridColumn With {.FieldName = dc.ColumnName, .Name = "col" & dc.ColumnName, .Caption = dc.ColumnName, .Visible = True})
                             Next
                         End Sub)
+            Else
+                BuildGridColumns()
             End If
-            BuildGridColumns()
             MoveFocus(If(RowCount > 0, 0, InvalidRowHandle))
             RaiseFocusedRowChanged(True)
         End Sub
@@ -554,6 +541,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 c.DgvColumn.Visible = VisibleColumns.Contains(c)
                 c.ApplyLooks()
             Next
+            ' Hiding the current cell's column drops the focus; it comes back to the same row.
+            If Bound AndAlso Grid.CurrentCell Is Nothing AndAlso _focused >= 0 AndAlso _focused < RowCount Then MoveFocus(_focused)
             ' A focus left on a hidden column goes to the first shown one.
             If Bound AndAlso Grid.CurrentCell IsNot Nothing AndAlso Not Grid.CurrentCell.OwningColumn.Visible Then MoveFocus(Grid.CurrentCell.RowIndex)
             If _gridControl IsNot Nothing Then _gridControl.ApplyView(Me)
@@ -712,10 +701,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private Sub OnCellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs)
             Dim col = ColumnAt(e.ColumnIndex)
             If col Is Nothing Then Return
-            If e.RowIndex < 0 Then
-                e.CellStyle.Alignment = ToAlignment(col.AppearanceHeader.TextOptions.HAlignment, e.CellStyle.Alignment)
-                Return
-            End If
+            If e.RowIndex < 0 Then Return
             If TypeOf Grid.Columns(e.ColumnIndex) IsNot DataGridViewCheckBoxColumn Then
                 e.Value = FormatValue(col, e.Value)
                 e.FormattingApplied = True
@@ -732,6 +718,21 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End If
             If look.BackColor <> Color.Empty Then e.CellStyle.BackColor = look.BackColor
             If look.Font IsNot Nothing AndAlso look.Font IsNot font Then e.CellStyle.Font = look.Font
+        End Sub
+
+        ''' <summary>Header text drawn with the column's header alignment (not every runtime applies the header style).</summary>
+        Private Sub OnCellPainting(sender As Object, e As DataGridViewCellPaintingEventArgs)
+            If e.RowIndex <> -1 Then Return
+            Dim col = ColumnAt(e.ColumnIndex)
+            If col Is Nothing OrElse col.AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Default Then Return
+            e.Paint(e.ClipBounds, DataGridViewPaintParts.All And Not DataGridViewPaintParts.ContentForeground)
+            Dim flags = TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis Or TextFormatFlags.NoPrefix
+            Select Case col.AppearanceHeader.TextOptions.HAlignment
+                Case HorzAlignment.Center : flags = flags Or TextFormatFlags.HorizontalCenter
+                Case HorzAlignment.Far : flags = flags Or TextFormatFlags.Right
+            End Select
+            TextRenderer.DrawText(e.Graphics, col.HeaderText, e.CellStyle.Font, Rectangle.Inflate(e.CellBounds, -4, 0), e.CellStyle.ForeColor, flags)
+            e.Handled = True
         End Sub
 
         ''' <summary>Before an edited cell is committed: the column's mask first, then ValidatingEditor.</summary>
@@ -823,7 +824,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End If
             _cellLost = Grid.CurrentCell Is Nothing
             If Not _cellLost Then _focusColumn = Grid.CurrentCell.OwningColumn
-            If Not _moving Then RaiseFocusedRowChanged(False)
+            If _moving Then Return
+            If Grid.CurrentCell IsNot Nothing Then _focused = Grid.CurrentCell.RowIndex
+            RaiseFocusedRowChanged(False)
         End Sub
 
         Private Sub FocusColumn(col As DataGridViewColumn)

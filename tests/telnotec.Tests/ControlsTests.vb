@@ -61,7 +61,6 @@ Public Class ControlsTests
 
     <Fact>
     Public Sub TheReportSendsTheTypedDatesAndOnlyTheCheckedDraws()
-        selectedgame = "3D" ' the game last chosen
         SignInRoot()
         OnUi(Sub()
                  Dim d = Dashboard()
