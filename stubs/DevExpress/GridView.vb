@@ -831,7 +831,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Private Sub FocusColumn(col As DataGridViewColumn)
             Dim cell = Grid.CurrentCell
-            If cell Is Nothing OrElse col.DataGridView IsNot Grid OrElse Not col.Visible OrElse cell.OwningColumn Is col Then Return
+            If Grid.IsDisposed OrElse cell Is Nothing OrElse col.DataGridView IsNot Grid OrElse Not col.Visible OrElse cell.OwningColumn Is col Then Return
             _moving = True
             Try
                 Grid.CurrentCell = Grid(col.Index, cell.RowIndex)
