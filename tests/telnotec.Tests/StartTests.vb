@@ -130,6 +130,16 @@ Public Class StartTests
                  Assert.Equal("root", globalUsername)
                  Assert.True(Dashboard().Visible)
                  f.Dispose()
+
+                 ' A second root account is refused and that window closes (name, mobile and email come prefilled).
+                 Dim again As New frmRootAccount
+                 again.Show()
+                 again.txtAddress.Text = "Town Hall"
+                 again.tbNewPassword.Text = "otherpass"
+                 again.tbConfirmPassword.Text = "otherpass"
+                 again.cmdSave.PerformClick()
+                 Assert.Equal("Message: The root account already exists.", LastMessage())
+                 Assert.True(again.IsDisposed)
              End Sub)
     End Sub
 
@@ -197,6 +207,7 @@ Public Class StartTests
                  Assert.False(d.Visible)
                  Assert.Equal("", globalUsername)
                  Assert.Equal("", globalSessionid)
+                 Assert.Null(DataOperators)
                  Assert.True(telnotec.My.MyProject.Forms.frmLogin.Visible)
                  telnotec.My.MyProject.Forms.frmLogin.Hide()
              End Sub)
