@@ -63,7 +63,6 @@ Public Class StartTests
         If Directory.Exists(dir) Then Directory.Delete(dir, True)
         Try
             OnUi(Sub()
-                     PostToTheUiThread()
                      Dim f As New frmUpdater
                      f.txtUpdateUrl = Server.Url & "images/3d_banner.png"
                      f.txtversion = "24.6.1"
@@ -85,17 +84,6 @@ Public Class StartTests
         Finally
             If Directory.Exists(dir) Then Directory.Delete(dir, True)
         End Try
-    End Sub
-
-    ''' <summary>Under Mono, WindowsFormsSynchronizationContext posts through one static control made on the
-    ''' thread that first created a control; TestHost.Begin may create one on the test thread, which never pumps,
-    ''' so WebClient's events would never arrive. Made here on the UI thread (call it there).</summary>
-    Private Shared Sub PostToTheUiThread()
-        Dim field = GetType(WindowsFormsSynchronizationContext).GetField("invoke_control", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
-        If field Is Nothing Then Return
-        Dim c As New Control()
-        c.CreateControl()
-        field.SetValue(Nothing, c)
     End Sub
 
     <Fact>

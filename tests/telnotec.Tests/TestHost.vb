@@ -20,6 +20,8 @@ Public Module TestHost
         Return s
     End Function
 
+    ''' <summary>The UI thread makes the first control of the process, so that WinForms posts its
+    ''' background events (WebClient progress and completion) to this thread.</summary>
     Private Function StartUi() As Threading.Thread
         Dim t As New Threading.Thread(Sub()
                                           For Each a In Work.GetConsumingEnumerable()
@@ -29,6 +31,7 @@ Public Module TestHost
         t.IsBackground = True
         t.SetApartmentState(Threading.ApartmentState.STA)
         t.Start()
+        Work.Add(Sub() Call New Control().CreateControl())
         Return t
     End Function
 
