@@ -217,6 +217,9 @@ Partial Public Class MainDashboard
     ''' </summary>
     Public Sub LoadMainReports()
         showLoading()
+        ' bs_games is shared by several tabs and keeps its Filter when re-bound, so the games search
+        ' is cleared on leaving the games tab.
+        If MainTabControl.SelectedTabPage IsNot tabGames Then txtGameSearch.Text = ""
         ' The operator list feeds the draw, report and sales lookups, so it is loaded before any
         ' tab branch runs.
         If DataSelectOperator Is Nothing Then

@@ -72,9 +72,9 @@ Partial Public Class MainDashboard
     End Sub
 
     Private Sub LoadCurrentDrawSched(gameid As String)
-        ' The schedule table is fetched only while it is Nothing. After that the same table is
-        ' reused for every game and filtered by gameid below.
-        If DataGameSchedule Is Nothing Then
+        ' The schedule table is fetched while it is Nothing or has no rows of this game (the game
+        ' dialogs leave one game's rows in it). Otherwise it is reused and filtered by gameid below.
+        If DataGameSchedule Is Nothing OrElse DataGameSchedule.Select("gameid ='" & Replace(gameid, "'", "''") & "'").Length = 0 Then
             Games.FetchGameSchedule(gameid)
         End If
         ' The schedule items are cleared only when the table has rows. Otherwise the previous
