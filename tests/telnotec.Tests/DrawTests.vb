@@ -1,5 +1,3 @@
-Imports DevExpress.XtraGrid.Views.Grid
-
 ''' <summary>Draw monitoring tab (J46-J53): the current draw, the bets reports and their row actions.</summary>
 Public Class DrawTests
 
@@ -13,13 +11,13 @@ Public Class DrawTests
         Return d
     End Function
 
-    Private Shared Function Report(d As MainDashboard, type As Integer) As GridView
+    Private Shared Function Report(d As MainDashboard, type As Integer) As DevExpress.XtraGrid.Views.Grid.GridView
         d.txtDrawReportType.SelectedIndex = type
         d.cmdDrawReport.PerformClick()
         Return d.grid_draw
     End Function
 
-    Private Shared Function Column(view As GridView, field As String) As String()
+    Private Shared Function Column(view As DevExpress.XtraGrid.Views.Grid.GridView, field As String) As String()
         Return Enumerable.Range(0, view.RowCount).Select(Function(i) CStr(view.GetRowCellValue(i, field))).ToArray()
     End Function
 

@@ -1,5 +1,3 @@
-Imports DevExpress.XtraGrid.Views.Grid
-
 ''' <summary>Games tab (J39-J44): the list, its search, the game, current-draw and draw-schedule dialogs.</summary>
 Public Class GamesTests
 
@@ -10,7 +8,7 @@ Public Class GamesTests
         Return d
     End Function
 
-    Private Shared Function Column(view As GridView, field As String) As Object()
+    Private Shared Function Column(view As DevExpress.XtraGrid.Views.Grid.GridView, field As String) As Object()
         Return Enumerable.Range(0, view.RowCount).Select(Function(i) view.GetRowCellValue(i, field)).ToArray()
     End Function
 
