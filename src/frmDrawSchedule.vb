@@ -10,8 +10,6 @@ Public Class frmDrawSchedule
     Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
 
         If keyData = Keys.Escape Then
-        ElseIf keyData = Keys.Insert Then
-            gridView1.AddNewRow()
         End If
 
     End Function

@@ -177,8 +177,8 @@ Public Class GamesTests
                  f.gameid = "3D"
                  f.Show()
                  Assert.Equal({"2PM", "5PM", "9PM"}, Column(f.gridView1, "drawname"))
-                 ' Insert adds a row, as in the game-limit and sold-out dialogs.
-                 GetType(frmDrawSchedule).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, New Object() {New Message(), Keys.Insert})
+                 ' The grid's embedded navigator (UseEmbeddedNavigator) adds a row.
+                 f.gridControl1.Controls.Find("Append", True).OfType(Of Button)().First().PerformClick()
                  Assert.Equal(4, f.gridView1.RowCount)
                  Assert.Equal("draw name already exists", TypeCell(f.gridControl1, 3, "drawname", "5PM"))
                  Assert.Equal("sequence already exists", TypeCell(f.gridControl1, 3, "sequence", "3"))
