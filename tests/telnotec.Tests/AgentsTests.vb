@@ -1,5 +1,3 @@
-Imports DevExpress.XtraGrid.Views.Grid
-
 ' Jobs J30-J37: the agents tab of the dashboard and its dialogs, against the stand-in server's seed
 ' (11 listed agents under two gen coors, 1206 blocked, 1301 and 1302 waiting for approval).
 Public Class AgentsTests

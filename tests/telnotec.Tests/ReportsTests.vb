@@ -1,6 +1,3 @@
-Imports DevExpress.XtraGrid.Views.Grid
-Imports telnotec.Tests.ResultsTests
-
 ' J59, J60, J62: template reports, an account's bets from a report row, the sales report; and the print
 ' and export helpers behind every list screen, through the report tab's grid.
 Public Class ReportsTests

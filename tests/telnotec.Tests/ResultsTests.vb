@@ -1,6 +1,3 @@
-Imports DevExpress.XtraGrid
-Imports DevExpress.XtraGrid.Views.Grid
-
 ' J55-J57: the result tab, the bets of one result, confirming or declining pending results.
 Public Class ResultsTests
 

@@ -1,5 +1,3 @@
-Imports telnotec.Tests.ResultsTests
-
 ' J64-J66: the Tools menu: the maintenance switch, repairing a wrongly posted result, and moving a
 ' whole draw's bets to another operator. The dialogs the menu opens with ShowDialog are shown here
 ' without blocking, as the menu sets them up.
