@@ -4,13 +4,7 @@ Public Class AdminTests
     ''' <summary>Root signed in with the dashboard open on the admin tab.</summary>
     Private Shared Function AdminTab() As MainDashboard
         SignInRoot()
-        Dim d As MainDashboard = Nothing
-        OnUi(Sub()
-                 d = Dashboard()
-                 d.Show()
-                 d.cmdAdminDashboard.PerformClick()
-             End Sub)
-        Return d
+        Return OpenTab(Function(x) x.cmdAdminDashboard)
     End Function
 
     ''' <summary>frmAdminInfo as the toolbar/row menu opens it, shown without blocking.</summary>

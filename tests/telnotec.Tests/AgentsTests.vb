@@ -4,13 +4,7 @@ Public Class AgentsTests
     ''' <summary>Root signs in, the dashboard opens and its Agent Management item shows the agents tab.</summary>
     Private Function OpenAgents() As MainDashboard
         SignInRoot()
-        Dim d As MainDashboard = Nothing
-        OnUi(Sub()
-                 d = Dashboard()
-                 d.Show()
-                 d.sub_agent_management.PerformClick()
-             End Sub)
-        Return d
+        Return OpenTab(Function(x) x.sub_agent_management)
     End Function
 
     Private Shared Function RowOf(v As GridView, value As String, Optional field As String = "accountid") As Integer
@@ -26,7 +20,7 @@ Public Class AgentsTests
 
     ''' <summary>The colour and font style the grid paints a cell with.</summary>
     Private Shared Function Look(d As MainDashboard, accountid As String, field As String) As String
-        Dim dgv = d.em_agents.Controls.OfType(Of DataGridView)().First()
+        Dim dgv = Grid(d.em_agents)
         Dim seen = ""
         Dim h As DataGridViewCellFormattingEventHandler = Sub(s, e) seen = e.CellStyle.ForeColor.Name & " " & If(e.CellStyle.Font, dgv.Font).Style.ToString()
         AddHandler dgv.CellFormatting, h
@@ -237,7 +231,7 @@ Public Class AgentsTests
         Dim d = OpenAgents()
         OnUi(Sub()
                  Dim v = d.grid_agents
-                 Dim dgv = d.em_agents.Controls.OfType(Of DataGridView)().First()
+                 Dim dgv = Grid(d.em_agents)
                  v.FocusedRowHandle = RowOf(v, "1201")
                  dgv.Rows(RowOf(v, "1202")).Selected = True
                  Assert.Equal(2, v.SelectedRowsCount)
@@ -288,8 +282,7 @@ Public Class AgentsTests
         Admin.setAdminAccount(False, "", "Clerk One", "09170000001", "clerk@example.com", "clerk1", "clerkpass", False, False, False, False, "allow_agent=1")
         OnUi(Sub()
                  Login.LoadProfileInformation(Login.LoginRequest("clerk1", "clerkpass"))
-                 Dim d = Dashboard()
-                 d.Show()
+                 Dim d = Shown()
                  Assert.True(d.main_agent.Available)
                  d.sub_agent_management.PerformClick()
                  Dim v = d.grid_agents

@@ -87,16 +87,4 @@ Public Class AreaTests
                  f.Close()
              End Sub)
     End Sub
-
-    Private Sub PressKey(f As Form, key As Keys)
-        GetType(Form).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, New Object() {New Message(), key})
-    End Sub
-
-    Private Function Cells(v As DevExpress.XtraGrid.Views.Grid.GridView, field As String) As String()
-        Return Enumerable.Range(0, v.RowCount).Select(Function(i) v.GetRowCellValue(i, field).ToString()).ToArray()
-    End Function
-
-    Private Function Cells(t As DataTable, field As String) As String()
-        Return t.Rows.Cast(Of DataRow)().Select(Function(r) r(field).ToString()).ToArray()
-    End Function
 End Class

@@ -63,9 +63,7 @@ Public Class ControlsTests
     Public Sub TheReportSendsTheTypedDatesAndOnlyTheCheckedDraws()
         SignInRoot()
         OnUi(Sub()
-                 Dim d = Dashboard()
-                 d.Show()
-                 d.main_reports.PerformClick()
+                 Dim d = OpenTab(Function(x) x.main_reports)
                  d.txtReportTemplate.EditValue = "agent_sales_report"
                  d.cb_reports_viewall.Checked = True
                  d.txtReportGame.EditValue = "3D"
@@ -79,8 +77,8 @@ Public Class ControlsTests
                  d.cmdLoadReport.PerformClick()
                  Dim g = d.grid_report
                  Assert.True(g.RowCount > 2)
-                 Assert.Equal({"2PM", "9PM"}, Column(g, "Draw").Distinct().OrderBy(Function(x) x))
-                 Assert.Equal({ConvertDate(Today.AddDays(-3)), ConvertDate(Today.AddDays(-2))}, Column(g, "Date Draw").Distinct().OrderBy(Function(x) x))
+                 Assert.Equal({"2PM", "9PM"}, Cells(g, "Draw").Distinct().OrderBy(Function(x) x))
+                 Assert.Equal({ConvertDate(Today.AddDays(-3)), ConvertDate(Today.AddDays(-2))}, Cells(g, "Date Draw").Distinct().OrderBy(Function(x) x))
                  draws.SetItemChecked(0, False)
                  draws.SetItemChecked(2, False)
                  d.cmdLoadReport.PerformClick()
@@ -95,12 +93,12 @@ Public Class ControlsTests
                  Dim f As New frmAgentInfo With {.mode = "add"}
                  f.Show()
                  ' Spill-over and inactive operators are not offered.
-                 Assert.Equal({"OP1", "OP2"}, Column(f.grid_operator, "companyid"))
+                 Assert.Equal({"OP1", "OP2"}, Cells(f.grid_operator, "companyid"))
                  Dim drop = OpenDropDown(f.txtMunicipal)
-                 ClickRow(drop, Column(f.grid_municipal, "municipal").ToList().IndexOf("San Isidro"))
+                 ClickRow(drop, Cells(f.grid_municipal, "municipal").ToList().IndexOf("San Isidro"))
                  Assert.False(drop.Visible)
                  Assert.Equal("M1", f.txtMunicipal.EditValue)
-                 Assert.Equal({"B1", "B2", "B3"}, Column(f.grid_barangay, "brgycode").OrderBy(Function(x) x))
+                 Assert.Equal({"B1", "B2", "B3"}, Cells(f.grid_barangay, "brgycode").OrderBy(Function(x) x))
                  drop = OpenDropDown(f.txtBarangay)
                  drop.Controls("Search").Text = "roque"
                  Assert.Equal(1, f.grid_barangay.RowCount)
@@ -113,7 +111,7 @@ Public Class ControlsTests
                  Assert.Null(f.grid_municipal.GetFocusedRowCellValue("muncode"))
                  Assert.Equal(3, f.grid_barangay.RowCount)
                  f.txtMunicipal.EditValue = "M3"
-                 Assert.Equal({"B6", "B7"}, Column(f.grid_barangay, "brgycode").OrderBy(Function(x) x))
+                 Assert.Equal({"B6", "B7"}, Cells(f.grid_barangay, "brgycode").OrderBy(Function(x) x))
                  f.Close()
              End Sub)
     End Sub
@@ -122,9 +120,7 @@ Public Class ControlsTests
     Public Sub ARowTypedIntoTheNewRowStripIsAddedUnderTheGamesMaskAndSaved()
         SignInRoot()
         OnUi(Sub()
-                 Dim d = Dashboard()
-                 d.Show()
-                 d.main_operator.PerformClick()
+                 Dim d = OpenTab(Function(x) x.main_operator)
                  selectedgame = ""
                  d.grid_operators.FocusedRowHandle = 1
                  Assert.Equal("OP2", d.grid_operators.GetFocusedRowCellValue("companyid"))
@@ -142,12 +138,12 @@ Public Class ControlsTests
                  Assert.True(TypeCell(strip, 0, "straight", "50"))
                  Assert.True(TypeCell(strip, 0, "rumble", "20"))
                  GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(strip, {New KeyEventArgs(Keys.Enter)})
-                 Assert.Equal({"07-12", "12-34"}, Column(f.gridView1, "combination"))
+                 Assert.Equal({"07-12", "12-34"}, Cells(f.gridView1, "combination"))
                  Assert.Equal(50.0, CDbl(f.gridView1.GetRowCellValue(1, "straight")))
                  f.cmdSave.PerformClick()
                  Assert.Equal("Message: Game limits saved.", LastMessage())
                  f.Close()
-                 Assert.Equal({"07-12", "12-34"}, Column(Games.FetchGameLimit("OP2", "2D"), "combination"))
+                 Assert.Equal({"07-12", "12-34"}, Cells(Games.FetchGameLimit("OP2", "2D"), "combination"))
              End Sub)
     End Sub
 
@@ -155,9 +151,7 @@ Public Class ControlsTests
     Public Sub RowActionsOnAGridSearchedEmptyDoNothing()
         SignInRoot()
         OnUi(Sub()
-                 Dim d = Dashboard()
-                 d.Show()
-                 d.sub_agent_management.PerformClick()
+                 Dim d = OpenTab(Function(x) x.sub_agent_management)
                  Messages.Clear()
                  d.txtAgentSearch.Text = "zz'[q"
                  Assert.Equal(0, d.grid_agents.RowCount)
@@ -191,10 +185,6 @@ Public Class ControlsTests
         Return g.EndEdit()
     End Function
 
-    Private Shared Function Grid(g As DevExpress.XtraGrid.GridControl) As DataGridView
-        Return g.Controls.OfType(Of DataGridView)().First(Function(x) x.Name <> "NewItemRow")
-    End Function
-
     ''' <summary>Opens a lookup's drop-down with its button; the drop-down window.</summary>
     Private Shared Function OpenDropDown(edit As Control) As Form
         edit.Controls.OfType(Of Button)().Single(Function(b) b.Name = "DropDown").PerformClick()
@@ -205,12 +195,4 @@ Public Class ControlsTests
         Dim g = drop.Controls.OfType(Of DataGridView)().Single()
         GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New DataGridViewCellEventArgs(0, row)})
     End Sub
-
-    Private Shared Function Column(v As DevExpress.XtraGrid.Views.Grid.GridView, field As String) As String()
-        Return Enumerable.Range(0, v.RowCount).Select(Function(i) CStr(v.GetRowCellValue(i, field))).ToArray()
-    End Function
-
-    Private Shared Function Column(t As DataTable, field As String) As String()
-        Return t.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(field))).ToArray()
-    End Function
 End Class

@@ -2,24 +2,11 @@
 ' screens and editing one's own profile.
 Public Class DashboardTests
 
-    ''' <summary>Signs in through the login window as the program does and returns the dashboard it opened.</summary>
-    Private Shared Function SignIn(username As String, password As String) As MainDashboard
-        Dim d As MainDashboard = Nothing
-        OnUi(Sub()
-                 Dim f = telnotec.My.MyProject.Forms.frmLogin
-                 f.Show()
-                 f.txtUsername.Text = username
-                 f.txtPassword.Text = password
-                 f.cmdLogin.PerformClick()
-                 d = Dashboard()
-             End Sub)
-        Return d
-    End Function
-
     Private Shared Function SignInRootDashboard() As MainDashboard
         Begin()
         OnUi(Sub() Login.AddRootAccount("Root Admin", "Town Hall", "09171234567", "root@example.com", "rootpass"))
-        Return SignIn("root", "rootpass")
+        SignIn("root", "rootpass")
+        Return Dashboard()
     End Function
 
     <Fact>
@@ -88,7 +75,8 @@ Public Class DashboardTests
                  d.SignOutToolStripMenuItem.PerformClick()
                  Assert.True(d.IsDisposed)
              End Sub)
-        d = SignIn("clerk", "clerkpass")
+        SignIn("clerk", "clerkpass")
+        d = Dashboard()
         OnUi(Sub()
                  Assert.Equal("clerk", globalUsername)
                  Assert.False(d.cmdTransferOperatorBets.Available)

@@ -3,9 +3,7 @@ Public Class DrawTests
 
     ''' <summary>The draw tab with an operator (Nothing = view all) and a game chosen.</summary>
     Private Shared Function DrawTab(op As String, game As String) As MainDashboard
-        Dim d = Dashboard()
-        d.Show()
-        d.main_draw.PerformClick()
+        Dim d = OpenTab(Function(x) x.main_draw)
         If op Is Nothing Then d.cb_draw_viewall.Checked = True Else d.txtDrawOperator.EditValue = op
         d.txtDrawGame.EditValue = game
         Return d
@@ -17,23 +15,13 @@ Public Class DrawTests
         Return d.grid_draw
     End Function
 
-    Private Shared Function Column(view As DevExpress.XtraGrid.Views.Grid.GridView, field As String) As String()
-        Return Enumerable.Range(0, view.RowCount).Select(Function(i) CStr(view.GetRowCellValue(i, field))).ToArray()
-    End Function
-
     Private Shared Sub SelectRows(d As MainDashboard, ParamArray rows As Integer())
-        Dim g = d.em_draw.Controls.OfType(Of DataGridView)().First(Function(x) x.Name <> "NewItemRow")
+        Dim g = Grid(d.em_draw)
         g.ClearSelection()
         For Each r In rows
             g.Rows(r).Selected = True
         Next
     End Sub
-
-    ''' <summary>The receipt text POSPrint received last (it keeps the lines it prints).</summary>
-    Private Shared Function Receipt() As String
-        Dim f = GetType(MainModule).Assembly.GetType("telnotec.POSPrinterSetup").GetField("printLines", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
-        Return String.Join(vbLf, CType(f.GetValue(Nothing), List(Of String)))
-    End Function
 
     ''' <summary>Root creates an admin with the draw right but not super admin, who then signs in.</summary>
     Private Shared Sub SignInClerk()
@@ -71,15 +59,15 @@ Public Class DrawTests
         OnUi(Sub()
                  Dim d = DrawTab("OP2", "3D")
                  Dim v = Report(d, 0)
-                 Assert.Equal({"6-6-6", "9-7-0", "8-7-7", "7-1-8"}, Column(v, "combination"))
+                 Assert.Equal({"6-6-6", "9-7-0", "8-7-7", "7-1-8"}, Cells(v, "combination"))
                  Assert.Equal({"Straight", "30.00", "Total Bet", "40.00"}, {v.Columns("straight").Caption, v.Columns("straight").SummaryText, v.Columns("totalbet").Caption, v.Columns("totalbet").SummaryText})
                  Assert.True(d.cmdTransferBets.Available And Not d.cmdCancelTicket.Available And Not d.sub_export_text.Available)
                  v = Report(d, 1)
-                 Assert.Equal({"TN000143", "TN000145", "TN000146"}, Column(v, "transactionno"))
+                 Assert.Equal({"TN000143", "TN000145", "TN000146"}, Cells(v, "transactionno"))
                  Assert.Equal({"Total Bet", "40.00"}, {v.Columns("totalamount").Caption, v.Columns("totalamount").SummaryText})
                  Assert.True(d.cmdCancelTicket.Available And Not d.cmdTransferBets.Available)
                  v = Report(d, 2)
-                 Assert.Equal({"6-6-6", "7-1-8", "8-7-7", "9-7-0"}, Column(v, "combination"))
+                 Assert.Equal({"6-6-6", "7-1-8", "8-7-7", "9-7-0"}, Cells(v, "combination"))
                  Assert.Equal({"Total Amount", "40.00"}, {v.Columns("totalamount").Caption, v.Columns("totalamount").SummaryText})
                  Assert.True(d.sub_export_text.Available And d.cmdExportSelectedText.Available And Not d.cmdCancelTicket.Available)
                  d.cb_draw_viewall.Checked = True
@@ -98,8 +86,8 @@ Public Class DrawTests
                  v.FocusedRowHandle = 1
                  d.cmdCancelTicket.PerformClick()
                  Assert.Equal({"Confirmation: Are you sure you want to cancel ticket No TN000145?", "Message: Ticket TN000145 has been cancelled."}, Messages)
-                 Assert.Equal({"ACTIVE", "CANCELLED", "ACTIVE"}, Column(v, "status"))
-                 Assert.Equal({"6-6-6", "7-1-8"}, Column(Report(d, 2), "combination"))
+                 Assert.Equal({"ACTIVE", "CANCELLED", "ACTIVE"}, Cells(v, "status"))
+                 Assert.Equal({"6-6-6", "7-1-8"}, Cells(Report(d, 2), "combination"))
              End Sub)
     End Sub
 
@@ -113,12 +101,12 @@ Public Class DrawTests
                  d.cmdTransferBets.PerformClick()
                  Dim s = telnotec.My.MyProject.Forms.frmSelectOperator
                  Assert.True(s.Visible)
-                 Assert.DoesNotContain("OP2", Column(s.grid_operator, "companyid"))
+                 Assert.DoesNotContain("OP2", Cells(s.grid_operator, "companyid"))
                  s.txtOperator.EditValue = "OP1"
                  s.cmdSave.PerformClick()
                  s.Close()
                  Assert.Equal("Message: 2 bet(s) transferred to Northern Star Gaming Corp.", LastMessage())
-                 Assert.Equal({"9-7-0", "7-1-8"}, Column(v, "combination"))
+                 Assert.Equal({"9-7-0", "7-1-8"}, Cells(v, "combination"))
              End Sub)
         Dim op1 = Bets.FetchCurrentDrawBets("OP1", "3D", "betting_details", Today.ToString("yyyy-MM-dd"), "5PM")
         Assert.Equal(2, op1.Select("combination in ('6-6-6','8-7-7')").Length)
@@ -200,10 +188,10 @@ Public Class DrawTests
                  ' No telnotec.printer file: the default printer (a CUPS PDF queue, or a "No printers" message).
                  d.sub_export_text.PerformClick()
                  Assert.Equal("436 - S50 R10" & vbLf & "528 - S10 R0" & vbLf & "666 - S10 R5" & vbLf & "718 - S5 R0" & vbLf & "764 - S5 R0" & vbLf &
-                              "877 - S10 R0" & vbLf & "970 - S5 R5" & vbLf & tail & "Total Straight: 95.00" & vbLf & "Total Rumble: 20.00" & vbLf & "Total Amount: 115.00" & vbLf, Receipt())
+                              "877 - S10 R0" & vbLf & "970 - S5 R5" & vbLf & tail & "Total Straight: 95.00" & vbLf & "Total Rumble: 20.00" & vbLf & "Total Amount: 115.00" & vbLf, String.Join(vbLf, Receipt()))
                  SelectRows(d, 0, 2)
                  d.cmdExportSelectedText.PerformClick()
-                 Assert.Equal("436 - S50 R10" & vbLf & "666 - S10 R5" & vbLf & tail & "Total Straight: 60.00" & vbLf & "Total Rumble: 15.00" & vbLf & "Total Amount: 75.00" & vbLf, Receipt())
+                 Assert.Equal("436 - S50 R10" & vbLf & "666 - S10 R5" & vbLf & tail & "Total Straight: 60.00" & vbLf & "Total Rumble: 15.00" & vbLf & "Total Amount: 75.00" & vbLf, String.Join(vbLf, Receipt()))
              End Sub)
     End Sub
 

@@ -2,19 +2,12 @@
 Public Class GamesTests
 
     Private Shared Function GamesTab() As MainDashboard
-        Dim d = Dashboard()
-        d.Show()
-        d.main_game.PerformClick()
-        Return d
-    End Function
-
-    Private Shared Function Column(view As DevExpress.XtraGrid.Views.Grid.GridView, field As String) As Object()
-        Return Enumerable.Range(0, view.RowCount).Select(Function(i) view.GetRowCellValue(i, field)).ToArray()
+        Return OpenTab(Function(x) x.main_game)
     End Function
 
     ''' <summary>Types a value into a grid cell as the user does (edit, then leave the cell); returns the cell's error text.</summary>
-    Private Shared Function TypeCell(gc As Control, row As Integer, field As String, value As String) As String
-        Dim g = gc.Controls.OfType(Of DataGridView)().First(Function(x) x.Name <> "NewItemRow")
+    Private Shared Function TypeCell(gc As GridControl, row As Integer, field As String, value As String) As String
+        Dim g = Grid(gc)
         g.Focus()
         g.CurrentCell = g(field, row)
         g.BeginEdit(True)
@@ -30,8 +23,8 @@ Public Class GamesTests
         SignInRoot()
         OnUi(Sub()
                  Dim v = GamesTab().grid_games
-                 Assert.Equal({"3D", "2D", "3DX"}, Column(v, "gameid"))
-                 Assert.Equal({"ENABLED", "ENABLED", "DISABLED"}, Column(v, "status"))
+                 Assert.Equal({"3D", "2D", "3DX"}, CellValues(v, "gameid"))
+                 Assert.Equal({"ENABLED", "ENABLED", "DISABLED"}, CellValues(v, "status"))
                  Assert.Equal("Win Amount", v.Columns("winamount").Caption)
                  Assert.Equal("450.00", v.GetRowCellDisplayText(0, v.Columns("winamount")))
              End Sub)
@@ -43,9 +36,9 @@ Public Class GamesTests
         OnUi(Sub()
                  Dim d = GamesTab()
                  d.txtGameSearch.Text = "disab"
-                 Assert.Equal({"3DX"}, Column(d.grid_games, "gameid"))
+                 Assert.Equal({"3DX"}, CellValues(d.grid_games, "gameid"))
                  d.txtGameSearch.Text = "'2D%"
-                 Assert.Equal({"2D"}, Column(d.grid_games, "gameid"))
+                 Assert.Equal({"2D"}, CellValues(d.grid_games, "gameid"))
                  ' bs_games also carries the draw tab's bets, which have no status column for that filter.
                  d.main_draw.PerformClick()
                  Assert.Equal("", d.txtGameSearch.Text)
@@ -80,7 +73,7 @@ Public Class GamesTests
                  f.cmdSave.PerformClick()
                  Assert.Equal("Message: Game added.", LastMessage())
                  Assert.True(f.IsDisposed)
-                 Assert.Equal({"3D", "2D", "3DX", "4D"}, Column(d.grid_games, "gameid"))
+                 Assert.Equal({"3D", "2D", "3DX", "4D"}, CellValues(d.grid_games, "gameid"))
                  iconUrl = DataGameList.Select("gameid='4D'")(0)("icon_url").ToString()
                  ' Edit a game without images: its Load would otherwise fetch them with LoadAsync.
                  Dim e = telnotec.My.MyProject.Forms.frmGameInfo
@@ -141,7 +134,7 @@ Public Class GamesTests
                  Answer = DialogResult.Yes
                  d.context_game_delete.PerformClick()
                  Assert.Equal("Message: 3D Express has been deleted.", LastMessage())
-                 Assert.Equal({"3D", "2D"}, Column(d.grid_games, "gameid"))
+                 Assert.Equal({"3D", "2D"}, CellValues(d.grid_games, "gameid"))
              End Sub)
         Assert.Equal(2, Games.FetchGames().Rows.Count)
     End Sub
@@ -176,7 +169,7 @@ Public Class GamesTests
                  Dim f = telnotec.My.MyProject.Forms.frmDrawSchedule
                  f.gameid = "3D"
                  f.Show()
-                 Assert.Equal({"2PM", "5PM", "9PM"}, Column(f.gridView1, "drawname"))
+                 Assert.Equal({"2PM", "5PM", "9PM"}, CellValues(f.gridView1, "drawname"))
                  ' The grid's embedded navigator (UseEmbeddedNavigator) adds a row.
                  f.gridControl1.Controls.Find("Append", True).OfType(Of Button)().First().PerformClick()
                  Assert.Equal(4, f.gridView1.RowCount)

@@ -57,25 +57,19 @@ Public Class ModulesTests
     Public Sub SearchBoxesDropQuotesBracketsAndWildcardsAndStillNarrowTheGrid()
         SignInRoot()
         OnUi(Sub()
-                 Dim d = Dashboard()
-                 d.Show()
-                 d.main_game.PerformClick()
+                 Dim d = OpenTab(Function(x) x.main_game)
                  Assert.Equal(3, d.grid_games.RowCount)
                  d.txtGameSearch.Text = "[express'"
-                 Assert.Equal({"3DX"}, Ids(d.grid_games, "gameid"))
+                 Assert.Equal({"3DX"}, Cells(d.grid_games, "gameid"))
                  d.txtGameSearch.Text = "%*'"
                  Assert.Equal(3, d.grid_games.RowCount)
                  d.main_operator.PerformClick()
                  d.txtOperatorSearch.Text = "bay'side"
-                 Assert.Equal({"OP2"}, Ids(d.grid_operators, "companyid"))
+                 Assert.Equal({"OP2"}, Cells(d.grid_operators, "companyid"))
                  d.sub_agent_management.PerformClick()
                  d.txtAgentSearch.Text = "dela ""cruz"
-                 Assert.Equal({"1001"}, Ids(d.grid_agents, "accountid"))
+                 Assert.Equal({"1001"}, Cells(d.grid_agents, "accountid"))
              End Sub)
         Assert.Empty(Messages)
     End Sub
-
-    Private Shared Function Ids(v As DevExpress.XtraGrid.Views.Grid.GridView, field As String) As String()
-        Return Enumerable.Range(0, v.RowCount).Select(Function(i) CStr(v.GetRowCellValue(i, field))).ToArray()
-    End Function
 End Class

@@ -94,8 +94,7 @@ Public Class OperatorsTests
         Admin.setAdminAccount(False, "", "Clerk Dela Cruz", "09170000001", "clerk@example.com", "clerk", "clerk1", False, False, False, False, "allow_operator=True,allow_area=False")
         OnUi(Sub()
                  Login.LoadProfileInformation(Login.LoginRequest("clerk", "clerk1"))
-                 Dim d = Dashboard()
-                 d.Show()
+                 Dim d = Shown()
                  Assert.True(d.main_operator.Visible)
                  Assert.False(d.main_area.Visible)
                  d.main_operator.PerformClick()
@@ -176,12 +175,8 @@ Public Class OperatorsTests
     ''' <summary>Root signs in and opens the Operators page from the dashboard's menu.</summary>
     Private Function OpenOperators() As MainDashboard
         SignInRoot()
-        Dim d = Dashboard()
-        OnUi(Sub()
-                 d.Show()
-                 d.main_operator.PerformClick()
-                 Messages.Clear()
-             End Sub)
+        Dim d = OpenTab(Function(x) x.main_operator)
+        OnUi(Sub() Messages.Clear())
         Return d
     End Function
 
@@ -194,29 +189,13 @@ Public Class OperatorsTests
         Return f
     End Function
 
-    Private Sub PressKey(f As Form, key As Keys)
-        GetType(Form).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, New Object() {New Message(), key})
-    End Sub
-
-    Private Function Grid(g As DevExpress.XtraGrid.GridControl) As DataGridView
-        Return g.Controls.OfType(Of DataGridView)().First(Function(x) x.Name <> "NewItemRow")
-    End Function
-
     ''' <summary>Types text into a cell as a user does; False when the grid refuses it.</summary>
-    Private Function TypeCell(g As DevExpress.XtraGrid.GridControl, row As Integer, field As String, text As String) As Boolean
+    Private Function TypeCell(g As GridControl, row As Integer, field As String, text As String) As Boolean
         Dim dgv = Grid(g)
         Dim cell = dgv(dgv.Columns(field).Index, row)
         If dgv.CurrentCell IsNot cell Then dgv.CurrentCell = cell
         If Not dgv.IsCurrentCellInEditMode Then dgv.BeginEdit(True)
         dgv.EditingControl.Text = text
         Return dgv.EndEdit()
-    End Function
-
-    Private Function Cells(v As DevExpress.XtraGrid.Views.Grid.GridView, field As String) As String()
-        Return Enumerable.Range(0, v.RowCount).Select(Function(i) v.GetRowCellValue(i, field).ToString()).ToArray()
-    End Function
-
-    Private Function Cells(t As DataTable, field As String) As String()
-        Return t.Rows.Cast(Of DataRow)().Select(Function(r) r(field).ToString()).ToArray()
     End Function
 End Class

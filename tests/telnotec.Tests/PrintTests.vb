@@ -5,8 +5,7 @@ Public Class PrintTests
     Public Sub EachListPrintsItsOwnGridUnderItsTitle()
         SignInRoot()
         OnUi(Sub()
-                 Dim d = Dashboard()
-                 d.Show()
+                 Dim d = Shown()
                  Dim screens As (Open As ToolStripItem, Print As ToolStripItem, Title As String, View As GridView)() = {(d.cmdAdminDashboard, d.sub_print_admin, "ADMIN ACCOUNTS", d.grid_admin),
                                 (d.main_operator, d.sub_print, "OPERATORS", d.grid_operators),
                                 (d.sub_agent_management, d.sub_print1, "AGENT ACCOUNTS", d.grid_agents),

@@ -6,9 +6,8 @@ Public Class ReportsTests
     Private Shared Function ReportTab(template As String) As MainDashboard
         selectedgame = "2D" ' the game last chosen on another tab
         SignInRoot()
-        Dim d = ResultsTests.Shown()
+        Dim d = OpenTab(Function(x) x.main_reports)
         OnUi(Sub()
-                 d.main_reports.PerformClick()
                  d.txtReportTemplate.EditValue = template
                  d.cb_reports_viewall.Checked = True
                  d.txtReportGame.EditValue = "3D"
@@ -33,7 +32,7 @@ Public Class ReportsTests
                  Assert.True(g.RowCount > 1)
                  Assert.Equal(Total(g, "Prize"), g.Columns("Prize").SummaryText)
                  Assert.Equal("", g.Columns("Combination").SummaryText)
-                 Dim status = Values(g, "Status")
+                 Dim status = Cells(g, "Status")
                  Assert.Equal(Color.ForestGreen, CellStyle(d.em_report, Array.IndexOf(status, "Claimed"), "Status").ForeColor)
                  Assert.Equal(Color.Red, CellStyle(d.em_report, Array.IndexOf(status, "Unclaimed"), "Status").ForeColor)
                  ' One draw only.
@@ -41,7 +40,7 @@ Public Class ReportsTests
                  d.txtReportDraw.Text = "5PM"
                  d.sub_report_refresh.PerformClick()
                  Assert.InRange(g.RowCount, 1, all - 1)
-                 Assert.All(Values(g, "Draw"), Sub(x) Assert.Equal("5PM", x))
+                 Assert.All(Cells(g, "Draw"), Sub(x) Assert.Equal("5PM", x))
              End Sub)
         Assert.Empty(Messages)
     End Sub
@@ -69,7 +68,7 @@ Public Class ReportsTests
                  d.txtReportDraw.CheckAll()
                  d.cmdLoadReport.PerformClick()
                  Assert.Equal(3, Messages.Count)
-                 Dim profit = Values(d.grid_report, "Profit")
+                 Dim profit = Cells(d.grid_report, "Profit")
                  Assert.Equal(Color.Red, CellStyle(d.em_report, Array.FindIndex(profit, Function(v) CDbl(v) < 0), "Profit").ForeColor)
                  Assert.Equal(Color.ForestGreen, CellStyle(d.em_report, Array.FindIndex(profit, Function(v) CDbl(v) > 0), "Profit").ForeColor)
              End Sub)
@@ -88,9 +87,9 @@ Public Class ReportsTests
                      Dim b = v.Gridview1
                      Assert.True(v.Visible)
                      Assert.Equal(g.GetRowCellValue(0, "Account Name"), v.txtAccountName.Text)
-                     Assert.Contains(CStr(g.GetRowCellValue(0, "Transaction No")), Values(b, "transactionno"))
-                     Assert.All(Values(b, "datedraw"), Sub(x) Assert.Equal(g.GetRowCellValue(0, "Date Draw"), x))
-                     Assert.All(Values(b, "draw"), Sub(x) Assert.Equal(g.GetRowCellValue(0, "Draw"), x))
+                     Assert.Contains(CStr(g.GetRowCellValue(0, "Transaction No")), Cells(b, "transactionno"))
+                     Assert.All(Cells(b, "datedraw"), Sub(x) Assert.Equal(g.GetRowCellValue(0, "Date Draw"), x))
+                     Assert.All(Cells(b, "draw"), Sub(x) Assert.Equal(g.GetRowCellValue(0, "Draw"), x))
                      Assert.Equal(Total(b, "winstraight"), b.Columns("winstraight").SummaryText)
                      ' The dates can be widened and the bets reloaded.
                      Dim one = b.RowCount
@@ -140,7 +139,7 @@ Public Class ReportsTests
                  d.cmdLoadReport.PerformClick()
                  Dim g = d.grid_report
                  captions = ShownCaptions(g)
-                 prizes = Values(g, "Prize")
+                 prizes = Cells(g, "Prize")
                  prizeTotal = g.Columns("Prize").SummaryText
                  SaveGridToXlsx(file, d.txtReportTemplate.Text & " " & d.txtReportDateFrom.Text & " - " & d.txtReportDateTo.Text, g)
              End Sub)
@@ -160,9 +159,8 @@ Public Class ReportsTests
     Public Sub SalesMenuItemsSetTheModeAndRunTheReportWithTotals()
         selectedgame = "2D"
         SignInRoot()
-        Dim d = ResultsTests.Shown()
+        Dim d = OpenTab(Function(x) x.cmdSalesByMunicipal)
         OnUi(Sub()
-                 d.cmdSalesByMunicipal.PerformClick()
                  Assert.Same(d.tabSales, d.MainTabControl.SelectedTabPage)
                  Assert.Equal("Error Message: Please select operator", LastMessage())
                  d.cb_sales_viewall.Checked = True
@@ -176,7 +174,7 @@ Public Class ReportsTests
 
                  d.cmdSalesByMunicipal.PerformClick()
                  Dim g = d.grid_sales
-                 Assert.Equal({"San Isidro", "Santa Cruz", "Mabini"}, Values(g, "filter").Distinct())
+                 Assert.Equal({"San Isidro", "Santa Cruz", "Mabini"}, Cells(g, "filter").Distinct())
                  Assert.Equal({"Municipal", "Total Profit"}, {g.Columns("filter").Caption, g.Columns("profit").Caption})
                  Dim gross = g.Columns("totalbet").SummaryText
                  Assert.Equal(Total(g, "totalbet"), gross)
@@ -186,14 +184,14 @@ Public Class ReportsTests
                  Assert.Equal({"Teller", "Coordinator", "Total Remittance"}, {g.Columns("filter").Caption, g.Columns("coordinator").Caption, g.Columns("remittance").Caption})
                  Assert.Equal(gross, g.Columns("totalbet").SummaryText)
                  Assert.Equal(Total(g, "remittance"), g.Columns("remittance").SummaryText)
-                 Assert.Equal(Color.Red, CellStyle(d.em_sales, Array.FindIndex(Values(g, "remittance"), Function(v) CDbl(v) < 0), "remittance").ForeColor)
+                 Assert.Equal(Color.Red, CellStyle(d.em_sales, Array.FindIndex(Cells(g, "remittance"), Function(v) CDbl(v) < 0), "remittance").ForeColor)
 
                  ' Consolidated: one row per teller over the whole range, same totals.
                  Dim perDraw = g.RowCount
                  d.cb_consolidated.Checked = True
                  d.sub_sales_refresh.PerformClick()
                  Assert.InRange(g.RowCount, 1, perDraw - 1)
-                 Assert.Equal(g.RowCount, Values(g, "filter").Distinct().Count())
+                 Assert.Equal(g.RowCount, Cells(g, "filter").Distinct().Count())
                  Assert.Equal(gross, g.Columns("totalbet").SummaryText)
              End Sub)
         Assert.Empty(Messages)

@@ -4,9 +4,8 @@ Public Class ResultsTests
     ''' <summary>Root signed in, the dashboard shown, the result tab loaded for 3D over the last four days.</summary>
     Private Shared Function ResultTab() As MainDashboard
         SignInRoot()
-        Dim d = Shown()
+        Dim d = OpenTab(Function(x) x.main_result)
         OnUi(Sub()
-                 d.main_result.PerformClick()
                  d.txtResultGame.EditValue = "3D"
                  d.txtResultDateFrom.EditValue = Today.AddDays(-3)
                  d.cmdResultLoadReports.PerformClick()
@@ -14,46 +13,16 @@ Public Class ResultsTests
         Return d
     End Function
 
-    ''' <summary>The dashboard's default instance of the UI thread, shown.</summary>
-    Friend Shared Function Shown() As MainDashboard
-        Dim d As MainDashboard = Nothing
-        OnUi(Sub()
-                 d = Dashboard()
-                 d.Show()
-             End Sub)
-        Return d
-    End Function
-
-    Friend Shared Function Values(view As GridView, field As String) As String()
-        Return Enumerable.Range(0, view.RowCount).Select(Function(r) CStr(view.GetRowCellValue(r, field))).ToArray()
-    End Function
-
-    Friend Shared Function Total(view As GridView, field As String) As String
-        Return Values(view, field).Sum(Function(v) CDbl(v)).ToString("n2")
-    End Function
-
-    ''' <summary>The style the grid paints a cell with, after the form's RowCellStyle handler.</summary>
-    Friend Shared Function CellStyle(grid As GridControl, row As Integer, field As String) As DataGridViewCellStyle
-        Dim dgv = grid.Controls.OfType(Of DataGridView).First()
-        Dim col = dgv.Columns.Cast(Of DataGridViewColumn).First(Function(c) CType(c.Tag, Columns.GridColumn).FieldName = field)
-        Dim style As DataGridViewCellStyle = Nothing
-        Dim look As DataGridViewCellFormattingEventHandler = Sub(s, e) If e.RowIndex = row AndAlso e.ColumnIndex = col.Index Then style = e.CellStyle
-        AddHandler dgv.CellFormatting, look
-        Dim shown = dgv(col.Index, row).FormattedValue
-        RemoveHandler dgv.CellFormatting, look
-        Return style
-    End Function
-
     <Fact>
     Public Sub GameResultsOfADateRangeShowWithStatusColoursAndTotals()
         Dim d = ResultTab()
         OnUi(Sub()
                  Dim g = d.grid_result
-                 Assert.Equal({"10", "9", "8", "7", "6", "5", "4", "3", "2", "1"}, Values(g, "id"))
+                 Assert.Equal({"10", "9", "8", "7", "6", "5", "4", "3", "2", "1"}, Cells(g, "id"))
                  Assert.Equal("Total Hits", g.Columns("totalwin").Caption)
                  Assert.Equal(ColorTranslator.FromHtml("#38a848"), CellStyle(d.em_result, 2, "status").BackColor)
                  Assert.Equal(ColorTranslator.FromHtml("#ff8e1c"), CellStyle(d.em_result, 1, "status").BackColor)
-                 Dim losing = Array.FindIndex(Values(g, "profit"), Function(v) CDbl(v) < 0)
+                 Dim losing = Array.FindIndex(Cells(g, "profit"), Function(v) CDbl(v) < 0)
                  Assert.Equal(Color.Red, CellStyle(d.em_result, losing, "profit").ForeColor)
                  Assert.Equal(Color.ForestGreen, CellStyle(d.em_result, 1, "profit").ForeColor)
                  For Each f In {"totalbet", "totalwin", "profit"}
@@ -63,7 +32,7 @@ Public Class ResultsTests
                  d.txtResultDateFrom.EditValue = Today.AddDays(5)
                  d.txtResultDateTo.EditValue = Today.AddDays(6)
                  d.sub_result_refresh.PerformClick()
-                 Assert.Equal({"No record found!"}, Values(g, "Message"))
+                 Assert.Equal({"No record found!"}, Cells(g, "Message"))
              End Sub)
         Assert.Empty(Messages)
     End Sub
@@ -79,8 +48,8 @@ Public Class ResultsTests
                  Try
                      Dim b = v.Gridview1
                      Assert.True(v.Visible AndAlso b.RowCount > 1)
-                     Assert.All(Values(b, "datedraw"), Sub(x) Assert.Equal(g.GetRowCellValue(2, "datedraw"), x))
-                     Assert.All(Values(b, "draw"), Sub(x) Assert.Equal("5PM", x))
+                     Assert.All(Cells(b, "datedraw"), Sub(x) Assert.Equal(g.GetRowCellValue(2, "datedraw"), x))
+                     Assert.All(Cells(b, "draw"), Sub(x) Assert.Equal("5PM", x))
                      Assert.True(b.Columns("straightwin").Visible)
                      Assert.Equal("Win Straight", b.Columns("straightwin").Caption)
                      ' The draw's totals, summed by the server per result, match the bets' footer.
@@ -93,11 +62,6 @@ Public Class ResultsTests
              End Sub)
     End Sub
 
-    ''' <summary>The lines POSPrint last sent to the receipt printer (POSPrinterSetup keeps them for its PrintPage).</summary>
-    Private Shared Function Receipt() As List(Of String)
-        Return CType(GetType(MainModule).Assembly.GetType("telnotec.POSPrinterSetup").GetField("printLines", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), List(Of String))
-    End Function
-
     <Fact>
     Public Sub PendingResultsAreDeclinedOrConfirmedWithAWinningBetsReceipt()
         ResultTab()
@@ -108,7 +72,7 @@ Public Class ResultsTests
                  Try
                      p.Show()
                      Dim g = p.grid_result
-                     Assert.Equal({"9", "10", "19"}, Values(g, "id"))
+                     Assert.Equal({"9", "10", "19"}, Cells(g, "id"))
                      Assert.Equal("Total Straight", g.Columns("totaltarget").Caption)
                      Assert.Equal(Total(g, "totaltarget"), g.Columns("totaltarget").SummaryText)
 
@@ -119,7 +83,7 @@ Public Class ResultsTests
                      Answer = DialogResult.Yes
                      p.context_delete_admin.PerformClick()
                      Assert.Equal("Message: Result 31-28 declined.", LastMessage())
-                     Assert.Equal({"9", "10"}, Values(g, "id"))
+                     Assert.Equal({"9", "10"}, Cells(g, "id"))
 
                      g.FocusedRowHandle = 0
                      c = telnotec.My.MyProject.Forms.frmConfirmResult
@@ -140,7 +104,7 @@ Public Class ResultsTests
                      Dim winners = LastMessage().Split(" "c)(4)
                      Assert.Equal("Message: Result 1-7-4 confirmed. " & winners & " winner(s).", LastMessage())
                      Assert.True(c.IsDisposed)
-                     Assert.Equal({"10"}, Values(g, "id"))
+                     Assert.Equal({"10"}, Cells(g, "id"))
 
                      Dim lines = Receipt()
                      Assert.Equal("Winning Bets Summary", lines(2).Trim())

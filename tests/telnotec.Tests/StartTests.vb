@@ -131,15 +131,6 @@ Public Class StartTests
              End Sub)
     End Sub
 
-    ''' <summary>Types the user name and password into the login window and presses its button (on the UI thread).</summary>
-    Private Shared Sub SignIn(user As String, password As String)
-        Dim f = telnotec.My.MyProject.Forms.frmLogin
-        f.Show()
-        f.txtUsername.Text = user
-        f.txtPassword.Text = password
-        f.cmdLogin.PerformClick()
-    End Sub
-
     <Fact>
     Public Sub LoginWindowRefusesEmptyFieldsAndAWrongPassword()
         Begin()

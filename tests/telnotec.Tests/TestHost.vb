@@ -102,4 +102,79 @@ Public Module TestHost
     Public Function LastMessage() As String
         Return If(Messages.Count = 0, "", Messages(Messages.Count - 1))
     End Function
+
+    ''' <summary>Types the user name and password into the login window and presses its button.</summary>
+    Public Sub SignIn(user As String, password As String)
+        OnUi(Sub()
+                 Dim f = telnotec.My.MyProject.Forms.frmLogin
+                 f.Show()
+                 f.txtUsername.Text = user
+                 f.txtPassword.Text = password
+                 f.cmdLogin.PerformClick()
+             End Sub)
+    End Sub
+
+    ''' <summary>The dashboard's default instance of the UI thread, shown.</summary>
+    Public Function Shown() As MainDashboard
+        Dim d As MainDashboard = Nothing
+        OnUi(Sub()
+                 d = Dashboard()
+                 d.Show()
+             End Sub)
+        Return d
+    End Function
+
+    ''' <summary>The dashboard shown, with the menu item that opens a tab clicked.</summary>
+    Public Function OpenTab(item As Func(Of MainDashboard, ToolStripItem)) As MainDashboard
+        Dim d = Shown()
+        OnUi(Sub() item(d).PerformClick())
+        Return d
+    End Function
+
+    ''' <summary>The values of one field over a grid view's rows, in row order.</summary>
+    Public Function CellValues(view As GridView, field As String) As Object()
+        Return Enumerable.Range(0, view.RowCount).Select(Function(r) view.GetRowCellValue(r, field)).ToArray()
+    End Function
+
+    ''' <summary>The values of one field over a grid view's rows, as text.</summary>
+    Public Function Cells(view As GridView, field As String) As String()
+        Return CellValues(view, field).Select(Function(x) CStr(x)).ToArray()
+    End Function
+
+    ''' <summary>The values of one field over a table's rows, as text.</summary>
+    Public Function Cells(table As DataTable, field As String) As String()
+        Return table.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(field))).ToArray()
+    End Function
+
+    ''' <summary>The sum of one field over a grid view's rows, as its footer shows it.</summary>
+    Public Function Total(view As GridView, field As String) As String
+        Return Cells(view, field).Sum(Function(v) CDbl(v)).ToString("n2")
+    End Function
+
+    ''' <summary>The grid control's own grid (not its new-item strip).</summary>
+    Public Function Grid(g As GridControl) As DataGridView
+        Return g.Controls.OfType(Of DataGridView)().First(Function(x) x.Name <> "NewItemRow")
+    End Function
+
+    ''' <summary>The style the grid paints a cell with, after the form's RowCellStyle handler.</summary>
+    Public Function CellStyle(g As GridControl, row As Integer, field As String) As DataGridViewCellStyle
+        Dim dgv = Grid(g)
+        Dim col = dgv.Columns.Cast(Of DataGridViewColumn).First(Function(c) CType(c.Tag, Columns.GridColumn).FieldName = field)
+        Dim style As DataGridViewCellStyle = Nothing
+        Dim look As DataGridViewCellFormattingEventHandler = Sub(s, e) If e.RowIndex = row AndAlso e.ColumnIndex = col.Index Then style = e.CellStyle
+        AddHandler dgv.CellFormatting, look
+        Dim unused = dgv(col.Index, row).FormattedValue
+        RemoveHandler dgv.CellFormatting, look
+        Return style
+    End Function
+
+    ''' <summary>Sends a key to the form's ProcessCmdKey, as a key press reaches its shortcuts.</summary>
+    Public Sub PressKey(f As Form, key As Keys)
+        GetType(Form).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, New Object() {New Message(), key})
+    End Sub
+
+    ''' <summary>The receipt lines POSPrint last sent to the printer (POSPrinterSetup keeps them for its PrintPage).</summary>
+    Public Function Receipt() As List(Of String)
+        Return CType(GetType(MainModule).Assembly.GetType("telnotec.POSPrinterSetup").GetField("printLines", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), List(Of String))
+    End Function
 End Module

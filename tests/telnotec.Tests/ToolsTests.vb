@@ -40,13 +40,13 @@ Public Class ToolsTests
                      f.cmdResultLoadReports.PerformClick()
                      Dim g = f.grid_result
                      Assert.Equal(10, g.RowCount)
-                     g.FocusedRowHandle = Array.IndexOf(Values(g, "id"), "8")
+                     g.FocusedRowHandle = Array.IndexOf(Cells(g, "id"), "8")
                      Assert.True(CDbl(g.GetRowCellValue(g.FocusedRowHandle, "totalwin")) > 0)
                      f.cmdRestorBets.PerformClick()
                      r = telnotec.My.MyProject.Forms.frmErrorRestoreBets
                      Assert.True(r.Visible AndAlso r.Gridview1.RowCount > 1)
-                     Assert.All(Values(r.Gridview1, "datedraw"), Sub(x) Assert.Equal(day, x))
-                     Assert.All(Values(r.Gridview1, "draw"), Sub(x) Assert.Equal("5PM", x))
+                     Assert.All(Cells(r.Gridview1, "datedraw"), Sub(x) Assert.Equal(day, x))
+                     Assert.All(Cells(r.Gridview1, "draw"), Sub(x) Assert.Equal("5PM", x))
                      Answer = DialogResult.No
                      r.cmdResultLoadReports.PerformClick()
                      Assert.Equal(10, g.RowCount)
@@ -55,7 +55,7 @@ Public Class ToolsTests
                      Assert.Equal("Message: Bets of " & day & " 5PM restored; the result 0-1-4 was removed.", LastMessage())
                      Assert.True(r.IsDisposed)
                      Assert.Equal(9, g.RowCount)
-                     Assert.DoesNotContain("8", Values(g, "id"))
+                     Assert.DoesNotContain("8", Cells(g, "id"))
                  Finally
                      If r IsNot Nothing AndAlso Not r.IsDisposed Then r.Close()
                      f.Close()
@@ -84,7 +84,7 @@ Public Class ToolsTests
                      t.txtResultDateFrom.EditValue = Today.AddDays(-3)
                      t.cmdResultLoadReports.PerformClick()
                      Dim g = t.grid_result
-                     Dim draws = Values(g, "drawdate").Zip(Values(g, "draw"), Function(x, y) x & " " & y).ToList()
+                     Dim draws = Cells(g, "drawdate").Zip(Cells(g, "draw"), Function(x, y) x & " " & y).ToList()
                      Assert.Contains(day & " 5PM", draws)
                      Assert.Equal(draws.Count, draws.Distinct().Count())
                      g.FocusedRowHandle = draws.IndexOf(day & " 5PM")
@@ -97,11 +97,11 @@ Public Class ToolsTests
                      s.txtOperator.EditValue = "OP2"
                      s.cmdSave.PerformClick()
                      Assert.Matches("^Message: \d+ bet\(s\) transferred from Northern Star Gaming Corp to Bayside Amusement Inc\.$", LastMessage())
-                     Assert.DoesNotContain(day & " 5PM", Values(g, "drawdate").Zip(Values(g, "draw"), Function(x, y) x & " " & y))
+                     Assert.DoesNotContain(day & " 5PM", Cells(g, "drawdate").Zip(Cells(g, "draw"), Function(x, y) x & " " & y))
                      Assert.Equal(draws.Count - 1, g.RowCount)
                      t.txtOperator.EditValue = "OP2"
                      t.cmdResultLoadReports.PerformClick()
-                     Assert.Contains(day & " 5PM", Values(g, "drawdate").Zip(Values(g, "draw"), Function(x, y) x & " " & y))
+                     Assert.Contains(day & " 5PM", Cells(g, "drawdate").Zip(Cells(g, "draw"), Function(x, y) x & " " & y))
                  Finally
                      If s IsNot Nothing AndAlso Not s.IsDisposed Then s.Close()
                      t.Close()
