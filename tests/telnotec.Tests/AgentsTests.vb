@@ -20,13 +20,8 @@ Public Class AgentsTests
 
     ''' <summary>The colour and font style the grid paints a cell with.</summary>
     Private Shared Function Look(d As MainDashboard, accountid As String, field As String) As String
-        Dim dgv = Grid(d.em_agents)
-        Dim seen = ""
-        Dim h As DataGridViewCellFormattingEventHandler = Sub(s, e) seen = e.CellStyle.ForeColor.Name & " " & If(e.CellStyle.Font, dgv.Font).Style.ToString()
-        AddHandler dgv.CellFormatting, h
-        Dim unused = dgv.Rows(RowOf(d.grid_agents, accountid)).Cells(field).FormattedValue
-        RemoveHandler dgv.CellFormatting, h
-        Return seen
+        Dim style = CellStyle(d.em_agents, RowOf(d.grid_agents, accountid), field)
+        Return style.ForeColor.Name & " " & If(style.Font, Grid(d.em_agents).Font).Style.ToString()
     End Function
 
     <Fact>
