@@ -12,7 +12,8 @@ Imports System.Windows.Forms
 Module Bets
 
     ''' <summary>
-    ''' Returns the shared DataGameBets table, or Nothing if the request or parsing throws.
+    ''' Returns the shared DataGameBets table, or Nothing if the request or parsing throws or the
+    ''' reply is not OK.
     ''' </summary>
     Public Function FetchCurrentDrawBets(operatorid As String, gameid As String, report As String, datedraw As String, draw As String) As DataTable
         Try
@@ -42,17 +43,18 @@ Module Bets
                     DataGameBets = ConvertJsonToData(JsonToken(result_, "game_bets"))
                 ElseIf JsonToken(result_, "status") = "ERROR" Then
                     ' Only these three codes end the program. End stops the process at once,
-                    ' without form closing events or pending cleanup. Any other error code falls
-                    ' through silently.
+                    ' without form closing events or pending cleanup. Any other error code shows
+                    ' the server's message.
                     If JsonToken(result_, "errorcode") = "session" Or JsonToken(result_, "errorcode") = "maintenance" Or JsonToken(result_, "errorcode") = "blocked" Then
                         XtraMessage(JsonToken(result_, "message"), MessageBoxIcon.Error)
                         End
                     End If
+                    XtraMessage(JsonToken(result_, "message"), MessageBoxIcon.Error)
                 End If
             End If
-            ' After an ERROR or any unknown status, this returns whatever DataGameBets already
-            ' held from an earlier call.
-            Return DataGameBets
+            ' After an ERROR or any unknown status, this returns Nothing, not the bets of an
+            ' earlier call.
+            Return If(JsonToken(result_, "status") = "OK", DataGameBets, Nothing)
         Catch ex As Exception
             ' Network failures, HTTP error statuses raised by WebClient and parse errors all land
             ' here. Callers must handle Nothing.
@@ -84,9 +86,10 @@ Module Bets
                         XtraMessage(JsonToken(result_, "message"), MessageBoxIcon.Error)
                         End
                     End If
+                    XtraMessage(JsonToken(result_, "message"), MessageBoxIcon.Error)
                 End If
             End If
-            Return DataGameBets
+            Return If(JsonToken(result_, "status") = "OK", DataGameBets, Nothing)
         Catch ex As Exception
             XtraMessage(ex.Message, MessageBoxIcon.Error)
             Return Nothing
@@ -119,9 +122,10 @@ Module Bets
                         XtraMessage(JsonToken(result_, "message"), MessageBoxIcon.Error)
                         End
                     End If
+                    XtraMessage(JsonToken(result_, "message"), MessageBoxIcon.Error)
                 End If
             End If
-            Return DataGameBets
+            Return If(JsonToken(result_, "status") = "OK", DataGameBets, Nothing)
         Catch ex As Exception
             XtraMessage(ex.Message, MessageBoxIcon.Error)
             Return Nothing

@@ -338,11 +338,12 @@ Module Games
                         XtraMessage(JsonToken(json, "message"), MessageBoxIcon.Error)
                         End
                     End If
+                    XtraMessage(JsonToken(json, "message"), MessageBoxIcon.Error)
                 End If
             End If
-            ' A non-fatal ERROR returns the previous DataGameLimit, which may belong to a
-            ' different operator or game.
-            Return DataGameLimit
+            ' A non-fatal ERROR returns Nothing, since DataGameLimit may belong to a different
+            ' operator or game.
+            Return If(JsonToken(json, "status") = "OK", DataGameLimit, Nothing)
         Catch ex As Exception
             XtraMessage(ex.Message, MessageBoxIcon.Error)
             Return Nothing
@@ -387,7 +388,7 @@ Module Games
 
     ''' <summary>
     ''' Loads sold-out numbers for one operator and game into DataGameSoldout. After a non-fatal
-    ''' ERROR the previous table is returned.
+    ''' ERROR Nothing is returned.
     ''' </summary>
     Public Function FetchGameSoldout(ByVal operatorid As String, ByVal gameid As String) As DataTable
         Try
@@ -411,9 +412,10 @@ Module Games
                         XtraMessage(JsonToken(json, "message"), MessageBoxIcon.Error)
                         End
                     End If
+                    XtraMessage(JsonToken(json, "message"), MessageBoxIcon.Error)
                 End If
             End If
-            Return DataGameSoldout
+            Return If(JsonToken(json, "status") = "OK", DataGameSoldout, Nothing)
         Catch ex As Exception
             XtraMessage(ex.Message, MessageBoxIcon.Error)
             Return Nothing

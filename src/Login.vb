@@ -10,6 +10,7 @@ Module Login
             collection.Add("userid", globaluserid)
             collection.Add("sessionid", globalSessionid)
             collection.Add("fullname", fullname)
+            collection.Add("address", address)
             collection.Add("emailaddress", emailaddress)
             collection.Add("mobilenumber", mobilenumber)
             collection.Add("password", password)

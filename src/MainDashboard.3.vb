@@ -192,16 +192,19 @@ Partial Public Class MainDashboard
     End Sub
 
     Private Sub context_edit_admin_Click(sender As Object, e As EventArgs) Handles context_edit_admin.Click
+        If grid_admin.GetRowCellValue(grid_admin.FocusedRowHandle, "id") Is Nothing Then Exit Sub
         frmAdminInfo.edit = True
         frmAdminInfo.id = grid_admin.GetRowCellValue(grid_admin.FocusedRowHandle, "id").ToString
         frmAdminInfo.ShowDialog()
     End Sub
     Private Sub context_delete_admin_Click(sender As Object, e As EventArgs) Handles context_delete_admin.Click
+        If grid_admin.GetRowCellValue(grid_admin.FocusedRowHandle, "id") Is Nothing Then Exit Sub
         If XtraMessageBox.Show("Are you sure you want to Continue?", "Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             showLoading()
             If IsConnectionAvailable() Then
                 ' The id is read from the row focused when the click happens.
                 Dim data As JObject = Admin.DeleteAdmin(grid_admin.GetRowCellValue(grid_admin.FocusedRowHandle, "id").ToString)
+                hideLoading()
                 If data IsNot Nothing Then
                     hideLoading()
                     If JsonToken(data, "status") = "OK" Then
@@ -244,7 +247,7 @@ Partial Public Class MainDashboard
                 showLoading()
                 If IsConnectionAvailable() Then
                     Dim result As JObject = Admin.setUnblockAdmin(accountid, Fullname)
-                    showLoading()
+                    hideLoading()
                     If result IsNot Nothing Then
                         hideLoading()
                         If JsonToken(result, "status") = "OK" Then
@@ -371,6 +374,7 @@ Partial Public Class MainDashboard
             XtraMessageBox.Show("Access not allowed", "Error Message", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return
         End If
+        If grid_operators.GetRowCellValue(grid_operators.FocusedRowHandle, "spillover") Is Nothing Then Return
         ' Spill-over operators have no combination limit screen. The text-to-Boolean rule is the
         ' same as for "blocked".
         Dim spillover As Boolean = grid_operators.GetRowCellValue(grid_operators.FocusedRowHandle, "spillover").ToString
@@ -398,6 +402,7 @@ Partial Public Class MainDashboard
             XtraMessageBox.Show("Access not allowed", "Error Message", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return
         End If
+        If grid_operators.GetRowCellValue(grid_operators.FocusedRowHandle, "spillover") Is Nothing Then Return
         Dim spillover As Boolean = grid_operators.GetRowCellValue(grid_operators.FocusedRowHandle, "spillover").ToString
         ' Spill-over operators have no sold-out screen.
         If spillover Then

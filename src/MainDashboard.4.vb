@@ -288,6 +288,7 @@ Partial Public Class MainDashboard
             XtraMessageBox.Show("Access not allowed", "Error Message", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
+        If grid_agents.GetRowCellValue(grid_agents.FocusedRowHandle, "accountid") Is Nothing Then Exit Sub
         If XtraMessageBox.Show("Are you sure you want to Continue?", "Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
             Call MainModule.showLoading()
             If IsConnectionAvailable() Then
@@ -331,6 +332,7 @@ Partial Public Class MainDashboard
     End Sub
 
     Private Sub cmdAgentChangeOperator_Click(sender As Object, e As EventArgs) Handles cmdAgentChangeOperator.Click
+        If grid_agents.GetRowCellValue(grid_agents.FocusedRowHandle, "operatorid") Is Nothing Then Exit Sub
         frmSelectOperator.mode = "agent"
         ' The focused row's current operator is passed to the selector. The selector is non-modal
         ' and is reused if it is already open.
@@ -347,6 +349,8 @@ Partial Public Class MainDashboard
         ' This builds a semicolon-terminated id list. With accounts 101 and 205 selected it sends
         ' "101;205;". With no rows selected it sends "".
         For i = 0 To grid_agents.SelectedRowsCount - 1
+            ' A selected group row has no account of its own.
+            If grid_agents.GetRowCellValue(grid_agents.GetSelectedRows()(i), "accountid") Is Nothing Then Continue For
             multiagents &= grid_agents.GetRowCellValue(grid_agents.GetSelectedRows()(i), "accountid").ToString() & ";"
         Next
 
@@ -478,6 +482,7 @@ Partial Public Class MainDashboard
             XtraMessageBox.Show("Access not allowed", "Error Message", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
+        If grid_games.GetRowCellValue(grid_games.FocusedRowHandle, "gameid") Is Nothing Then Exit Sub
         ' The draw dialog opens for the game in the focused row.
         frmCurrentDraw.gameid = grid_games.GetRowCellValue(grid_games.FocusedRowHandle, "gameid").ToString()
         frmCurrentDraw.ShowDialog()
@@ -488,6 +493,7 @@ Partial Public Class MainDashboard
             XtraMessageBox.Show("Access not allowed", "Error Message", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
+        If grid_games.GetRowCellValue(grid_games.FocusedRowHandle, "gameid") Is Nothing Then Exit Sub
         frmDrawSchedule.gameid = grid_games.GetRowCellValue(grid_games.FocusedRowHandle, "gameid").ToString()
         frmDrawSchedule.ShowDialog()
     End Sub
@@ -497,6 +503,7 @@ Partial Public Class MainDashboard
             XtraMessageBox.Show("Access not allowed", "Error Message", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
+        If grid_games.GetRowCellValue(grid_games.FocusedRowHandle, "gameid") Is Nothing Then Exit Sub
         frmGameInfo.edit = True
         ' Edit mode loads the game by the gameid of the focused row.
         frmGameInfo.id = grid_games.GetRowCellValue(grid_games.FocusedRowHandle, "gameid").ToString()

@@ -59,10 +59,10 @@ Partial Public Class MainDashboard
                 Else
                     XtraMessage(JsonToken(j, "message"), MessageBoxIcon.Error)
                 End If
-            Else
-                hideLoading()
-                XtraMessageBox.Show("No network connection! Please try again", "Error Message", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
+        Else
+            hideLoading()
+            XtraMessageBox.Show("No network connection! Please try again", "Error Message", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
     End Sub
     ''' <summary>
@@ -169,6 +169,7 @@ Partial Public Class MainDashboard
         If MainTabControl.SelectedTabPage Is tabResult Then
             ' LoadReportInfo runs before the form is shown, so a window that is already open is
             ' refreshed to the newly focused row and brought to the front.
+            If grid_result.GetRowCellValue(grid_result.FocusedRowHandle, "id") Is Nothing Then Exit Sub
             frmViewResultbets.id = grid_result.GetRowCellValue(grid_result.FocusedRowHandle, "id").ToString
             frmViewResultbets.LoadReportInfo()
             If frmViewResultbets.Visible Then
@@ -180,6 +181,7 @@ Partial Public Class MainDashboard
             ' These values are read from the focused report row by column name, so this action
             ' depends on the template producing "userid", "Account Name", "Date Draw" and "Draw"
             ' columns.
+            If grid_report.GetRowCellValue(grid_report.FocusedRowHandle, "userid") Is Nothing Then Exit Sub
             frmViewAccountBets.userid = grid_report.GetRowCellValue(grid_report.FocusedRowHandle, "userid").ToString
             frmViewAccountBets.fullname = grid_report.GetRowCellValue(grid_report.FocusedRowHandle, "Account Name").ToString
             frmViewAccountBets.gameid = txtReportGame.EditValue
@@ -341,7 +343,7 @@ Partial Public Class MainDashboard
                                             If align = "center" Then
                                                 XgridColAlign({fieldname}, grid_report, DevExpress.Utils.HorzAlignment.Center)
                                             ElseIf align = "right" Then
-                                                XgridColAlign({fieldname}, grid_report, DevExpress.Utils.HorzAlignment.Center)
+                                                XgridColAlign({fieldname}, grid_report, DevExpress.Utils.HorzAlignment.Far)
                                                 XgridColCurrency({fieldname}, grid_report)
                                                 XgridGeneralSummaryCurrency({fieldname}, grid_report)
                                             End If
@@ -353,6 +355,7 @@ Partial Public Class MainDashboard
                                 XgridColMemo({rstringcolumn}, grid_report)
 
 
+                                RemoveHandler grid_report.PopupMenuShowing, AddressOf gridview_PopupMenuShowing
                                 AddHandler grid_report.PopupMenuShowing, AddressOf gridview_PopupMenuShowing
 
 

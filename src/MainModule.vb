@@ -427,8 +427,9 @@ Module MainModule
                 Dim vals(columns.Count - 1) As Object
                 For i = 0 To columns.Count - 1
                     ' Every value is turned into trimmed text and left for the typed column to
-                    ' convert.
-                    vals(i) = item(columns(i)).ToString.TrimEnd()
+                    ' convert. A missing key or a null is "" in a text column and DBNull in a typed one.
+                    Dim v As JToken = item(columns(i))
+                    vals(i) = If(v Is Nothing OrElse v.Type = JTokenType.Null, If(dt.Columns(columns(i)).DataType Is GetType(String), "", DBNull.Value), v.ToString.TrimEnd())
 
                 Next
                 dt.Rows.Add(vals)

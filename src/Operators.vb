@@ -112,13 +112,12 @@ Module Operators
             parameters.Add("companyid", companyid)
             parameters.Add("companyname", companyname)
             parameters.Add("shortname", shortname)
-            ' The Double and Boolean arguments are converted to strings implicitly. Booleans go as
-            ' "True" or "False", and doubles use the current culture's decimal separator, so 2.5
-            ' is sent as "2,5" on a comma-decimal system.
-            parameters.Add("minbet", minbet)
-            parameters.Add("maxbet", maxbet)
-            parameters.Add("straightlimit", straightlimit)
-            parameters.Add("rumblelimit", rumblelimit)
+            ' Booleans are converted to strings implicitly and go as "True" or "False". Doubles go
+            ' with a point as the decimal separator, so 2.5 is sent as "2.5" on any system.
+            parameters.Add("minbet", minbet.ToString(Globalization.CultureInfo.InvariantCulture))
+            parameters.Add("maxbet", maxbet.ToString(Globalization.CultureInfo.InvariantCulture))
+            parameters.Add("straightlimit", straightlimit.ToString(Globalization.CultureInfo.InvariantCulture))
+            parameters.Add("rumblelimit", rumblelimit.ToString(Globalization.CultureInfo.InvariantCulture))
             parameters.Add("active", active)
             parameters.Add("spillover", spillover)
             parameters.Add("userid", globaluserid)

@@ -10,7 +10,7 @@ Module Result
 
     ''' <summary>
     ''' Loads results for one game and date range into DataGameResult. A reply that is not OK
-    ''' returns the previously stored table unchanged.
+    ''' leaves the stored table unchanged and returns Nothing.
     ''' </summary>
     Public Function FetchGameResult(gameid As String, date_from As String, date_to As String) As DataTable
         Try
@@ -34,9 +34,10 @@ Module Result
                         XtraMessage(JsonToken(obj, "message"), MessageBoxIcon.Error)
                         End
                     End If
+                    XtraMessage(JsonToken(obj, "message"), MessageBoxIcon.Error)
                 End If
             End If
-            Return DataGameResult
+            Return If(JsonToken(obj, "status") = "OK", DataGameResult, Nothing)
         Catch ex As Exception
             ' Any exception, including a reply that is not a JSON object, shows the message and
             ' returns Nothing.

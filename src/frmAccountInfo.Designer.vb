@@ -102,7 +102,7 @@ Partial Class frmAccountInfo
         Me.txtMobile.Properties.AppearanceFocused.Options.UseBackColor = True
         Me.txtMobile.Properties.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.HotFlat
         Me.txtMobile.Properties.Mask.EditMask = "\d*"
-        Me.txtMobile.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Simple
+        Me.txtMobile.Properties.Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.Regular
         Me.txtMobile.Properties.MaxLength = 13
         Me.txtMobile.Properties.Padding = New System.Windows.Forms.Padding(1)
         Me.txtMobile.Size = New System.Drawing.Size(237, 28)

@@ -111,6 +111,7 @@ Public Class frmAgentForApproval
     End Sub
 
     Private Sub context_delete_admin_Click(sender As Object, e As EventArgs) Handles context_delete_admin.Click
+        If gridview1.GetRowCellValue(gridview1.FocusedRowHandle, "accountid") Is Nothing Then Exit Sub
         Dim xMessage As DialogResult = XtraMessageBox.Show("Are you sure you want to continue Decline?", "Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If xMessage = Windows.Forms.DialogResult.Yes Then
             showLoading()
@@ -143,6 +144,7 @@ Public Class frmAgentForApproval
 
 
     Private Sub context_edit_admin_Click(sender As Object, e As EventArgs) Handles context_edit_admin.Click
+        If gridview1.GetRowCellValue(gridview1.FocusedRowHandle, "accountid") Is Nothing Then Exit Sub
         Dim xMessage As DialogResult = XtraMessageBox.Show("Are you sure you want to continue Approve?", "Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If xMessage = Windows.Forms.DialogResult.Yes Then
             showLoading()

@@ -243,7 +243,8 @@ Public Class frmAgentInfo
                     ' This local hides the coordinatorid field and is resolved from the displayed
                     ' full name, not from txtAgent.EditValue.
                     Dim coordinatorid As String = FetchComboBoxID(DataAgents, txtAgent.Text, "accountid", "fullname")
-                    Dim response As JObject = Agents.setAgentInfo(mode, accountid, txtFullname.Text, txtMobile.Text, CStr(radAccountType.EditValue), gencoorid, coordinatorid, CDbl(txtSharedCommission.Text), CDbl(txtDownlineWining3D.EditValue), CStr(txtOperator.EditValue), CStr(txtMunicipal.EditValue), CStr(txtBarangay.EditValue), booth_code.Text, agent_code.Text, txtUsername.Text, txtPassword.Text)
+                    Dim response As JObject = Agents.setAgentInfo(mode, accountid, txtFullname.Text, txtMobile.Text, CStr(radAccountType.EditValue), gencoorid, coordinatorid, CDbl(txtSharedCommission.EditValue), CDbl(txtDownlineWining3D.EditValue), CStr(txtOperator.EditValue), CStr(txtMunicipal.EditValue), CStr(txtBarangay.EditValue), booth_code.Text, agent_code.Text, txtUsername.Text, txtPassword.Text)
+                    hideLoading()
                     If response Is Nothing = False Then
                         hideLoading()
                         If JsonToken(response, "status") = "OK" Then

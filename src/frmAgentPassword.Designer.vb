@@ -109,7 +109,7 @@ Partial Class frmAgentPassword
         '
         'txtPassword
         '
-        Me.txtPassword.EditValue = "123456"
+        Me.txtPassword.EditValue = ""
         Me.txtPassword.EnterMoveNextControl = True
         Me.txtPassword.Location = New System.Drawing.Point(156, 78)
         Me.txtPassword.Name = "txtPassword"

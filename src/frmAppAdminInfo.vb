@@ -73,6 +73,7 @@ Public Class frmAppAdminInfo
                 If IsConnectionAvailable() = True Then
                     ''send data
                     Dim results = Admin.setAppAdminInfo(mode, accountid, txtFullname.Text, txtMobile.Text, txtUsername.Text, txtPassword.Text)
+                    hideLoading()
                     If results IsNot Nothing Then
                         hideLoading()
                         If JsonToken(results, "status") = "OK" Then

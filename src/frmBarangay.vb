@@ -98,6 +98,7 @@ Public Class frmBarangay
             Exit Sub
         End If
         If Gridview1.RowCount = 0 Then Exit Sub
+        If Gridview1.GetRowCellValue(Gridview1.FocusedRowHandle, "brgycode") Is Nothing Then Exit Sub
         Select Case XtraMessageBox.Show("Are you sure you want to Continue?", "Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             Case DialogResult.Yes
                 Call showLoading()
@@ -112,7 +113,7 @@ Public Class frmBarangay
                     Dim o As JObject = DeleteBarangay(v)
 
 
-                    Call showLoading()
+                    Call hideLoading()
                     If o IsNot Nothing Then
                         Call hideLoading()
 
@@ -155,6 +156,7 @@ Public Class frmBarangay
 
         If IsConnectionAvailable() = True Then
             Dim o As JObject = SetBarangay(mode, brgycode, txtMunicipal.EditValue, txtBarangay.Text)
+            Call hideLoading()
             If o IsNot Nothing Then
                 Call hideLoading()
 
@@ -183,6 +185,7 @@ Public Class frmBarangay
 
     Private Sub context_edit_Click(sender As Object, e As EventArgs) Handles context_edit.Click
         If Gridview1.RowCount = 0 Then Exit Sub
+        If Gridview1.GetRowCellValue(Gridview1.FocusedRowHandle, "brgycode") Is Nothing Then Exit Sub
         ' The code kept here is what Save sends with mode "edit".
         brgycode = Gridview1.GetRowCellValue(Gridview1.FocusedRowHandle, "brgycode").ToString
         txtBarangay.Text = Gridview1.GetRowCellValue(Gridview1.FocusedRowHandle, "barangay").ToString

@@ -60,9 +60,10 @@ Public Class frmConfigFile
         If result = System.Windows.Forms.DialogResult.OK Then
             For Each filePath In file1.FileNames
                 Dim fileSize As UInt32 = 0
-                stream = New System.IO.FileStream(filePath, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-                fileSize = stream.Length
                 Try
+                    stream = New System.IO.FileStream(filePath, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+                    fileSize = stream.Length
+                    stream.Close()
 
                     txtFilename.Text = filePath
                 Catch ex As System.Security.SecurityException

@@ -67,7 +67,7 @@ Public Class frmDrawSchedule
             DevModule.XtraFormatColumn("cutoffend", "Cutoff End", gridView1)
 
             gridView1.Columns("sequence").ColumnEdit = DevModule.ColumnEditText("\d", DevExpress.XtraEditors.Mask.MaskType.RegEx, 1)
-            gridView1.Columns("drawname").ColumnEdit = DevModule.ColumnEditText("[A-Z, 0-9]+", DevExpress.XtraEditors.Mask.MaskType.RegEx, 10)
+            gridView1.Columns("drawname").ColumnEdit = DevModule.ColumnEditText("[A-Z 0-9]+", DevExpress.XtraEditors.Mask.MaskType.RegEx, 10)
             ' Begin and end cutoffs follow a two-digit hh:mm:ss pattern, such as "08:30:00".
             gridView1.Columns("cutoffbegin").ColumnEdit = DevModule.ColumnEditText("\d\d:\d\d:\d\d", DevExpress.XtraEditors.Mask.MaskType.RegEx, 8)
             gridView1.Columns("cutoffend").ColumnEdit = DevModule.ColumnEditText("\d\d:\d\d:\d\d", DevExpress.XtraEditors.Mask.MaskType.RegEx, 8)
@@ -116,7 +116,7 @@ Public Class frmDrawSchedule
             XtraMessageBox.Show("Please select game type", "Error Message", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtGame.Focus()
             Return
-        ElseIf gridView1.RowCount = 1 Then
+        ElseIf gridView1.RowCount = 0 OrElse (gridView1.RowCount = 1 AndAlso gridView1.GetRowCellValue(0, "drawname").ToString = "") Then
             XtraMessageBox.Show("Please enter game schedule", "Error Message", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return
         End If

@@ -100,6 +100,7 @@ Public Class frmErrorPostingResult
 
         ' A row must be focused and the table must carry an id column; the value is read from the
         ' data, not from a visible caption.
+        If grid_result.GetRowCellValue(grid_result.FocusedRowHandle, "id") Is Nothing Then Exit Sub
         frmErrorRestoreBets.id = grid_result.GetRowCellValue(grid_result.FocusedRowHandle, "id").ToString
         ' Report info is reloaded before the visibility check, so an already open restore window
         ' also switches to the newly chosen draw.

@@ -39,7 +39,7 @@ Public Class frmErrorRestoreBets
     Sub LoadReportInfo()
         ' The caller must set id before the form loads. If several rows match, the last row's
         ' gameid, datedraw and draw are the ones used.
-        Dim xDt As DataTable = DataGameResult.Select("id = '" & id & "'").CopyToDataTable
+        Dim xDt As DataTable = New DataView(DataGameResult, "id = '" & id & "'", "", DataViewRowState.CurrentRows).ToTable
         If xDt.Rows.Count > 0 Then
             For I As Integer = 0 To xDt.Rows.Count - 1
                 gameid = xDt.Rows(I)("gameid").ToString()

@@ -133,7 +133,7 @@ Public Class frmGameLimit
         If Me.txtGame.Text = "" Then
             XtraMessageBox.Show("Please select game type", "Error Message", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.txtGame.Focus()
-        ElseIf Me.gridView1.RowCount = 1 Then
+        ElseIf Me.gridView1.RowCount = 1 AndAlso Me.gridView1.GetRowCellValue(0, "combination").ToString = "" Then
             XtraMessageBox.Show("Please enter combination limit", "Error Message", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Else
             Dim str As String = ""

@@ -142,8 +142,8 @@ Public Class frmGameSoldout
             Exit Sub
         End If
 
-        ' A row count of exactly one is taken to mean nothing has been entered.
-        If gridView1.RowCount = 1 Then
+        ' A single row with no combination means nothing has been entered.
+        If gridView1.RowCount = 1 AndAlso gridView1.GetRowCellValue(0, "combination").ToString = "" Then
             XtraMessageBox.Show("Please enter soldout combination", "Error Message", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If

@@ -68,6 +68,7 @@ Public Class frmMunicipal
     Private Sub context_delete_Click(sender As Object, e As EventArgs) Handles context_delete.Click
         If Not globalAllowDelete Then XtraMessageBox.Show("Access not allowed", "Error Message", MessageBoxButtons.OK, MessageBoxIcon.Error) : Exit Sub
         If Gridview1.RowCount = 0 Then Exit Sub
+        If Gridview1.GetRowCellValue(Gridview1.FocusedRowHandle, "muncode") Is Nothing Then Exit Sub
         If XtraMessageBox.Show("Are you sure you want to Continue?", "Confirmation",
                                MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
             Call showLoading()
@@ -75,7 +76,7 @@ Public Class frmMunicipal
                 ' Only the focused row is deleted, even when several rows are selected.
                 Dim muncode As String = Gridview1.GetRowCellValue(Gridview1.FocusedRowHandle, "muncode").ToString()
                 Dim jsonstring As JObject = Area.DeleteMunicipal(muncode)
-                Call showLoading()
+                Call hideLoading()
                 If jsonstring IsNot Nothing Then
                     Call hideLoading()
                     ' Any status other than "OK" shows the service's own message as an error.
@@ -106,6 +107,7 @@ Public Class frmMunicipal
         Call showLoading()
         If IsConnectionAvailable() Then
             Dim jsonstring As JObject = Area.SetMunicipal(mode, muncode, txtMunicipal.Text)
+            Call hideLoading()
             If jsonstring IsNot Nothing Then
                 Call hideLoading()
                 If JsonToken(jsonstring, "status") = "OK" Then
@@ -128,6 +130,7 @@ Public Class frmMunicipal
     End Sub
 
     Private Sub context_edit_Click(sender As Object, e As EventArgs) Handles context_edit.Click
+        If Gridview1.GetRowCellValue(Gridview1.FocusedRowHandle, "muncode") Is Nothing Then Exit Sub
         muncode = Gridview1.GetRowCellValue(Gridview1.FocusedRowHandle, "muncode").ToString()
         txtMunicipal.Text = Gridview1.GetRowCellValue(Gridview1.FocusedRowHandle, "municipal").ToString
         ' The green button marks edit mode. It is reset to the default color wherever the form

@@ -59,6 +59,7 @@ Public Class frmOperatorInfo
                 showLoading()
                 If IsConnectionAvailable() Then
                     Dim GetInfo As JObject = Operators.setOperatorInfo(mode, companyid, txtCompanyName.Text, txtShortName.Text, minbet.EditValue, maxbet.EditValue, straightlimit.EditValue, rumblelimit.EditValue, active.CheckState, spillover.CheckState)
+                    hideLoading()
                     If GetInfo IsNot Nothing Then
                         hideLoading()
                         If JsonToken(GetInfo, "status") = "OK" Then

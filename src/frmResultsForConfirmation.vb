@@ -105,6 +105,7 @@ Public Class frmResultsForConfirmation
     End Sub
 
     Private Sub context_delete_admin_Click(sender As Object, e As EventArgs) Handles context_delete_admin.Click
+        If grid_result.GetRowCellValue(grid_result.FocusedRowHandle, "id") Is Nothing Then Exit Sub
         Dim confirm = XtraMessageBox.Show("Are you sure you want to Continue?", "Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If DialogResult.Yes = confirm Then
             Call showLoading()
@@ -137,6 +138,7 @@ Public Class frmResultsForConfirmation
     Private Sub context_edit_admin_Click(sender As Object, e As EventArgs) Handles context_edit_admin.Click
         ' CInt throws if the focused row's id is not numeric. The list is not reloaded here after
         ' the dialog closes.
+        If grid_result.GetRowCellValue(grid_result.FocusedRowHandle, "id") Is Nothing Then Exit Sub
         frmConfirmResult.id = CInt(grid_result.GetRowCellValue(grid_result.FocusedRowHandle, "id").ToString)
         frmConfirmResult.ShowDialog()
     End Sub

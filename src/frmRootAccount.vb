@@ -80,6 +80,7 @@ Public Class frmRootAccount
                     ' Both passwords are equal by this point, so sending the confirmation value is
                     ' the same as sending the new one.
                     Dim info As JObject = Login.AddRootAccount(txtFullname.Text, txtAddress.Text, txtMobile.Text, txtEmail.Text, tbConfirmPassword.Text)
+                    Call hideLoading()
                     If info IsNot Nothing Then
                         Call hideLoading()
 

@@ -26,8 +26,8 @@ Public Class frmSelectOperator
 
     Private Sub XtraForm1_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.Icon = ico
-        ' CopyToDataTable throws if no operator passes this filter.
-        Dim operators As DataTable = DataSelectOperator.Select("companyid <>'" & operatorid & "' " & If(mode = "agent", " and spillover=0 ", "")).CopyToDataTable
+        ' An empty table when no operator passes this filter.
+        Dim operators As DataTable = New DataView(DataSelectOperator, "companyid <>'" & operatorid & "' " & If(mode = "agent", " and spillover=0 ", ""), "", DataViewRowState.CurrentRows).ToTable
 
         LoadToLookupEdit(operators, "companyname", "Operator", "", txtOperator, grid_operator)
 

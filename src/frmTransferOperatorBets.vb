@@ -32,8 +32,8 @@ Public Class frmTransferOperatorBets
         showLoading()
         If DataSelectOperator Is Nothing Then
             FetchSelectOperator()
-            hideLoading()
         End If
+        hideLoading()
 
         LoadToLookupEdit(DataSelectOperator, "companyname", "Operator", "", txtOperator, grid_operator)
 
@@ -142,6 +142,7 @@ Public Class frmTransferOperatorBets
     ''' operatorid.
     ''' </summary>
     Public Sub TransferBets(operatorid As Object)
+        If grid_result.GetRowCellValue(grid_result.FocusedRowHandle, "drawdate") Is Nothing Then Exit Sub
         showLoading()
         If IsConnectionAvailable() Then
             Dim jo As Newtonsoft.Json.Linq.JObject = setTransferOperatorbets(txtOperator.EditValue, operatorid, grid_result.GetRowCellValue(grid_result.FocusedRowHandle, "drawdate").ToString, grid_result.GetRowCellValue(grid_result.FocusedRowHandle, "draw").ToString)

@@ -50,11 +50,14 @@ Public Class frmUpdater
         Dim txtBytesReceived As Double = Double.Parse(e.BytesReceived.ToString())
         Dim fileSize As Double = Double.Parse(e.TotalBytesToReceive.ToString())
 
-        Dim percentComplete As Double = txtBytesReceived / fileSize * 100
+        ' Without a content length the total is unknown (-1), and the bar stays at 0.
+        Dim percentComplete As Double = If(fileSize > 0, txtBytesReceived / fileSize * 100, 0)
         Label1.Text = "Downloading " & Integer.Parse(Math.Truncate(percentComplete).ToString()) & "%"
         ProgressBar1.Value = Integer.Parse(Math.Truncate(percentComplete).ToString())
     End Sub
     Private Sub client_DownloadCompleted(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs)
+        ' A failed or cancelled download is not handed to the updater.
+        If e.Error IsNot Nothing Then XtraMessage(e.Error.Message, MessageBoxIcon.Error) : Return
         Dim executingAssembly As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
 
         Dim SetLocationForUpdateTxtFile As String = Application.StartupPath.ToString() & "\UpdateVersion\UpdateInfo.txt"

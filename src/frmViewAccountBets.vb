@@ -116,12 +116,12 @@ Public Class frmViewAccountBets
         ' Columns are passed in on-screen order so the printout matches what the user sees.
         Dim columns() As String = (From column As GridColumn In Gridview1.Columns Order By column.VisibleIndex Select column.Name).ToArray
 
-        PrintDXDatagridview("BET REPORTS", "Transaction Records", "Game: " & gameid & "<br/>Account Name: " & fullname & "<br/>" & "Date Draw: " & txtReportDateFrom.Text & " " & txtReportDateTo.Text & "<br/>" & "Draw: " & draw, Gridview1, columns, Me)
+        PrintDXDatagridview("BET REPORTS", "Transaction Records", "Game: " & gameid & "<br/>Account Name: " & fullname & "<br/>" & "Date Draw: " & txtReportDateFrom.Text & " " & txtReportDateTo.Text & "<br/>" & "Draw: " & txtReportDraw.Text, Gridview1, columns, Me)
 
         hideLoading()
     End Sub
 
     Private Sub cmdReportExport_Click(sender As Object, e As EventArgs) Handles cmdReportExport.Click
-        ExportGridToExcel("BET REPORTS " & fullname & " " & txtReportDateFrom.Text & " - " & txtReportDateTo.Text & " " & draw, Gridview1)
+        ExportGridToExcel("BET REPORTS " & fullname & " " & txtReportDateFrom.Text & " - " & txtReportDateTo.Text & " " & txtReportDraw.Text, Gridview1)
     End Sub
 End Class

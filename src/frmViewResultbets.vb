@@ -35,7 +35,7 @@ Public Class frmViewResultbets
         Dim oTable As DataTable
         ' The id is wrapped in quotes for the DataTable filter, so any single quote inside it is
         ' doubled to stay part of the value.
-        oTable = DataGameResult.Select("id = '" & Replace(id, "'", "''") & "'").CopyToDataTable()
+        oTable = New DataView(DataGameResult, "id = '" & Replace(id, "'", "''") & "'", "", DataViewRowState.CurrentRows).ToTable()
         If oTable.Rows.Count > 0 Then
             ' If several rows share the id, the last row's values are the ones kept.
             For i As Integer = 0 To oTable.Rows.Count - 1

@@ -134,9 +134,10 @@ Module Sales
                         XtraMessage(JsonToken(obj, "message"), MessageBoxIcon.Error)
                         End
                     End If
+                    XtraMessage(JsonToken(obj, "message"), MessageBoxIcon.Error)
                 End If
             End If
-            Return DataGameSales
+            Return If(JsonToken(obj, "status") = "OK", DataGameSales, Nothing)
         Catch ex As Exception
             XtraMessage(ex.Message, MessageBoxIcon.Error)
             Return Nothing

@@ -3,8 +3,8 @@
 ''' </summary>
 Module Tools
     ''' <summary>
-    ''' The result is kept in DataActivitty, and an unhandled ERROR reply returns that table's
-    ''' previous contents.
+    ''' The result is kept in DataActivitty; an unhandled ERROR reply shows its message and returns
+    ''' Nothing.
     ''' </summary>
     Public Function FetchActivityLogs(date_from As String, date_to As String) As DataTable
         Try
@@ -26,9 +26,10 @@ Module Tools
                         XtraMessage(JsonToken(obj, "message"), MessageBoxIcon.Error)
                         End
                     End If
+                    XtraMessage(JsonToken(obj, "message"), MessageBoxIcon.Error)
                 End If
             End If
-            Return DataActivitty
+            Return If(JsonToken(obj, "status") = "OK", DataActivitty, Nothing)
         Catch ex As Exception
             XtraMessage(ex.Message, MessageBoxIcon.Error)
             Return Nothing
@@ -128,11 +129,12 @@ Module Tools
                         XtraMessage(JsonToken(obj, "message"), MessageBoxIcon.Error)
                         End
                     End If
+                    XtraMessage(JsonToken(obj, "message"), MessageBoxIcon.Error)
                 End If
             End If
-            ' If the server sends an ERROR other than the three session codes, this returns the
-            ' earlier DataGameResult contents and not bets for this query.
-            Return DataGameResult
+            ' If the server sends an ERROR other than the three session codes, this shows its
+            ' message and returns Nothing, not the earlier DataGameResult contents.
+            Return If(JsonToken(obj, "status") = "OK", DataGameResult, Nothing)
         Catch ex As Exception
             XtraMessage(ex.Message, MessageBoxIcon.Error)
             Return Nothing
