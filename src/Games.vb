@@ -82,12 +82,13 @@ Module Games
             requestData.Add("mode", If(edit, "edit", "add"))
             requestData.Add("gameid", gameid)
             requestData.Add("gamename", gamename)
-            ' Integer, Double and Boolean values are converted to strings implicitly here, so
-            ' Booleans go as "True"/"False". This only compiles with Option Strict Off.
+            ' Integer and Boolean values are converted to strings implicitly here, so Booleans go
+            ' as "True"/"False". This only compiles with Option Strict Off. The amount goes with a
+            ' point as the decimal separator on any system.
             requestData.Add("digit", digit)
             requestData.Add("mindigit", mindigit)
             requestData.Add("maxdigit", maxdigit)
-            requestData.Add("winamount", winamount)
+            requestData.Add("winamount", winamount.ToString(Globalization.CultureInfo.InvariantCulture))
             requestData.Add("disablebet", disablebet)
             ' A name is sent only with its image. With no image, both name and data go as empty
             ' strings.

@@ -97,10 +97,13 @@ Public Class AgentsTests
                  Assert.Equal("Eduardo Reyes", g.txtAgent.Text)
                  Assert.Equal("San Roque", g.txtBarangay.Text)
                  g.txtFullname.Text = "Nora Dela Cruz"
+                 ' A cleared shared commission is saved as none.
+                 g.txtSharedCommission.Text = ""
                  g.cmdConfirm.PerformClick()
                  Assert.Equal("Message: Agent updated.", LastMessage())
                  Assert.Equal(12, v.RowCount)
                  Assert.Equal("Nora Dela Cruz", Cell(v, id, "fullname"))
+                 Assert.Equal(0.0, CDbl(Cell(v, id, "commission")))
              End Sub)
     End Sub
 
@@ -211,6 +214,9 @@ Public Class AgentsTests
                  Dim f As New frmAgentPassword With {.accountid = "1201", .username = "Ana Lopez"}
                  f.Show(d)
                  Assert.Equal("Ana Lopez", f.txtUsername.Text)
+                 ' The new password starts empty: confirming it untouched is refused.
+                 f.cmdSave.PerformClick()
+                 Assert.Equal("Message: Password too short, minimum of 6 digit required", LastMessage())
                  f.txtPassword.Text = "abc12"
                  f.cmdSave.PerformClick()
                  Assert.Equal("Message: Password too short, minimum of 6 digit required", LastMessage())
@@ -242,6 +248,14 @@ Public Class AgentsTests
                  Assert.Equal("Bayside Amusement Inc", Cell(v, "1202", "operatorname"))
                  Assert.Equal("Northern Star Gaming Corp", Cell(v, "1203", "operatorname"))
                  f.Close()
+                 ' With no other operator to move to, the picker opens with an empty list.
+                 DataSelectOperator = DataSelectOperator.Select("companyid = 'OP2'").CopyToDataTable()
+                 v.FocusedRowHandle = RowOf(v, "1201")
+                 d.cmdAgentChangeOperator.PerformClick()
+                 Dim e = telnotec.My.MyProject.Forms.frmSelectOperator
+                 Assert.True(e.Visible)
+                 Assert.Equal(0, CType(e.txtOperator.Properties.DataSource, DataTable).Rows.Count)
+                 e.Close()
              End Sub)
     End Sub
 

@@ -43,6 +43,8 @@ Public Class ControlsTests
                  Assert.Equal("newuser", a.txtUsername.Text)
                  TypeKeys(a.txtEmail, "me@@town.gov")
                  Assert.Equal("me@town.gov", a.txtEmail.Text)
+                 TypeKeys(a.txtMobile, "0917-abc")
+                 Assert.Equal("0917", a.txtMobile.Text)
                  a.Close()
 
                  Dim s As New frmDrawSchedule With {.gameid = "3D"}
@@ -55,6 +57,9 @@ Public Class ControlsTests
                  Assert.Equal("07:30:00", s.gridView1.GetRowCellValue(0, "cutoffbegin"))
                  Assert.True(TypeCell(g, 0, "drawname", "1pM"))
                  Assert.Equal("1M", s.gridView1.GetRowCellValue(0, "drawname"))
+                 ' A comma would split the name in the comma-separated save.
+                 Assert.True(TypeCell(g, 0, "drawname", "8,AM"))
+                 Assert.Equal("8AM", s.gridView1.GetRowCellValue(0, "drawname"))
                  s.Close()
              End Sub)
     End Sub
@@ -156,12 +161,155 @@ Public Class ControlsTests
                  d.txtAgentSearch.Text = "zz'[q"
                  Assert.Equal(0, d.grid_agents.RowCount)
                  Assert.Null(d.grid_agents.GetFocusedRowCellValue("accountid"))
-                 For Each item As ToolStripItem In {d.context_edit1, d.context_block_agent, d.context_agent_reset_password}
+                 For Each item As ToolStripItem In {d.context_edit1, d.context_block_agent, d.context_agent_reset_password, d.context_delete_agent, d.cmdAgentChangeOperator}
                      item.PerformClick()
                  Next
                  Assert.Empty(Messages)
                  d.txtAgentSearch.Text = ""
                  Assert.Equal(CStr(DataAgents.Rows(0)("accountid")), CStr(d.grid_agents.GetRowCellValue(0, "accountid")))
+                 ' The other lists' row menus, on a list searched empty or showing the no-record row.
+                 OpenTab(Function(x) x.cmdAdminDashboard)
+                 d.txtSearchAdmin.Text = "zz"
+                 d.context_edit_admin.PerformClick()
+                 d.context_delete_admin.PerformClick()
+                 OpenTab(Function(x) x.main_operator)
+                 d.txtOperatorSearch.Text = "zz"
+                 d.context_game_limit.PerformClick()
+                 d.context_game_soldout.PerformClick()
+                 OpenTab(Function(x) x.main_game)
+                 d.txtGameSearch.Text = "zz"
+                 For Each item As ToolStripItem In {d.context_current_draw, d.context_draw_schedule, d.context_game_edit}
+                     item.PerformClick()
+                 Next
+                 OpenTab(Function(x) x.main_result)
+                 d.txtResultGame.EditValue = "3D"
+                 d.txtResultDateFrom.EditValue = Today.AddDays(5)
+                 d.txtResultDateTo.EditValue = Today.AddDays(6)
+                 d.cmdResultLoadReports.PerformClick()
+                 d.ToolStripMenuItem1.PerformClick()
+                 Assert.Empty(Messages)
+                 Assert.False(Loading())
+             End Sub)
+    End Sub
+
+    ''' <summary>The dialogs' row actions with no row focused or no record listed do nothing, and leave no loading
+    ''' indicator behind.</summary>
+    <Fact>
+    Public Sub RowActionsOfADialogWithNoRowDoNothing()
+        SignInRoot()
+        Shown()
+        OnUi(Sub()
+                 Messages.Clear()
+                 Dim none = Integer.MinValue
+                 Dim a = telnotec.My.MyProject.Forms.frmAgentForApproval
+                 a.Show()
+                 a.gridview1.FocusedRowHandle = none
+                 a.context_edit_admin.PerformClick()
+                 a.context_delete_admin.PerformClick()
+                 a.Close()
+                 Dim c = telnotec.My.MyProject.Forms.frmResultsForConfirmation
+                 c.Show()
+                 c.grid_result.FocusedRowHandle = none
+                 c.context_edit_admin.PerformClick()
+                 c.context_delete_admin.PerformClick()
+                 c.Close()
+                 Dim m = telnotec.My.MyProject.Forms.frmMunicipal
+                 m.Show()
+                 m.Gridview1.FocusedRowHandle = none
+                 m.context_edit.PerformClick()
+                 m.context_delete.PerformClick()
+                 m.Close()
+                 Dim b = telnotec.My.MyProject.Forms.frmBarangay
+                 b.Show()
+                 b.txtMunicipal.EditValue = "M1"
+                 b.Gridview1.FocusedRowHandle = none
+                 b.context_edit.PerformClick()
+                 b.context_delete.PerformClick()
+                 b.Close()
+                 ' No game chosen yet: the grid holds no draw.
+                 Dim p = telnotec.My.MyProject.Forms.frmErrorPostingResult
+                 p.Show()
+                 p.cmdRestorBets.PerformClick()
+                 p.Close()
+                 Dim t = telnotec.My.MyProject.Forms.frmTransferOperatorBets
+                 t.Show()
+                 Assert.False(Loading())
+                 t.TransferBets("OP2")
+                 t.Close()
+                 Assert.Empty(Messages)
+                 Assert.False(Loading())
+             End Sub)
+    End Sub
+
+    ''' <summary>A save answered with a page that is not JSON: the module shows the parse error and the form hides the
+    ''' loading indicator again.</summary>
+    <Fact>
+    Public Sub ASaveAnsweredWithAPageThatIsNotJsonLeavesNoLoadingIndicator()
+        SignInRoot()
+        Dim d = Shown()
+        OnUi(Sub()
+                 Dim page = "<html>Bad gateway</html>"
+                 Dim saved = Sub(save As Action)
+                                 Messages.Clear()
+                                 Replying(page, save)
+                                 Assert.StartsWith("Message: ", LastMessage())
+                                 Assert.False(Loading())
+                             End Sub
+                 Dim r As New frmRootAccount
+                 r.Show()
+                 r.txtFullname.Text = "Root Admin"
+                 r.txtAddress.Text = "Town Hall"
+                 r.txtMobile.Text = "09171234567"
+                 r.txtEmail.Text = "root@example.com"
+                 r.tbNewPassword.Text = "rootpass"
+                 r.tbConfirmPassword.Text = "rootpass"
+                 saved(Sub() r.cmdSave.PerformClick())
+                 r.Close()
+                 Dim a As New frmAppAdminInfo With {.mode = "add"}
+                 a.Show()
+                 a.txtFullname.Text = "App Helper"
+                 a.txtMobile.Text = "09170000009"
+                 a.txtUsername.Text = "apphelper"
+                 a.txtPassword.Text = "helper1"
+                 saved(Sub() a.cmdConfirm.PerformClick())
+                 a.Close()
+                 Dim o As New frmOperatorInfo With {.mode = "add"}
+                 o.Show()
+                 o.txtCompanyName.Text = "Eastern Games"
+                 o.txtShortName.Text = "EGI"
+                 saved(Sub() o.cmdSaveInfo.PerformClick())
+                 o.Close()
+                 Dim g As New frmAgentInfo With {.mode = "add"}
+                 g.Show(d)
+                 g.txtFullname.Text = "Nestor Brown"
+                 g.radAccountType.SelectedIndex = 0
+                 g.txtOperator.EditValue = "OP1"
+                 g.txtMunicipal.EditValue = "M1"
+                 g.txtBarangay.EditValue = "B2"
+                 g.txtUsername.Text = "nbrown"
+                 g.txtPassword.Text = "secret2"
+                 saved(Sub() g.cmdConfirm.PerformClick())
+                 g.Close()
+                 Dim m = telnotec.My.MyProject.Forms.frmMunicipal
+                 m.Show()
+                 m.txtMunicipal.Text = "Bagong Bayan"
+                 saved(Sub() m.cmdSave.PerformClick())
+                 m.Close()
+                 Dim b = telnotec.My.MyProject.Forms.frmBarangay
+                 b.Show()
+                 b.txtMunicipal.EditValue = "M1"
+                 b.txtBarangay.Text = "Bagong Nayon"
+                 saved(Sub() b.cmdSave.PerformClick())
+                 b.Close()
+                 OpenTab(Function(x) x.cmdAdminDashboard)
+                 d.grid_admin.FocusedRowHandle = 0
+                 saved(Sub() d.context_delete_admin.PerformClick())
+                 ' With no connection at all, moving draw bets says so.
+                 globalServerURL = "http://127.0.0.1:" & StandIn.JspServer.FreePort() & "/"
+                 d.TransferBets("OP2")
+                 globalServerURL = Server.Url
+                 Assert.Equal("Error Message: No network connection! Please try again", LastMessage())
+                 Assert.False(Loading())
              End Sub)
     End Sub
 

@@ -186,5 +186,22 @@ Public Class GamesTests
              End Sub)
         Dim rows = Games.FetchGameSchedule("3D").Select("drawname='11PM'")
         Assert.Equal({"4", "21:00:00", "22:30:00"}, {rows(0)("sequence").ToString(), rows(0)("cutoffbegin").ToString(), rows(0)("cutoffend").ToString()})
+        ' A game without draws shows one blank row; one typed draw is saved.
+        Games.SetGameInfo(False, "4D", "4D Lotto", 4, 0, 9, 5000, False, "", Nothing, "", Nothing)
+        OnUi(Sub()
+                 Dim f = telnotec.My.MyProject.Forms.frmDrawSchedule
+                 f.gameid = "4D"
+                 f.Show()
+                 Assert.Equal({""}, CellValues(f.gridView1, "drawname"))
+                 f.cmdSave.PerformClick()
+                 Assert.Equal("Error Message: Please enter game schedule", LastMessage())
+                 Assert.Equal("", TypeCell(f.gridControl1, 0, "drawname", "8PM"))
+                 Assert.Equal("", TypeCell(f.gridControl1, 0, "cutoffbegin", "18:00:00"))
+                 Assert.Equal("", TypeCell(f.gridControl1, 0, "cutoffend", "19:30:00"))
+                 f.cmdSave.PerformClick()
+                 Assert.Equal("Message: Draw schedule saved.", LastMessage())
+                 f.Close()
+             End Sub)
+        Assert.Equal({"8PM"}, Cells(Games.FetchGameSchedule("4D").Select("gameid='4D'").CopyToDataTable(), "drawname"))
     End Sub
 End Class

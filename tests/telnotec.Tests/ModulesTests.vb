@@ -72,4 +72,36 @@ Public Class ModulesTests
              End Sub)
         Assert.Empty(Messages)
     End Sub
+
+    ''' <summary>A query answered with a non-fatal ERROR gives Nothing and the server's message, not the rows that an
+    ''' earlier query left in the shared table.</summary>
+    <Fact>
+    Public Sub AQueryAnsweredWithAnErrorGivesNothingNotTheLastQuerysRows()
+        SignInRoot()
+        Dim day = ConvertDate(Today.AddDays(-1)), from = ConvertDate(Today.AddDays(-3)), till = ConvertDate(Today)
+        Dim queries As Func(Of DataTable)() = {
+            Function() Bets.FetchCurrentDrawBets("OP1", "3D", "betting_details", day, "5PM"),
+            Function() Bets.FetchResultBets("3D", day, "5PM"),
+            Function() Bets.FetchAccountBets("OP1", "1201", "3D", from, till, "5PM"),
+            Function() Tools.FetchActivityLogs(from, till),
+            Function() Tools.FetchOperatorBets("OP1", "3D", from, till),
+            Function() Sales.FetchGameSales("OP1", "", "3D", from, till, "5PM", False),
+            Function() Result.FetchGameResult("3D", from, till),
+            Function() Games.FetchGameLimit("OP1", "3D"),
+            Function() Games.FetchGameSoldout("OP1", "3D")}
+        For Each query In queries
+            Assert.NotNull(query())
+            Messages.Clear()
+            Replying("{""status"":""ERROR"",""errorcode"":""input"",""message"":""Invalid filter.""}", Sub() Assert.Null(query()))
+            Assert.Equal({"Message: Invalid filter."}, Messages)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ServerRowsMissingAKeyOrWithANullAmountStillConvert()
+        Dim t = ConvertJsonToData("[{""fullname"":""Ana Lopez"",""totalbet"":12.5},{""fullname"":null,""totalbet"":null},{""totalbet"":3}]")
+        Assert.Equal({"Ana Lopez", "", ""}, Cells(t, "fullname"))
+        Assert.Equal({12.5, 0, 3.0}, t.Rows.Cast(Of DataRow).Select(Function(r) If(IsDBNull(r("totalbet")), 0, CDbl(r("totalbet")))))
+        Assert.True(IsDBNull(t.Rows(1)("totalbet")))
+    End Sub
 End Class

@@ -130,6 +130,14 @@ Public Class OperatorsTests
                  f.cmdSave.PerformClick()
                  Assert.Equal("Message: Game limits saved.", LastMessage())
                  Assert.Equal({"1-2-3", "7-7-7", "4-5-6"}, Cells(f.gridView1, "combination"))
+                 ' A game without limits shows one blank row, and one typed limit is saved.
+                 f.txtGame.EditValue = "2D"
+                 Assert.Equal({""}, Cells(f.gridView1, "combination"))
+                 f.cmdSave.PerformClick()
+                 Assert.Equal("Error Message: Please enter combination limit", LastMessage())
+                 Assert.True(TypeCell(f.gridControl1, 0, "combination", "05-21"))
+                 f.cmdSave.PerformClick()
+                 Assert.Equal("Message: Game limits saved.", LastMessage())
                  f.Close()
                  Dim saved = Games.FetchGameLimit("OP1", "3D").Select("combination = '4-5-6'")(0)
                  Assert.Equal({75.0, 25.0}, {CDbl(saved("straight")), CDbl(saved("rumble"))})
@@ -151,8 +159,16 @@ Public Class OperatorsTests
                  Assert.True(TypeCell(f.gridControl1, 1, "combination", "20-21"))
                  f.cmdSave.PerformClick()
                  Assert.Equal("Message: Sold-out combinations saved.", LastMessage())
+                 ' A game without sold-outs shows one blank row, and one typed combination is saved.
+                 f.txtGame.EditValue = "3D"
+                 f.cmdSave.PerformClick()
+                 Assert.Equal("Error Message: Please enter soldout combination", LastMessage())
+                 Assert.True(TypeCell(f.gridControl1, 0, "combination", "4-5-6"))
+                 f.cmdSave.PerformClick()
+                 Assert.Equal("Message: Sold-out combinations saved.", LastMessage())
                  f.Close()
                  Assert.Equal({"13-13", "20-21"}, Cells(Games.FetchGameSoldout("OP2", "2D"), "combination"))
+                 Assert.Equal({"4-5-6"}, Cells(Games.FetchGameSoldout("OP2", "3D"), "combination"))
              End Sub)
     End Sub
 

@@ -59,6 +59,11 @@ Public Class ResultsTests
                  Finally
                      v.Close()
                  End Try
+                 ' A result no longer in the list opens with no bets.
+                 Dim w As New frmViewResultbets With {.id = "999"}
+                 w.Show()
+                 Assert.Equal({"No record found!"}, Cells(w.Gridview1, "Message"))
+                 w.Close()
              End Sub)
     End Sub
 

@@ -81,6 +81,21 @@ Public Class StartTests
             Assert.EndsWith("3d_banner.png", parts(2))
             Assert.Equal("24.6.1", parts(3))
             Assert.True(New FileInfo(Path.Combine(dir, "3d_banner.png")).Length > 0)
+
+            ' A download that fails is reported and not handed on.
+            File.Delete(info)
+            OnUi(Sub()
+                     Dim f As New frmUpdater With {.txtUpdateUrl = Server.Url & "images/missing.png", .txtversion = "24.6.2"}
+                     f.Show()
+                     Dim until = Now.AddSeconds(30)
+                     While Messages.Count = 0 AndAlso Not File.Exists(info) AndAlso Now < until
+                         Application.DoEvents()
+                         Threading.Thread.Sleep(50)
+                     End While
+                     Assert.Contains("404", LastMessage())
+                     f.Close()
+                 End Sub)
+            Assert.False(File.Exists(info))
         Finally
             If Directory.Exists(dir) Then Directory.Delete(dir, True)
         End Try

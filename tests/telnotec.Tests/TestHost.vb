@@ -98,6 +98,39 @@ Public Module TestHost
         Return d
     End Function
 
+    ''' <summary>Runs the work with the program pointed at a loopback listener that answers index.jsp, and every
+    ''' action with the body (a non-fatal ERROR, or a page that is not JSON); then points it back at the server.</summary>
+    Public Sub Replying(body As String, work As Action)
+        Dim l As New Net.HttpListener()
+        Dim url = "http://127.0.0.1:" & StandIn.JspServer.FreePort() & "/"
+        l.Prefixes.Add(url)
+        l.Start()
+        Dim t As New Threading.Thread(Sub()
+                                          Try
+                                              While True
+                                                  Dim c = l.GetContext()
+                                                  Dim b = Text.Encoding.UTF8.GetBytes(If(c.Request.Url.AbsolutePath.EndsWith("index.jsp"), "<html>OK</html>", body))
+                                                  c.Response.OutputStream.Write(b, 0, b.Length)
+                                                  c.Response.Close()
+                                              End While
+                                          Catch
+                                          End Try
+                                      End Sub) With {.IsBackground = True}
+        t.Start()
+        globalServerURL = url
+        Try
+            work()
+        Finally
+            globalServerURL = Server.Url
+            l.Close()
+        End Try
+    End Sub
+
+    ''' <summary>True while the loading indicator (the wait form) is shown.</summary>
+    Public Function Loading() As Boolean
+        Return Application.OpenForms.OfType(Of WaitForm1)().Any()
+    End Function
+
     ''' <summary>The last message shown, or "" when none.</summary>
     Public Function LastMessage() As String
         Return If(Messages.Count = 0, "", Messages(Messages.Count - 1))
