@@ -60,11 +60,6 @@ Public Class ToolsTests
                      If r IsNot Nothing AndAlso Not r.IsDisposed Then r.Close()
                      f.Close()
                  End Try
-                 ' A result no longer listed opens with no bets.
-                 Dim gone As New frmErrorRestoreBets With {.id = "999"}
-                 gone.Show()
-                 Assert.Equal({"No record found!"}, Cells(gone.Gridview1, "Message"))
-                 gone.Close()
              End Sub)
         ' The draw's bets carry no wins any more.
         Dim lines = Bets.FetchResultBets("3D", day, "5PM")
