@@ -56,7 +56,7 @@ Public Class frmUpdater
         ProgressBar1.Value = Integer.Parse(Math.Truncate(percentComplete).ToString())
     End Sub
     Private Sub client_DownloadCompleted(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs)
-        ' A failed or cancelled download is not handed to the updater.
+        ' A failed download is not handed to the updater.
         If e.Error IsNot Nothing Then XtraMessage(e.Error.Message, MessageBoxIcon.Error) : Return
         Dim executingAssembly As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
 
