@@ -1,4 +1,0 @@
-Partial Class MainDashboard
-    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
-
-End Class

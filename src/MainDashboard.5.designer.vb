@@ -1,6 +1,0 @@
-Imports DevExpress.XtraBars.Ribbon
-
-Partial Public Class MainDashboard
-    Inherits RibbonForm
-
-End Class
