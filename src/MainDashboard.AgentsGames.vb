@@ -187,7 +187,7 @@ Partial Public Class MainDashboard
         Call LoadAgents(True)
     End Sub
 
-    Private Sub sub_add1_Click(sender As Object, e As EventArgs) Handles cmdaddAgent.Click
+    Private Sub cmdaddAgent_Click(sender As Object, e As EventArgs) Handles cmdaddAgent.Click
         If globalAllowAdd = False Then
             XtraMessageBox.Show("Access not allowed", "Error Message", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub

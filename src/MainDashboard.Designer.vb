@@ -179,9 +179,9 @@ Partial Class MainDashboard
         Me.cmdErrorPostingResult = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator36 = New System.Windows.Forms.ToolStripSeparator()
         Me.cms_menu = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.context_view_bets = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator37 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.context_refresh_list = New System.Windows.Forms.ToolStripMenuItem()
         Me.separator_area = New System.Windows.Forms.ToolStripSeparator()
         Me.main_area = New System.Windows.Forms.ToolStripDropDownButton()
         Me.cmdAreaBarangay = New System.Windows.Forms.ToolStripMenuItem()
@@ -1733,23 +1733,23 @@ Partial Class MainDashboard
         '
         'cms_menu
         '
-        Me.cms_menu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem1, Me.ToolStripSeparator37, Me.ToolStripMenuItem2})
+        Me.cms_menu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.context_view_bets, Me.ToolStripSeparator37, Me.context_refresh_list})
         Me.cms_menu.Name = "cms_menu"
         Me.cms_menu.Size = New System.Drawing.Size(200, 78)
         '
-        'ToolStripMenuItem1
+        'context_view_bets
         '
-        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
-        Me.ToolStripMenuItem1.Text = "View Bets"
+        Me.context_view_bets.Name = "context_view_bets"
+        Me.context_view_bets.Text = "View Bets"
         '
         'ToolStripSeparator37
         '
         Me.ToolStripSeparator37.Name = "ToolStripSeparator37"
         '
-        'ToolStripMenuItem2
+        'context_refresh_list
         '
-        Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
-        Me.ToolStripMenuItem2.Text = "Refresh"
+        Me.context_refresh_list.Name = "context_refresh_list"
+        Me.context_refresh_list.Text = "Refresh"
         '
         'tabReports
         '
@@ -2474,9 +2474,9 @@ Partial Class MainDashboard
     Friend WithEvents cmdErrorPostingResult As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator36 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents cms_menu As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents context_view_bets As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator37 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents context_refresh_list As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents separator_area As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents main_area As System.Windows.Forms.ToolStripDropDownButton
     Friend WithEvents cmdAreaBarangay As System.Windows.Forms.ToolStripMenuItem

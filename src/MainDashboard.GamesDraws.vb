@@ -120,7 +120,7 @@ Partial Public Class MainDashboard
 
             If dt.Rows.Count > 0 Then
                 LoadCurrentDrawSched(gameid)
-                Dim rowCount As Int32 = CInt(dt.Rows.Count - 1)
+                Dim rowCount As Int32 = dt.Rows.Count - 1
 
                 For x As Integer = 0 To rowCount
                     If dt.Rows(x).Item("gameid").ToString = gameid Then
@@ -241,8 +241,7 @@ Partial Public Class MainDashboard
                         cmdExportSelectedText.Visible = True
                     End If
 
-                    Dim str() As String = {"operator", "gameid", "datedraw", "draw", "userid", "transactionno", "combination", "operator", "municipal", "barangay"}
-                    XgridColAlign(str, grid_draw, DevExpress.Utils.HorzAlignment.Center)
+                    XgridColAlign({"operator", "gameid", "datedraw", "draw", "userid", "transactionno", "combination", "operator", "municipal", "barangay"}, grid_draw, DevExpress.Utils.HorzAlignment.Center)
 
                     ' This list covers the money columns of all three report types at once.
                     XgridColCurrency({"straight", "totalstraight", "rumble", "totalrumble", "totalbet", "totalamount", "winstraight", "winrumble", "totalwin"}, grid_draw)

@@ -199,7 +199,7 @@ Partial Public Class MainDashboard
         MainTabControl.SelectedTabPage = tabDraw
     End Sub
 
-    Private Sub main_controller_Click(sender As Object, e As EventArgs) Handles main_result.Click
+    Private Sub main_result_Click(sender As Object, e As EventArgs) Handles main_result.Click
         MainTabControl.SelectedTabPage = tabResult
     End Sub
 

@@ -21,7 +21,7 @@ Partial Public Class MainDashboard
     End Sub
 
     Private Sub txtReportGame_EditValueChanged(sender As Object, e As EventArgs) Handles txtReportGame.EditValueChanged
-        Dim lookupView = TryCast(txtReportGame.Properties.View, GridView)
+        Dim lookupView = txtReportGame.Properties.View
         If lookupView.GetFocusedRowCellValue("gameid") Is Nothing Then
             Return
         Else
@@ -46,7 +46,6 @@ Partial Public Class MainDashboard
             txtSalesDraw.Properties.Items.Clear()
             Dim filteredRows As DataRow() = DataGameSchedule.Select("gameid ='" & gameid & "'")
             For Each row As DataRow In filteredRows
-                Dim rowIndex As Integer = row.Table.Rows.IndexOf(row)
                 txtSalesDraw.Properties.Items.Add(row("drawname").ToString)
             Next
             ' Every draw starts checked, so by default the report covers all draws of the game.
@@ -235,7 +234,7 @@ Partial Public Class MainDashboard
     End Sub
 
     Private Sub txtSalesGame_EditValueChanged(sender As Object, e As EventArgs) Handles txtSalesGame.EditValueChanged
-        Dim lookupView = TryCast(txtSalesGame.Properties.View, GridView)
+        Dim lookupView = txtSalesGame.Properties.View
         ' This only goes on when the lookup has a focused row with a gameid. selectedgame is
         ' shared with the report tab, so whichever tab changed its game last sets it.
         If lookupView.GetFocusedRowCellValue("gameid") Is Nothing Then

@@ -163,7 +163,7 @@ Partial Public Class MainDashboard
         frmResultsForConfirmation.ShowDialog()
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem1.Click
+    Private Sub context_view_bets_Click(sender As Object, e As EventArgs) Handles context_view_bets.Click
         ' The same menu item does a different job depending on the active tab; any other tab does
         ' nothing.
         If MainTabControl.SelectedTabPage Is tabResult Then
@@ -201,7 +201,7 @@ Partial Public Class MainDashboard
         End If
     End Sub
 
-    Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem2.Click
+    Private Sub context_refresh_list_Click(sender As Object, e As EventArgs) Handles context_refresh_list.Click
         If MainTabControl.SelectedTabPage Is tabResult Then
             LoadResult(True)
         ElseIf MainTabControl.SelectedTabPage Is tabReports Then
@@ -241,7 +241,6 @@ Partial Public Class MainDashboard
         If DataGameSchedule.Rows.Count > 0 Then
             txtReportDraw.Properties.Items.Clear()
             For Each dr As DataRow In DataGameSchedule.Select("gameid ='" + gameid + "'")
-                Dim index As Integer = dr.Table.Rows.IndexOf(dr)
                 txtReportDraw.Properties.Items.Add(dr.Item("drawname").ToString)
             Next
             ' Every draw of the game starts checked, so the draw check in LoadReports passes

@@ -182,8 +182,8 @@ Partial Public Class MainDashboard
         showLoading()
         ' Column names come out in display order. Hidden columns have VisibleIndex -1, so they
         ' come first in the list.
-        Dim Records() As String = (From column As DevExpress.XtraGrid.Columns.GridColumn In grid_admin.Columns Order By column.VisibleIndex Select column.Name).ToArray
-        PrintDXDatagridview("ADMIN ACCOUNTS", "Transaction Records", "", grid_admin, Records, Me)
+        Dim columnNames() As String = (From column As DevExpress.XtraGrid.Columns.GridColumn In grid_admin.Columns Order By column.VisibleIndex Select column.Name).ToArray
+        PrintDXDatagridview("ADMIN ACCOUNTS", "Transaction Records", "", grid_admin, columnNames, Me)
         hideLoading()
     End Sub
 
@@ -271,10 +271,10 @@ Partial Public Class MainDashboard
     Private Sub txtSearchAdmin_EditValueChanged(sender As Object, e As EventArgs) Handles txtSearchAdmin.EditValueChanged
         ' The typed text is spliced between single quotes of a DataView filter expression, so it
         ' is passed through RemoveSpecialCharacter first.
-        Dim newcaption As String = WebPrinting.RemoveSpecialCharacter(txtSearchAdmin.Text)
+        Dim searchText As String = WebPrinting.RemoveSpecialCharacter(txtSearchAdmin.Text)
         ' Blank or whitespace-only input clears the filter and shows every row.
         If txtSearchAdmin.Text.Trim <> "" Then
-            Me.bs_admin.Filter = "fullname like '%" + newcaption + "%' or username like '%" + newcaption + "%' or id like '%" + newcaption + "%' "
+            Me.bs_admin.Filter = "fullname like '%" + searchText + "%' or username like '%" + searchText + "%' or id like '%" + searchText + "%' "
         Else
             Me.bs_admin.Filter = ""
         End If
@@ -353,18 +353,18 @@ Partial Public Class MainDashboard
 
     Private Sub sub_print_Click(sender As Object, e As EventArgs) Handles sub_print.Click
         showLoading()
-        Dim Records() As String = (From column As DevExpress.XtraGrid.Columns.GridColumn In grid_operators.Columns Order By column.VisibleIndex Select column.Name).ToArray
-        PrintDXDatagridview("OPERATORS", "Transaction Records", "", grid_operators, Records, Me)
+        Dim columnNames() As String = (From column As DevExpress.XtraGrid.Columns.GridColumn In grid_operators.Columns Order By column.VisibleIndex Select column.Name).ToArray
+        PrintDXDatagridview("OPERATORS", "Transaction Records", "", grid_operators, columnNames, Me)
         hideLoading()
     End Sub
 
 
     Private Sub txtOperatorSearch_EditValueChanged(sender As Object, e As EventArgs) Handles txtOperatorSearch.EditValueChanged
-        Dim newcaption As String = WebPrinting.RemoveSpecialCharacter(txtOperatorSearch.Text)
+        Dim searchText As String = WebPrinting.RemoveSpecialCharacter(txtOperatorSearch.Text)
         ' Blank input clears the filter. Otherwise companyid, companyname and shortname are all
         ' matched.
         If txtOperatorSearch.Text.Trim <> "" Then
-            Me.bs_operator.Filter = "companyid like '%" + newcaption + "%' or companyname like '%" + newcaption + "%' or shortname like '%" + newcaption + "%' "
+            Me.bs_operator.Filter = "companyid like '%" + searchText + "%' or companyname like '%" + searchText + "%' or shortname like '%" + searchText + "%' "
         Else
             Me.bs_operator.Filter = ""
         End If

@@ -186,7 +186,7 @@ Public Class ControlsTests
                  d.txtResultDateFrom.EditValue = Today.AddDays(5)
                  d.txtResultDateTo.EditValue = Today.AddDays(6)
                  d.cmdResultLoadReports.PerformClick()
-                 d.ToolStripMenuItem1.PerformClick()
+                 d.context_view_bets.PerformClick()
                  Assert.Empty(Messages)
                  Assert.False(Loading())
              End Sub)

@@ -81,7 +81,7 @@ Public Class ReportsTests
                  d.cmdLoadReport.PerformClick()
                  Dim g = d.grid_report
                  g.FocusedRowHandle = 0
-                 d.ToolStripMenuItem1.PerformClick()
+                 d.context_view_bets.PerformClick()
                  Dim v = telnotec.My.MyProject.Forms.frmViewAccountBets
                  Try
                      Dim b = v.Gridview1

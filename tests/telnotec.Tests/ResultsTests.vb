@@ -43,7 +43,7 @@ Public Class ResultsTests
         OnUi(Sub()
                  Dim g = d.grid_result
                  g.FocusedRowHandle = 2
-                 d.ToolStripMenuItem1.PerformClick()
+                 d.context_view_bets.PerformClick()
                  Dim v = telnotec.My.MyProject.Forms.frmViewResultbets
                  Try
                      Dim b = v.Gridview1
