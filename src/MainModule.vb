@@ -73,7 +73,7 @@ Module MainModule
     Public apiSales As String = "dashboard/xSales.jsp"
 
 
-    Public file_PrinterSettings As String = Application.StartupPath.ToString() + "\" + My.Application.Info.AssemblyName + ".printer"
+    Public file_PrinterSettings As String = Application.StartupPath + "\" + My.Application.Info.AssemblyName + ".printer"
 
 
     Public globaluserid As String = ""
@@ -117,8 +117,6 @@ Module MainModule
 
     Public Function OpenConnectionFile() As Boolean
 
-        Dim configtxt As String = ""
-
         Dim sr As System.IO.StreamReader = File.OpenText(appconfig)
 
         Dim holdtext As String = sr.ReadLine()
@@ -154,7 +152,6 @@ Module MainModule
     End Function
 
     Function CreateConnectionFile(location As String) As Boolean
-        Dim configtxt As String = ""
 
         Dim sr As System.IO.StreamReader = File.OpenText(location)
 
@@ -345,8 +342,8 @@ Module MainModule
             ' Columns come from the first element only, so keys that appear only in later elements
             ' are dropped.
             For Each prop As JProperty In json(0)
-                dt.Columns.Add(prop.Name.ToString)
-                columns.Add(prop.Name.ToString)
+                dt.Columns.Add(prop.Name)
+                columns.Add(prop.Name)
             Next
 
             For Each item As JToken In json
@@ -384,43 +381,43 @@ Module MainModule
             json = JArray.Parse(content)
             Dim columns As New ArrayList
             For Each prop As JProperty In json(0)
-                dt.Columns.Add(prop.Name.ToString)
+                dt.Columns.Add(prop.Name)
                 ' Column types come only from the names in the first element; any name containing
                 ' "amount" or "total", or matching the exact names listed, becomes Double.
-                If prop.Name.ToString.Contains("amount") Or prop.Name.ToString.Contains("total") Or
-                         prop.Name.ToString = "straight" Or
-                         prop.Name.ToString = "rumble" Or
-                        prop.Name.ToString = "winstraight" Or
-                         prop.Name.ToString = "winrumble" Or
-                        prop.Name.ToString = "straightwin" Or
-                         prop.Name.ToString = "rumblewin" Or
-                        prop.Name.ToString = "minbet" Or
-                         prop.Name.ToString = "maxbet" Or
-                        prop.Name.ToString = "straightlimit" Or
-                         prop.Name.ToString = "rumblelimit" Or
-                        prop.Name.ToString = "share" Or
-                         prop.Name.ToString = "remittance" Or
-                        prop.Name.ToString = "profit" Then
+                If prop.Name.Contains("amount") Or prop.Name.Contains("total") Or
+                         prop.Name = "straight" Or
+                         prop.Name = "rumble" Or
+                        prop.Name = "winstraight" Or
+                         prop.Name = "winrumble" Or
+                        prop.Name = "straightwin" Or
+                         prop.Name = "rumblewin" Or
+                        prop.Name = "minbet" Or
+                         prop.Name = "maxbet" Or
+                        prop.Name = "straightlimit" Or
+                         prop.Name = "rumblelimit" Or
+                        prop.Name = "share" Or
+                         prop.Name = "remittance" Or
+                        prop.Name = "profit" Then
                     ' DataType can only be changed here because the table has no rows yet.
-                    dt.Columns(prop.Name.ToString).DataType = Type.GetType("System.Double")
+                    dt.Columns(prop.Name).DataType = Type.GetType("System.Double")
 
                 End If
 
                 ' This runs after the Double check, so a name matching both rules, such as
                 ' "totalactive", ends up Boolean.
-                If prop.Name.ToString = "superadmin" Or prop.Name.ToString = "operatoradmin" Or
-                    prop.Name.ToString.Contains("allow") Or
-                        prop.Name.ToString.Contains("enable") Or
-                         prop.Name.ToString.Contains("disable") Or
-                         prop.Name.ToString.Contains("available") Or
-                        prop.Name.ToString.Contains("spillover") Or
-                        prop.Name.ToString.Contains("active") Or
-                        prop.Name.ToString = "blocked" Then
-                    dt.Columns(prop.Name.ToString).DataType = Type.GetType("System.Boolean")
+                If prop.Name = "superadmin" Or prop.Name = "operatoradmin" Or
+                    prop.Name.Contains("allow") Or
+                        prop.Name.Contains("enable") Or
+                         prop.Name.Contains("disable") Or
+                         prop.Name.Contains("available") Or
+                        prop.Name.Contains("spillover") Or
+                        prop.Name.Contains("active") Or
+                        prop.Name = "blocked" Then
+                    dt.Columns(prop.Name).DataType = Type.GetType("System.Boolean")
 
                 End If
 
-                columns.Add(prop.Name.ToString)
+                columns.Add(prop.Name)
             Next
 
             For Each item As JToken In json
@@ -468,14 +465,13 @@ Module MainModule
             ' Every key in the first element must already be a column of tabledata, or the
             ' assignment throws.
             For Each prop As JProperty In json(0)
-                columns.Add(prop.Name.ToString)
+                columns.Add(prop.Name)
             Next
 
             ' Rows are always appended; existing rows with the same values are not matched or
             ' replaced.
             For Each item As JToken In json
                 Dim newItem As DataRow = tabledata.NewRow
-                Dim vals(columns.Count - 1) As Object
                 For i = 0 To columns.Count - 1
                     newItem(columns(i)) = item(columns(i))
                 Next
@@ -539,9 +535,9 @@ Module MainModule
 
         Dim iobj As New System.Text.StringBuilder()
 
-        For Each invalid As Char In str
-            If Array.IndexOf(invalidchars, invalid) = -1 Then
-                iobj.Append(invalid)
+        For Each c As Char In str
+            If Array.IndexOf(invalidchars, c) = -1 Then
+                iobj.Append(c)
 
             End If
 
