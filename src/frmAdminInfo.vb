@@ -158,7 +158,7 @@ Public Class frmAdminInfo
                         ' Only a status of exactly "OK" counts as success. Any other status shows
                         ' the server's message as an error.
                         If JsonToken(jsonObject, "status") = "OK" Then
-                            MainDashboard.LoadAdminAccount(0)
+                            MainDashboard.LoadAdminAccount(False)
                             XtraMessage(JsonToken(jsonObject, "message"), MessageBoxIcon.Information)
                         Else
                             XtraMessage(JsonToken(jsonObject, "message"), MessageBoxIcon.Error)
@@ -199,7 +199,7 @@ Public Class frmAdminInfo
         Dim str As String = ""
         Dim x As Integer = 0
         For x = 0 To checklistbox.Items.Count - 1
-            If checklistbox.GetItemChecked(x).ToString() Then
+            If checklistbox.GetItemChecked(x) Then
                 If checklistbox.Items(x).ToString = "Access Tools" Then
                     str &= "allow_tools=1,"
                 End If
@@ -264,7 +264,7 @@ Public Class frmAdminInfo
     ''' Unchecking "Grant all access" also clears every module picked one by one, not just the ones
     ''' it set.
     ''' </summary>
-    Private Sub CheckEdit2_CheckedChanged(sender As Object, e As EventArgs) Handles select_all_access.CheckedChanged
+    Private Sub select_all_access_CheckedChanged(sender As Object, e As EventArgs) Handles select_all_access.CheckedChanged
         Dim x As Integer = 0
         For x = 0 To checklistbox.Items.Count - 1
             If select_all_access.Checked Then
@@ -279,7 +279,7 @@ Public Class frmAdminInfo
     ''' Unchecking super admin clears the add, edit and delete rights and, through
     ''' select_all_access, all module access. Any earlier individual choices are lost.
     ''' </summary>
-    Private Sub operatoradmin_CheckedChanged(sender As Object, e As EventArgs) Handles superadmin.CheckedChanged
+    Private Sub superadmin_CheckedChanged(sender As Object, e As EventArgs) Handles superadmin.CheckedChanged
         If superadmin.Checked Then
             superadmin.Properties.Appearance.Font = New Font("Segoe UI Semibold", 9.75!, FontStyle.Bold, GraphicsUnit.Point, CType(0, Byte))
             superadmin.ForeColor = Color.ForestGreen

@@ -71,7 +71,7 @@ Public Class frmAgentForApproval
     ''' and any other text keeps the default look. Nothing is styled when the view has no "status"
     ''' column.
     ''' </summary>
-    Private Sub grid_result_RowCellStyle(sender As Object, e As RowCellStyleEventArgs) Handles gridview1.RowCellStyle
+    Private Sub gridview1_RowCellStyle(sender As Object, e As RowCellStyleEventArgs) Handles gridview1.RowCellStyle
         Try
             Dim view As GridView = CType(sender, GridView)
             Dim currentColumn = "status"

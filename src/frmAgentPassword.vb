@@ -32,16 +32,16 @@ Public Class frmAgentPassword
             showLoading()
             If IsConnectionAvailable() Then
 
-                Dim temp1 = Agents.ResetAgentPassword(accountid, txtPassword.Text)
+                Dim response = Agents.ResetAgentPassword(accountid, txtPassword.Text)
 
                 hideLoading()
                 ' A null reply shows no message and leaves the window open.
-                If temp1 IsNot Nothing Then
-                    If JsonToken(temp1, "status") = "OK" Then
-                        XtraMessage(JsonToken(temp1, "message"), MessageBoxIcon.Information)
+                If response IsNot Nothing Then
+                    If JsonToken(response, "status") = "OK" Then
+                        XtraMessage(JsonToken(response, "message"), MessageBoxIcon.Information)
                         Me.Close()
                     Else
-                        XtraMessage(JsonToken(temp1, "message"), MessageBoxIcon.Error)
+                        XtraMessage(JsonToken(response, "message"), MessageBoxIcon.Error)
 
                     End If
 

@@ -74,7 +74,7 @@ Public Class frmAppAdminAccount
     ''' Only the status cell changes colour, and only when its display text is exactly "Active". Any
     ''' error here is ignored so cell styling never stops the grid from painting.
     ''' </summary>
-    Private Sub grid_result_RowCellStyle(sender As Object, e As RowCellStyleEventArgs) Handles gridview1.RowCellStyle
+    Private Sub gridview1_RowCellStyle(sender As Object, e As RowCellStyleEventArgs) Handles gridview1.RowCellStyle
         Try
             Dim View As GridView = CType(sender, GridView)
 
@@ -101,7 +101,7 @@ Public Class frmAppAdminAccount
         End Try
     End Sub
 
-    Private Sub context_refresh_admin_Click(sender As Object, e As EventArgs) Handles cmdRefresh.Click
+    Private Sub cmdRefresh_Click(sender As Object, e As EventArgs) Handles cmdRefresh.Click
         ' Calls the toolbar button's click so both refresh entries run the same handler.
         sub_refresh_result.PerformClick()
     End Sub
@@ -150,7 +150,7 @@ Public Class frmAppAdminAccount
 
     End Sub
 
-    Private Sub context_edit_admin_Click(sender As Object, e As EventArgs) Handles cmdEditAccount.Click
+    Private Sub cmdEditAccount_Click(sender As Object, e As EventArgs) Handles cmdEditAccount.Click
         If globalAllowEdit = False Then
             XtraMessageBox.Show("Access not allowed", "Error Message", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
@@ -169,7 +169,7 @@ Public Class frmAppAdminAccount
 
     End Sub
 
-    Private Sub sub_export_result_Click(sender As Object, e As EventArgs) Handles cmdAddNew.Click
+    Private Sub cmdAddNew_Click(sender As Object, e As EventArgs) Handles cmdAddNew.Click
         If globalAllowAdd = False Then
             XtraMessageBox.Show("Access not allowed", "Error Message", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub

@@ -119,7 +119,7 @@ Public Class frmBarangay
 
                         If JsonToken(o, "status") = "OK" Then
                             LoadData()
-                            XtraMessage(JsonToken(o, "message"), 64)
+                            XtraMessage(JsonToken(o, "message"), MessageBoxIcon.Information)
                         Else
                             XtraMessage(JsonToken(o, "message"), MessageBoxIcon.Error)
                         End If

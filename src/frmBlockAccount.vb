@@ -62,8 +62,7 @@ Public Class frmBlockAccount
                 End If
             Else
                 hideLoading()
-                Dim msg As String = "No network connection! Please try again"
-                XtraMessageBox.Show(msg, "Error Message", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                XtraMessageBox.Show("No network connection! Please try again", "Error Message", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             End If
 

@@ -7,12 +7,11 @@ Public Class frmConfigFile
 
 
     Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
-        Dim functionReturnValue As Boolean = False
         If keyData = Keys.Escape Then
             Me.Close()
         End If
 
-        Return functionReturnValue
+        Return False
     End Function
 
     Private Sub XtraForm1_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
@@ -39,11 +38,11 @@ Public Class frmConfigFile
         End If
     End Sub
 
-    Private Sub txtSearchBox_ButtonClick(sender As Object, e As Controls.ButtonPressedEventArgs) Handles txtFilename.ButtonClick
+    Private Sub txtFilename_ButtonClick(sender As Object, e As Controls.ButtonPressedEventArgs) Handles txtFilename.ButtonClick
         BrowseFile()
     End Sub
 
-    Private Sub txtSearchBox_DoubleClick(sender As Object, e As EventArgs) Handles txtFilename.DoubleClick
+    Private Sub txtFilename_DoubleClick(sender As Object, e As EventArgs) Handles txtFilename.DoubleClick
         BrowseFile()
     End Sub
 

@@ -45,7 +45,7 @@ Public Class frmConfirmResult
                 ' other count takes the three-part branch, which reads indexes 0 to 2, e.g.
                 ' "3-7-9".
                 Dim combination() As String = result.Split(New Char() {"-"c})
-                If Val(combination.Count) = 2 Then
+                If combination.Count = 2 Then
                     txtCombi3.Visible = False
                     txtCombi1.Text = combination(0)
                     txtCombi2.Text = combination(1)

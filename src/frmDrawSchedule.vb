@@ -42,14 +42,14 @@ Public Class frmDrawSchedule
         End If
         MainModule.showLoading()
         Try
-            Dim solddata As DataTable
+            Dim scheduleData As DataTable
             ' With fetch True the schedule comes from the server. With False it reuses
             ' MainModule.DataGameSchedule without a server call.
-            solddata = If(fetch = True, Games.FetchGameSchedule(CStr(txtGame.EditValue)), MainModule.DataGameSchedule)
+            scheduleData = If(fetch = True, Games.FetchGameSchedule(CStr(txtGame.EditValue)), MainModule.DataGameSchedule)
 
-            If Not solddata Is Nothing Then
-                If solddata.Rows.Count > 0 Then
-                    DevModule.LoadXtraGridFixed(solddata, gridControl1, gridView1)
+            If Not scheduleData Is Nothing Then
+                If scheduleData.Rows.Count > 0 Then
+                    DevModule.LoadXtraGridFixed(scheduleData, gridControl1, gridView1)
                 Else
                     ' An empty result still loads the schedule layout, so the "sequence" and other
                     ' columns exist for the formatting and editors set below.
@@ -98,10 +98,10 @@ Public Class frmDrawSchedule
         ' Collects every distinct value already in the edited column, including rows hidden by a
         ' filter, so a duplicate is caught even when it is not on screen.
         Dim allValues As Object() = view.DataController.GetUniqueColumnValues(view.FocusedColumn.FieldName, view.RowCount, True, True, Nothing)
-        For Each objectType As Object In allValues
+        For Each existingValue As Object In allValues
             ' Values are compared as text, so any value equal to one already in this column is
             ' refused.
-            If objectType.ToString() = e.Value.ToString() Then
+            If existingValue.ToString() = e.Value.ToString() Then
                 e.Valid = False
                 e.ErrorText = view.FocusedColumn.Caption.ToLower & " already exists"
                 Exit For

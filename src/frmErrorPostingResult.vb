@@ -96,7 +96,7 @@ Public Class frmErrorPostingResult
     Private Sub context_refresh_admin_Click(sender As Object, e As EventArgs) Handles context_refresh_admin.Click
         LoadResult(True)
     End Sub
-    Private Sub context_edit_admin_Click(sender As Object, e As EventArgs) Handles cmdRestorBets.Click
+    Private Sub cmdRestorBets_Click(sender As Object, e As EventArgs) Handles cmdRestorBets.Click
 
         ' A row must be focused and the table must carry an id column; the value is read from the
         ' data, not from a visible caption.

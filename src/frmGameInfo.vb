@@ -117,22 +117,22 @@ Public Class frmGameInfo
 
             If IsConnectionAvailable() Then
 
-                Dim getGame As JObject = SetGameInfo(edit, gameid.EditValue, gamename.EditValue, digit.EditValue, mindigit.EditValue, maxdigit.EditValue, winamount.EditValue, disablebet.CheckState, icon_name, imgIcon.Image, banner_name, imgBanner.Image)
+                Dim response As JObject = SetGameInfo(edit, gameid.EditValue, gamename.EditValue, digit.EditValue, mindigit.EditValue, maxdigit.EditValue, winamount.EditValue, disablebet.CheckState, icon_name, imgIcon.Image, banner_name, imgBanner.Image)
 
                 ' The loading indicator is hidden before any message box is shown.
                 hideLoading()
 
                 ' A Nothing result shows no message and leaves the form open.
-                If getGame IsNot Nothing Then
-                    If JsonToken(getGame, "status") = "OK" Then
+                If response IsNot Nothing Then
+                    If JsonToken(response, "status") = "OK" Then
                         ' The dashboard list is reloaded before this form closes. Any status other
                         ' than OK keeps the form open for correction.
                         My.Forms.MainDashboard.LoadGames(False)
 
-                        XtraMessage(JsonToken(getGame, "message"), MessageBoxIcon.Information)
+                        XtraMessage(JsonToken(response, "message"), MessageBoxIcon.Information)
                         Me.Close()
                     Else
-                        XtraMessage(JsonToken(getGame, "message"), MessageBoxIcon.Error)
+                        XtraMessage(JsonToken(response, "message"), MessageBoxIcon.Error)
                     End If
                 End If
             Else

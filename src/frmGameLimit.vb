@@ -12,7 +12,7 @@ Public Class frmGameLimit
     Public operatorid As String = ""
     Public operatorname As String = ""
     ''' <summary>
-    ''' bu is never assigned, so False is always returned and every key also goes through normal
+    ''' False is always returned and every key also goes through normal
     ''' handling. Insert adds a new grid row first, and Escape does nothing extra.
     ''' </summary>
     Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
@@ -22,8 +22,7 @@ Public Class frmGameLimit
             Me.gridView1.AddNewRow()
         End If
 
-        Dim bu As Boolean
-        Return bu
+        Return False
 
     End Function
     Private Sub XtraForm1_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
@@ -55,7 +54,7 @@ Public Class frmGameLimit
         If Me.txtGame.Text = "" Then Exit Sub
         ' The game's digit count picks the combination mask below, and an empty value leaves the
         ' column unmasked.
-        Dim limit As String = QuerySingleDataTable(DataGameList, "gameid", CStr(Me.txtGame.EditValue), "digit")
+        Dim digit As String = QuerySingleDataTable(DataGameList, "gameid", CStr(Me.txtGame.EditValue), "digit")
         showLoading()
         Dim data As DataTable
         If fetch Then
@@ -78,10 +77,10 @@ Public Class frmGameLimit
         XtraFormatColumn("combination", "Combination", Me.gridView1)
         XtraFormatColumn("straight", "Straight", Me.gridView1)
         XtraFormatColumn("rumble", "Rumble", Me.gridView1)
-        If limit.Length > 0 Then
+        If digit.Length > 0 Then
             ' Masks by digit count: 2 gives "12-34" (5 chars), 3 gives "1-2-3" (5) and 4 gives
             ' "1-2-3-4" (7).
-            Select Case CInt(limit)
+            Select Case CInt(digit)
                 Case 2
                     Me.gridView1.Columns("combination").ColumnEdit = ColumnEditText("\d\d-\d\d", MaskType.RegEx, 5)
                 Case 3
@@ -116,13 +115,12 @@ Public Class frmGameLimit
         Dim uniqueValues() As Object = View.DataController.GetUniqueColumnValues("combination", View.RowCount, True, True, Nothing)
         Dim updateValue As Boolean = True
 
-        For Each val As Object In uniqueValues
-            Dim existingValue As [Object] = val
+        For Each existingValue As Object In uniqueValues
             If existingValue.ToString() = e.Value.ToString() Then
                 updateValue = False
                 Exit For
             End If
-        Next val
+        Next existingValue
         If updateValue = False Then
             e.Valid = False
             e.ErrorText = "Combination already exists"

@@ -93,7 +93,7 @@ Public Class frmPostResult
         cmdConfirm.Enabled = isenable
     End Sub
     <Obsolete>
-    Private Sub cmdSave_Click(sender As Object, e As EventArgs) Handles cmdConfirm.Click
+    Private Sub cmdConfirm_Click(sender As Object, e As EventArgs) Handles cmdConfirm.Click
         Dim ccom1 As String = txtCombi1.Text
         Dim ccom2 As String = txtCombi2.Text
         Dim ccom3 As String = txtCombi3.Text
@@ -134,9 +134,9 @@ Public Class frmPostResult
                 ' The result goes out as trimmed numbers joined by hyphens, such as "7-12" or
                 ' "1-2-3".
                 If (digit = 2) Then
-                    xcomb = txtCombi1.Text.ToString.Trim & "-" & txtCombi2.Text.ToString.Trim
+                    xcomb = txtCombi1.Text.Trim & "-" & txtCombi2.Text.Trim
                 Else
-                    xcomb = txtCombi1.Text.ToString.Trim & "-" & txtCombi2.Text.ToString.Trim & "-" & txtCombi3.Text.ToString.Trim
+                    xcomb = txtCombi1.Text.Trim & "-" & txtCombi2.Text.Trim & "-" & txtCombi3.Text.Trim
                 End If
                 Dim jom As JObject = SetPostResult(gameid, xcomb)
                 hideLoading()

@@ -76,12 +76,12 @@ Public Class frmResultsForConfirmation
             ' other status text keeps the default look.
             For i = 0 To view.Columns.Count - 1
                 If search = view.Columns(i).FieldName Then
-                    Dim val2 = view.GetRowCellDisplayText(e.RowHandle, view.Columns(search))
+                    Dim status = view.GetRowCellDisplayText(e.RowHandle, view.Columns(search))
                     If e.Column.FieldName = search Then
-                        If val2 = "CONFIRMED" Then
+                        If status = "CONFIRMED" Then
                             e.Appearance.BackColor = ColorTranslator.FromHtml("#38a848")
                             e.Appearance.ForeColor = Color.White
-                        ElseIf val2 = "PENDING" Then
+                        ElseIf status = "PENDING" Then
                             e.Appearance.BackColor = Color.Orange
                             e.Appearance.ForeColor = Color.White
                         End If

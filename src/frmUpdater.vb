@@ -5,17 +5,15 @@ Public Class frmUpdater
     Public txtversion, txtUpdateUrl As String
 
     Private client As New Net.WebClient()
-    Private ArchivedLocation As String = Application.StartupPath.ToString() & "\UpdateVersion\"
-    Private filename As String
+    Private ArchivedLocation As String = Application.StartupPath & "\UpdateVersion\"
     Private txtDownloadLocation As String
 
     Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
-        Dim functionReturnValue As Boolean = False
         If keyData = Keys.Escape Then
             Me.Close()
         End If
 
-        Return functionReturnValue
+        Return False
     End Function
 
     Private Sub XtraForm1_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
@@ -38,8 +36,7 @@ Public Class frmUpdater
 
         If Not IO.Directory.Exists(ArchivedLocation) Then IO.Directory.CreateDirectory(ArchivedLocation)
 
-        filename = ArchivedLocation & txtUpdateUrl.Split("/"c)(txtUpdateUrl.Split("/"c).Length - 1)
-        txtDownloadLocation = filename
+        txtDownloadLocation = ArchivedLocation & txtUpdateUrl.Split("/"c)(txtUpdateUrl.Split("/"c).Length - 1)
 
         client.DownloadFileAsync(New Uri(txtUpdateUrl), txtDownloadLocation)
 
@@ -47,11 +44,11 @@ Public Class frmUpdater
 
 
     Private Sub client_ProgressChanged(sender As Object, e As Net.DownloadProgressChangedEventArgs)
-        Dim txtBytesReceived As Double = Double.Parse(e.BytesReceived.ToString())
+        Dim bytesReceived As Double = Double.Parse(e.BytesReceived.ToString())
         Dim fileSize As Double = Double.Parse(e.TotalBytesToReceive.ToString())
 
         ' Without a content length the total is unknown (-1), and the bar stays at 0.
-        Dim percentComplete As Double = If(fileSize > 0, txtBytesReceived / fileSize * 100, 0)
+        Dim percentComplete As Double = If(fileSize > 0, bytesReceived / fileSize * 100, 0)
         Label1.Text = "Downloading " & Integer.Parse(Math.Truncate(percentComplete).ToString()) & "%"
         ProgressBar1.Value = Integer.Parse(Math.Truncate(percentComplete).ToString())
     End Sub
@@ -60,14 +57,14 @@ Public Class frmUpdater
         If e.Error IsNot Nothing Then XtraMessage(e.Error.Message, MessageBoxIcon.Error) : Return
         Dim executingAssembly As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
 
-        Dim SetLocationForUpdateTxtFile As String = Application.StartupPath.ToString() & "\UpdateVersion\UpdateInfo.txt"
+        Dim SetLocationForUpdateTxtFile As String = Application.StartupPath & "\UpdateVersion\UpdateInfo.txt"
         If IO.File.Exists(SetLocationForUpdateTxtFile) Then IO.File.Delete(SetLocationForUpdateTxtFile)
 
         Dim sw As IO.StreamWriter = Nothing
         sw = New IO.StreamWriter(SetLocationForUpdateTxtFile, True)
         sw.WriteLine(IO.Path.GetFileName(executingAssembly.Location) & "|" & IO.Path.GetDirectoryName(executingAssembly.Location) & "|" & txtDownloadLocation & "|" & txtversion)
         sw.Close()
-        Process.Start(Application.StartupPath.ToString() & "\SystemUpdater.exe")
+        Process.Start(Application.StartupPath & "\SystemUpdater.exe")
     End Sub
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick

@@ -39,7 +39,6 @@ Public Class frmViewAccountBets
             txtReportDraw.Properties.Items.Clear()
             ' Only the schedules of this form's game are offered.
             For Each r As DataRow In DataGameSchedule.Select("gameid ='" & gameid & "'")
-                Dim i As Integer = r.Table.Rows.IndexOf(r)
                 txtReportDraw.Properties.Items.Add(r("drawname").ToString())
             Next
         End If
