@@ -24,18 +24,18 @@ Partial Class frmAgentForApproval
         Me.RibbonPage2 = New DevExpress.XtraBars.Ribbon.RibbonPage()
         Me.RibbonControl1 = New DevExpress.XtraBars.Ribbon.RibbonControl()
         Me.cms_menu = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.context_edit_admin = New System.Windows.Forms.ToolStripMenuItem()
-        Me.context_delete_admin = New System.Windows.Forms.ToolStripMenuItem()
+        Me.context_approve_agent = New System.Windows.Forms.ToolStripMenuItem()
+        Me.context_decline_agent = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator68 = New System.Windows.Forms.ToolStripSeparator()
-        Me.context_refresh_admin = New System.Windows.Forms.ToolStripMenuItem()
+        Me.context_refresh = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStrip3 = New System.Windows.Forms.ToolStrip()
         Me.sub_close_window = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
-        Me.sub_refresh_result = New System.Windows.Forms.ToolStripButton()
+        Me.sub_refresh = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator32 = New System.Windows.Forms.ToolStripSeparator()
-        Me.sub_print_result = New System.Windows.Forms.ToolStripButton()
+        Me.sub_print = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator17 = New System.Windows.Forms.ToolStripSeparator()
-        Me.sub_export_result = New System.Windows.Forms.ToolStripButton()
+        Me.sub_export = New System.Windows.Forms.ToolStripButton()
         Me.em = New DevExpress.XtraGrid.GridControl()
         Me.gridview1 = New DevExpress.XtraGrid.Views.Grid.GridView()
         CType(Me.RibbonControl1, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -61,51 +61,51 @@ Partial Class frmAgentForApproval
         '
         'cms_menu
         '
-        Me.cms_menu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.context_edit_admin, Me.context_delete_admin, Me.ToolStripSeparator68, Me.context_refresh_admin})
+        Me.cms_menu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.context_approve_agent, Me.context_decline_agent, Me.ToolStripSeparator68, Me.context_refresh})
         Me.cms_menu.Name = "cmsCompanyUsers"
         Me.cms_menu.Size = New System.Drawing.Size(184, 100)
         '
-        'context_edit_admin
+        'context_approve_agent
         '
-        Me.context_edit_admin.Font = New System.Drawing.Font("Segoe UI", 9.75!)
-        Me.context_edit_admin.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.context_edit_admin.Image = CType(resources.GetObject("context_edit_admin.Image"), System.Drawing.Image)
-        Me.context_edit_admin.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.context_edit_admin.Name = "context_edit_admin"
-        Me.context_edit_admin.Size = New System.Drawing.Size(183, 30)
-        Me.context_edit_admin.Text = "Confirm Approve"
+        Me.context_approve_agent.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.context_approve_agent.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.context_approve_agent.Image = CType(resources.GetObject("context_approve_agent.Image"), System.Drawing.Image)
+        Me.context_approve_agent.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.context_approve_agent.Name = "context_approve_agent"
+        Me.context_approve_agent.Size = New System.Drawing.Size(183, 30)
+        Me.context_approve_agent.Text = "Confirm Approve"
         '
-        'context_delete_admin
+        'context_decline_agent
         '
-        Me.context_delete_admin.Font = New System.Drawing.Font("Segoe UI", 9.75!)
-        Me.context_delete_admin.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.context_delete_admin.Image = CType(resources.GetObject("context_delete_admin.Image"), System.Drawing.Image)
-        Me.context_delete_admin.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.context_delete_admin.Name = "context_delete_admin"
-        Me.context_delete_admin.Size = New System.Drawing.Size(183, 30)
-        Me.context_delete_admin.Text = "Decline Account"
+        Me.context_decline_agent.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.context_decline_agent.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.context_decline_agent.Image = CType(resources.GetObject("context_decline_agent.Image"), System.Drawing.Image)
+        Me.context_decline_agent.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.context_decline_agent.Name = "context_decline_agent"
+        Me.context_decline_agent.Size = New System.Drawing.Size(183, 30)
+        Me.context_decline_agent.Text = "Decline Account"
         '
         'ToolStripSeparator68
         '
         Me.ToolStripSeparator68.Name = "ToolStripSeparator68"
         Me.ToolStripSeparator68.Size = New System.Drawing.Size(180, 6)
         '
-        'context_refresh_admin
+        'context_refresh
         '
-        Me.context_refresh_admin.Font = New System.Drawing.Font("Segoe UI", 9.75!)
-        Me.context_refresh_admin.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.context_refresh_admin.Image = CType(resources.GetObject("context_refresh_admin.Image"), System.Drawing.Image)
-        Me.context_refresh_admin.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.context_refresh_admin.Name = "context_refresh_admin"
-        Me.context_refresh_admin.Size = New System.Drawing.Size(183, 30)
-        Me.context_refresh_admin.Text = "Refresh"
+        Me.context_refresh.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.context_refresh.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.context_refresh.Image = CType(resources.GetObject("context_refresh.Image"), System.Drawing.Image)
+        Me.context_refresh.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.context_refresh.Name = "context_refresh"
+        Me.context_refresh.Size = New System.Drawing.Size(183, 30)
+        Me.context_refresh.Text = "Refresh"
         '
         'ToolStrip3
         '
         Me.ToolStrip3.AutoSize = False
         Me.ToolStrip3.BackColor = System.Drawing.Color.FromArgb(CType(CType(3, Byte), Integer), CType(CType(18, Byte), Integer), CType(CType(68, Byte), Integer))
         Me.ToolStrip3.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
-        Me.ToolStrip3.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.sub_close_window, Me.ToolStripSeparator1, Me.sub_refresh_result, Me.ToolStripSeparator32, Me.sub_print_result, Me.ToolStripSeparator17, Me.sub_export_result})
+        Me.ToolStrip3.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.sub_close_window, Me.ToolStripSeparator1, Me.sub_refresh, Me.ToolStripSeparator32, Me.sub_print, Me.ToolStripSeparator17, Me.sub_export})
         Me.ToolStrip3.Location = New System.Drawing.Point(0, 30)
         Me.ToolStrip3.Name = "ToolStrip3"
         Me.ToolStrip3.Padding = New System.Windows.Forms.Padding(10, 3, 3, 3)
@@ -130,32 +130,32 @@ Partial Class frmAgentForApproval
         Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
         Me.ToolStripSeparator1.Size = New System.Drawing.Size(6, 35)
         '
-        'sub_refresh_result
+        'sub_refresh
         '
-        Me.sub_refresh_result.BackColor = System.Drawing.Color.Transparent
-        Me.sub_refresh_result.ForeColor = System.Drawing.Color.White
-        Me.sub_refresh_result.Image = CType(resources.GetObject("sub_refresh_result.Image"), System.Drawing.Image)
-        Me.sub_refresh_result.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.sub_refresh_result.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.sub_refresh_result.Name = "sub_refresh_result"
-        Me.sub_refresh_result.Size = New System.Drawing.Size(74, 32)
-        Me.sub_refresh_result.Text = "Refresh"
+        Me.sub_refresh.BackColor = System.Drawing.Color.Transparent
+        Me.sub_refresh.ForeColor = System.Drawing.Color.White
+        Me.sub_refresh.Image = CType(resources.GetObject("sub_refresh.Image"), System.Drawing.Image)
+        Me.sub_refresh.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.sub_refresh.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.sub_refresh.Name = "sub_refresh"
+        Me.sub_refresh.Size = New System.Drawing.Size(74, 32)
+        Me.sub_refresh.Text = "Refresh"
         '
         'ToolStripSeparator32
         '
         Me.ToolStripSeparator32.Name = "ToolStripSeparator32"
         Me.ToolStripSeparator32.Size = New System.Drawing.Size(6, 35)
         '
-        'sub_print_result
+        'sub_print
         '
-        Me.sub_print_result.BackColor = System.Drawing.Color.Transparent
-        Me.sub_print_result.ForeColor = System.Drawing.Color.White
-        Me.sub_print_result.Image = CType(resources.GetObject("sub_print_result.Image"), System.Drawing.Image)
-        Me.sub_print_result.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.sub_print_result.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.sub_print_result.Name = "sub_print_result"
-        Me.sub_print_result.Size = New System.Drawing.Size(98, 32)
-        Me.sub_print_result.Text = "Print Report"
+        Me.sub_print.BackColor = System.Drawing.Color.Transparent
+        Me.sub_print.ForeColor = System.Drawing.Color.White
+        Me.sub_print.Image = CType(resources.GetObject("sub_print.Image"), System.Drawing.Image)
+        Me.sub_print.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.sub_print.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.sub_print.Name = "sub_print"
+        Me.sub_print.Size = New System.Drawing.Size(98, 32)
+        Me.sub_print.Text = "Print Report"
         '
         'ToolStripSeparator17
         '
@@ -163,16 +163,16 @@ Partial Class frmAgentForApproval
         Me.ToolStripSeparator17.Name = "ToolStripSeparator17"
         Me.ToolStripSeparator17.Size = New System.Drawing.Size(6, 35)
         '
-        'sub_export_result
+        'sub_export
         '
-        Me.sub_export_result.BackColor = System.Drawing.Color.Transparent
-        Me.sub_export_result.ForeColor = System.Drawing.Color.White
-        Me.sub_export_result.Image = CType(resources.GetObject("sub_export_result.Image"), System.Drawing.Image)
-        Me.sub_export_result.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.sub_export_result.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.sub_export_result.Name = "sub_export_result"
-        Me.sub_export_result.Size = New System.Drawing.Size(113, 32)
-        Me.sub_export_result.Text = "Export to Excel"
+        Me.sub_export.BackColor = System.Drawing.Color.Transparent
+        Me.sub_export.ForeColor = System.Drawing.Color.White
+        Me.sub_export.Image = CType(resources.GetObject("sub_export.Image"), System.Drawing.Image)
+        Me.sub_export.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.sub_export.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.sub_export.Name = "sub_export"
+        Me.sub_export.Size = New System.Drawing.Size(113, 32)
+        Me.sub_export.Text = "Export to Excel"
         '
         'em
         '
@@ -224,18 +224,18 @@ Partial Class frmAgentForApproval
     Friend WithEvents RibbonPage2 As DevExpress.XtraBars.Ribbon.RibbonPage
     Friend WithEvents RibbonControl1 As DevExpress.XtraBars.Ribbon.RibbonControl
     Friend WithEvents cms_menu As ContextMenuStrip
-    Friend WithEvents context_edit_admin As ToolStripMenuItem
-    Friend WithEvents context_delete_admin As ToolStripMenuItem
+    Friend WithEvents context_approve_agent As ToolStripMenuItem
+    Friend WithEvents context_decline_agent As ToolStripMenuItem
     Friend WithEvents ToolStripSeparator68 As ToolStripSeparator
-    Friend WithEvents context_refresh_admin As ToolStripMenuItem
+    Friend WithEvents context_refresh As ToolStripMenuItem
     Friend WithEvents ToolStrip3 As ToolStrip
-    Friend WithEvents sub_refresh_result As ToolStripButton
+    Friend WithEvents sub_refresh As ToolStripButton
     Friend WithEvents sub_close_window As ToolStripButton
     Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
     Friend WithEvents em As DevExpress.XtraGrid.GridControl
     Friend WithEvents gridview1 As DevExpress.XtraGrid.Views.Grid.GridView
     Friend WithEvents ToolStripSeparator32 As ToolStripSeparator
-    Friend WithEvents sub_print_result As ToolStripButton
+    Friend WithEvents sub_print As ToolStripButton
     Friend WithEvents ToolStripSeparator17 As ToolStripSeparator
-    Friend WithEvents sub_export_result As ToolStripButton
+    Friend WithEvents sub_export As ToolStripButton
 End Class

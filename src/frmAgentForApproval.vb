@@ -97,20 +97,20 @@ Public Class frmAgentForApproval
 
     End Sub
 
-    Private Sub context_refresh_admin_Click(sender As Object, e As EventArgs) Handles context_refresh_admin.Click
+    Private Sub context_refresh_Click(sender As Object, e As EventArgs) Handles context_refresh.Click
         ' Both refresh entry points go through one handler.
-        sub_refresh_result.PerformClick()
+        sub_refresh.PerformClick()
     End Sub
 
     Private Sub sub_close_window_Click(sender As Object, e As EventArgs) Handles sub_close_window.Click
         Me.Close()
     End Sub
 
-    Private Sub sub_refresh_result_Click(sender As Object, e As EventArgs) Handles sub_refresh_result.Click
+    Private Sub sub_refresh_Click(sender As Object, e As EventArgs) Handles sub_refresh.Click
         LoadPendingApproval(True)
     End Sub
 
-    Private Sub context_delete_admin_Click(sender As Object, e As EventArgs) Handles context_delete_admin.Click
+    Private Sub context_decline_agent_Click(sender As Object, e As EventArgs) Handles context_decline_agent.Click
         If gridview1.GetRowCellValue(gridview1.FocusedRowHandle, "accountid") Is Nothing Then Exit Sub
         Dim xMessage As DialogResult = XtraMessageBox.Show("Are you sure you want to continue Decline?", "Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If xMessage = Windows.Forms.DialogResult.Yes Then
@@ -143,7 +143,7 @@ Public Class frmAgentForApproval
     End Sub
 
 
-    Private Sub context_edit_admin_Click(sender As Object, e As EventArgs) Handles context_edit_admin.Click
+    Private Sub context_approve_agent_Click(sender As Object, e As EventArgs) Handles context_approve_agent.Click
         If gridview1.GetRowCellValue(gridview1.FocusedRowHandle, "accountid") Is Nothing Then Exit Sub
         Dim xMessage As DialogResult = XtraMessageBox.Show("Are you sure you want to continue Approve?", "Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If xMessage = Windows.Forms.DialogResult.Yes Then
@@ -169,7 +169,7 @@ Public Class frmAgentForApproval
         End If
     End Sub
 
-    Private Sub sub_print_result_Click(sender As Object, e As EventArgs) Handles sub_print_result.Click
+    Private Sub sub_print_Click(sender As Object, e As EventArgs) Handles sub_print.Click
         showLoading()
         ' Column names are sorted by VisibleIndex so the printout follows on-screen order. Hidden
         ' columns have index -1 and sort first.
@@ -177,7 +177,7 @@ Public Class frmAgentForApproval
         PrintDXDatagridview("AGENTS FOR APPROVAL", "Transaction Records", "", gridview1, col, Me)
         hideLoading()
     End Sub
-    Private Sub sub_export_result_Click(sender As Object, e As EventArgs) Handles sub_export_result.Click
+    Private Sub sub_export_Click(sender As Object, e As EventArgs) Handles sub_export.Click
         ExportGridToExcel("AGENTS FOR APPROVAL", gridview1)
     End Sub
 

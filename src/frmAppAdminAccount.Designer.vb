@@ -33,7 +33,7 @@ Partial Class frmAppAdminAccount
         Me.ToolStrip3 = New System.Windows.Forms.ToolStrip()
         Me.sub_close_window = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
-        Me.sub_refresh_result = New System.Windows.Forms.ToolStripButton()
+        Me.sub_refresh = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator32 = New System.Windows.Forms.ToolStripSeparator()
         Me.cmdAddNew = New System.Windows.Forms.ToolStripButton()
         Me.Em = New DevExpress.XtraGrid.GridControl()
@@ -120,7 +120,7 @@ Partial Class frmAppAdminAccount
         Me.ToolStrip3.AutoSize = False
         Me.ToolStrip3.BackColor = System.Drawing.Color.FromArgb(CType(CType(3, Byte), Integer), CType(CType(18, Byte), Integer), CType(CType(68, Byte), Integer))
         Me.ToolStrip3.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
-        Me.ToolStrip3.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.sub_close_window, Me.ToolStripSeparator1, Me.sub_refresh_result, Me.ToolStripSeparator32, Me.cmdAddNew})
+        Me.ToolStrip3.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.sub_close_window, Me.ToolStripSeparator1, Me.sub_refresh, Me.ToolStripSeparator32, Me.cmdAddNew})
         Me.ToolStrip3.Location = New System.Drawing.Point(0, 30)
         Me.ToolStrip3.Name = "ToolStrip3"
         Me.ToolStrip3.Padding = New System.Windows.Forms.Padding(10, 3, 3, 3)
@@ -145,16 +145,16 @@ Partial Class frmAppAdminAccount
         Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
         Me.ToolStripSeparator1.Size = New System.Drawing.Size(6, 35)
         '
-        'sub_refresh_result
+        'sub_refresh
         '
-        Me.sub_refresh_result.BackColor = System.Drawing.Color.Transparent
-        Me.sub_refresh_result.ForeColor = System.Drawing.Color.White
-        Me.sub_refresh_result.Image = CType(resources.GetObject("sub_refresh_result.Image"), System.Drawing.Image)
-        Me.sub_refresh_result.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.sub_refresh_result.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.sub_refresh_result.Name = "sub_refresh_result"
-        Me.sub_refresh_result.Size = New System.Drawing.Size(74, 32)
-        Me.sub_refresh_result.Text = "Refresh"
+        Me.sub_refresh.BackColor = System.Drawing.Color.Transparent
+        Me.sub_refresh.ForeColor = System.Drawing.Color.White
+        Me.sub_refresh.Image = CType(resources.GetObject("sub_refresh.Image"), System.Drawing.Image)
+        Me.sub_refresh.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.sub_refresh.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.sub_refresh.Name = "sub_refresh"
+        Me.sub_refresh.Size = New System.Drawing.Size(74, 32)
+        Me.sub_refresh.Text = "Refresh"
         '
         'ToolStripSeparator32
         '
@@ -230,7 +230,7 @@ Partial Class frmAppAdminAccount
     Friend WithEvents ToolStripSeparator68 As ToolStripSeparator
     Friend WithEvents cmdRefresh As ToolStripMenuItem
     Friend WithEvents ToolStrip3 As ToolStrip
-    Friend WithEvents sub_refresh_result As ToolStripButton
+    Friend WithEvents sub_refresh As ToolStripButton
     Friend WithEvents sub_close_window As ToolStripButton
     Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
     Friend WithEvents Em As DevExpress.XtraGrid.GridControl

@@ -103,14 +103,14 @@ Public Class frmAppAdminAccount
 
     Private Sub cmdRefresh_Click(sender As Object, e As EventArgs) Handles cmdRefresh.Click
         ' Calls the toolbar button's click so both refresh entries run the same handler.
-        sub_refresh_result.PerformClick()
+        sub_refresh.PerformClick()
     End Sub
 
     Private Sub sub_close_window_Click(sender As Object, e As EventArgs) Handles sub_close_window.Click
         Me.Close()
     End Sub
 
-    Private Sub sub_refresh_result_Click(sender As Object, e As EventArgs) Handles sub_refresh_result.Click
+    Private Sub sub_refresh_Click(sender As Object, e As EventArgs) Handles sub_refresh.Click
         LoadAppAdmin(True)
     End Sub
 

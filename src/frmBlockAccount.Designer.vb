@@ -21,7 +21,7 @@ Partial Class frmBlockAccount
     Private Sub InitializeComponent()
         Me.RibbonControl1 = New DevExpress.XtraBars.Ribbon.RibbonControl()
         Me.RibbonPage2 = New DevExpress.XtraBars.Ribbon.RibbonPage()
-        Me.btnSaveOperator = New System.Windows.Forms.Button()
+        Me.btnConfirmBlock = New System.Windows.Forms.Button()
         Me.txtBlockTitle = New DevExpress.XtraEditors.TextEdit()
         Me.txtName = New System.Windows.Forms.Label()
         Me.txtBlockDesc = New DevExpress.XtraEditors.MemoEdit()
@@ -47,17 +47,17 @@ Partial Class frmBlockAccount
         Me.RibbonPage2.Name = "RibbonPage2"
         Me.RibbonPage2.Text = "RibbonPage2"
         '
-        'btnSaveOperator
+        'btnConfirmBlock
         '
-        Me.btnSaveOperator.AutoSize = True
-        Me.btnSaveOperator.FlatAppearance.BorderSize = 0
-        Me.btnSaveOperator.Location = New System.Drawing.Point(124, 182)
-        Me.btnSaveOperator.Name = "btnSaveOperator"
-        Me.btnSaveOperator.Padding = New System.Windows.Forms.Padding(3)
-        Me.btnSaveOperator.Size = New System.Drawing.Size(169, 33)
-        Me.btnSaveOperator.TabIndex = 1
-        Me.btnSaveOperator.Text = "Confirm Block"
-        Me.btnSaveOperator.UseVisualStyleBackColor = True
+        Me.btnConfirmBlock.AutoSize = True
+        Me.btnConfirmBlock.FlatAppearance.BorderSize = 0
+        Me.btnConfirmBlock.Location = New System.Drawing.Point(124, 182)
+        Me.btnConfirmBlock.Name = "btnConfirmBlock"
+        Me.btnConfirmBlock.Padding = New System.Windows.Forms.Padding(3)
+        Me.btnConfirmBlock.Size = New System.Drawing.Size(169, 33)
+        Me.btnConfirmBlock.TabIndex = 1
+        Me.btnConfirmBlock.Text = "Confirm Block"
+        Me.btnConfirmBlock.UseVisualStyleBackColor = True
         '
         'txtBlockTitle
         '
@@ -119,7 +119,7 @@ Partial Class frmBlockAccount
         Me.Controls.Add(Me.txtBlockDesc)
         Me.Controls.Add(Me.txtName)
         Me.Controls.Add(Me.txtBlockTitle)
-        Me.Controls.Add(Me.btnSaveOperator)
+        Me.Controls.Add(Me.btnConfirmBlock)
         Me.Controls.Add(Me.RibbonControl1)
         Me.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderEffect = DevExpress.XtraEditors.FormBorderEffect.Shadow
@@ -142,7 +142,7 @@ Partial Class frmBlockAccount
 
     Friend WithEvents RibbonControl1 As DevExpress.XtraBars.Ribbon.RibbonControl
     Friend WithEvents RibbonPage2 As DevExpress.XtraBars.Ribbon.RibbonPage
-    Friend WithEvents btnSaveOperator As Button
+    Friend WithEvents btnConfirmBlock As Button
     Friend WithEvents txtBlockTitle As DevExpress.XtraEditors.TextEdit
     Friend WithEvents txtName As Label
     Friend WithEvents txtBlockDesc As DevExpress.XtraEditors.MemoEdit

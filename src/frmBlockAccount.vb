@@ -23,7 +23,7 @@ Public Class frmBlockAccount
 
     End Sub
 
-    Private Sub btnSaveOperator_Click(sender As Object, e As EventArgs) Handles btnSaveOperator.Click
+    Private Sub btnConfirmBlock_Click(sender As Object, e As EventArgs) Handles btnConfirmBlock.Click
         If XtraMessageBox.Show("Are you sure you want to Continue?", "Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
 
             If IsConnectionAvailable() Then

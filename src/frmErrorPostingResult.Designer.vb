@@ -26,7 +26,7 @@ Partial Class frmErrorPostingResult
         Me.cms_menu = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.cmdRestorBets = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator68 = New System.Windows.Forms.ToolStripSeparator()
-        Me.context_refresh_admin = New System.Windows.Forms.ToolStripMenuItem()
+        Me.context_refresh_result = New System.Windows.Forms.ToolStripMenuItem()
         Me.em_result = New DevExpress.XtraGrid.GridControl()
         Me.grid_result = New DevExpress.XtraGrid.Views.Grid.GridView()
         Me.SplitContainerControl1 = New DevExpress.XtraEditors.SplitContainerControl()
@@ -71,7 +71,7 @@ Partial Class frmErrorPostingResult
         '
         'cms_menu
         '
-        Me.cms_menu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.cmdRestorBets, Me.ToolStripSeparator68, Me.context_refresh_admin})
+        Me.cms_menu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.cmdRestorBets, Me.ToolStripSeparator68, Me.context_refresh_result})
         Me.cms_menu.Name = "cmsCompanyUsers"
         Me.cms_menu.Size = New System.Drawing.Size(157, 70)
         '
@@ -90,15 +90,15 @@ Partial Class frmErrorPostingResult
         Me.ToolStripSeparator68.Name = "ToolStripSeparator68"
         Me.ToolStripSeparator68.Size = New System.Drawing.Size(153, 6)
         '
-        'context_refresh_admin
+        'context_refresh_result
         '
-        Me.context_refresh_admin.Font = New System.Drawing.Font("Segoe UI", 9.75!)
-        Me.context_refresh_admin.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.context_refresh_admin.Image = CType(resources.GetObject("context_refresh_admin.Image"), System.Drawing.Image)
-        Me.context_refresh_admin.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.context_refresh_admin.Name = "context_refresh_admin"
-        Me.context_refresh_admin.Size = New System.Drawing.Size(156, 30)
-        Me.context_refresh_admin.Text = "Refresh"
+        Me.context_refresh_result.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.context_refresh_result.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.context_refresh_result.Image = CType(resources.GetObject("context_refresh_result.Image"), System.Drawing.Image)
+        Me.context_refresh_result.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.context_refresh_result.Name = "context_refresh_result"
+        Me.context_refresh_result.Size = New System.Drawing.Size(156, 30)
+        Me.context_refresh_result.Text = "Refresh"
         '
         'em_result
         '
@@ -299,7 +299,7 @@ Partial Class frmErrorPostingResult
     Friend WithEvents cms_menu As ContextMenuStrip
     Friend WithEvents cmdRestorBets As ToolStripMenuItem
     Friend WithEvents ToolStripSeparator68 As ToolStripSeparator
-    Friend WithEvents context_refresh_admin As ToolStripMenuItem
+    Friend WithEvents context_refresh_result As ToolStripMenuItem
     Friend WithEvents em_result As DevExpress.XtraGrid.GridControl
     Friend WithEvents grid_result As DevExpress.XtraGrid.Views.Grid.GridView
     Friend WithEvents SplitContainerControl1 As DevExpress.XtraEditors.SplitContainerControl

@@ -93,7 +93,7 @@ Public Class frmErrorPostingResult
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub context_refresh_admin_Click(sender As Object, e As EventArgs) Handles context_refresh_admin.Click
+    Private Sub context_refresh_result_Click(sender As Object, e As EventArgs) Handles context_refresh_result.Click
         LoadResult(True)
     End Sub
     Private Sub cmdRestorBets_Click(sender As Object, e As EventArgs) Handles cmdRestorBets.Click

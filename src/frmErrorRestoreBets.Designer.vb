@@ -24,11 +24,11 @@ Partial Class frmErrorRestoreBets
         Me.RibbonPage2 = New DevExpress.XtraBars.Ribbon.RibbonPage()
         Me.RibbonControl1 = New DevExpress.XtraBars.Ribbon.RibbonControl()
         Me.cms_menu = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.context_refresh_admin = New System.Windows.Forms.ToolStripMenuItem()
+        Me.context_refresh = New System.Windows.Forms.ToolStripMenuItem()
         Me.SplitContainerControl2 = New DevExpress.XtraEditors.SplitContainerControl()
         Me.Em = New DevExpress.XtraGrid.GridControl()
         Me.Gridview1 = New DevExpress.XtraGrid.Views.Grid.GridView()
-        Me.cmdResultLoadReports = New System.Windows.Forms.Button()
+        Me.cmdRestoreBets = New System.Windows.Forms.Button()
         CType(Me.RibbonControl1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.cms_menu.SuspendLayout()
         CType(Me.SplitContainerControl2, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -56,19 +56,19 @@ Partial Class frmErrorRestoreBets
         '
         'cms_menu
         '
-        Me.cms_menu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.context_refresh_admin})
+        Me.cms_menu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.context_refresh})
         Me.cms_menu.Name = "cmsCompanyUsers"
         Me.cms_menu.Size = New System.Drawing.Size(128, 34)
         '
-        'context_refresh_admin
+        'context_refresh
         '
-        Me.context_refresh_admin.Font = New System.Drawing.Font("Segoe UI", 9.75!)
-        Me.context_refresh_admin.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.context_refresh_admin.Image = CType(resources.GetObject("context_refresh_admin.Image"), System.Drawing.Image)
-        Me.context_refresh_admin.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.context_refresh_admin.Name = "context_refresh_admin"
-        Me.context_refresh_admin.Size = New System.Drawing.Size(127, 30)
-        Me.context_refresh_admin.Text = "Refresh"
+        Me.context_refresh.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.context_refresh.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.context_refresh.Image = CType(resources.GetObject("context_refresh.Image"), System.Drawing.Image)
+        Me.context_refresh.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.context_refresh.Name = "context_refresh"
+        Me.context_refresh.Size = New System.Drawing.Size(127, 30)
+        Me.context_refresh.Text = "Refresh"
         '
         'SplitContainerControl2
         '
@@ -86,7 +86,7 @@ Partial Class frmErrorRestoreBets
         '
         'SplitContainerControl2.Panel2
         '
-        Me.SplitContainerControl2.Panel2.Controls.Add(Me.cmdResultLoadReports)
+        Me.SplitContainerControl2.Panel2.Controls.Add(Me.cmdRestoreBets)
         Me.SplitContainerControl2.Panel2.Text = "Panel2"
         Me.SplitContainerControl2.Size = New System.Drawing.Size(964, 620)
         Me.SplitContainerControl2.SplitterPosition = 56
@@ -112,18 +112,18 @@ Partial Class frmErrorRestoreBets
         Me.Gridview1.OptionsView.ColumnAutoWidth = False
         Me.Gridview1.OptionsView.RowAutoHeight = True
         '
-        'cmdResultLoadReports
+        'cmdRestoreBets
         '
-        Me.cmdResultLoadReports.AutoSize = True
-        Me.cmdResultLoadReports.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.cmdResultLoadReports.FlatAppearance.BorderSize = 0
-        Me.cmdResultLoadReports.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cmdResultLoadReports.Location = New System.Drawing.Point(285, 0)
-        Me.cmdResultLoadReports.Name = "cmdResultLoadReports"
-        Me.cmdResultLoadReports.Size = New System.Drawing.Size(407, 48)
-        Me.cmdResultLoadReports.TabIndex = 10115
-        Me.cmdResultLoadReports.Text = "Confirm Restore Bets"
-        Me.cmdResultLoadReports.UseVisualStyleBackColor = False
+        Me.cmdRestoreBets.AutoSize = True
+        Me.cmdRestoreBets.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.cmdRestoreBets.FlatAppearance.BorderSize = 0
+        Me.cmdRestoreBets.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdRestoreBets.Location = New System.Drawing.Point(285, 0)
+        Me.cmdRestoreBets.Name = "cmdRestoreBets"
+        Me.cmdRestoreBets.Size = New System.Drawing.Size(407, 48)
+        Me.cmdRestoreBets.TabIndex = 10115
+        Me.cmdRestoreBets.Text = "Confirm Restore Bets"
+        Me.cmdRestoreBets.UseVisualStyleBackColor = False
         '
         'frmErrorRestoreBets
         '
@@ -154,9 +154,9 @@ Partial Class frmErrorRestoreBets
     Friend WithEvents RibbonPage2 As DevExpress.XtraBars.Ribbon.RibbonPage
     Friend WithEvents RibbonControl1 As DevExpress.XtraBars.Ribbon.RibbonControl
     Friend WithEvents cms_menu As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents context_refresh_admin As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents context_refresh As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SplitContainerControl2 As DevExpress.XtraEditors.SplitContainerControl
     Friend WithEvents Em As DevExpress.XtraGrid.GridControl
     Friend WithEvents Gridview1 As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend WithEvents cmdResultLoadReports As System.Windows.Forms.Button
+    Friend WithEvents cmdRestoreBets As System.Windows.Forms.Button
 End Class

@@ -94,11 +94,11 @@ Public Class frmErrorRestoreBets
         hideLoading()
     End Sub
 
-    Private Sub context_refresh_admin_Click(sender As Object, e As EventArgs) Handles context_refresh_admin.Click
+    Private Sub context_refresh_Click(sender As Object, e As EventArgs) Handles context_refresh.Click
         LoadBetHistory()
     End Sub
 
-    Private Sub cmdResultLoadReports_Click(sender As Object, e As EventArgs) Handles cmdResultLoadReports.Click
+    Private Sub cmdRestoreBets_Click(sender As Object, e As EventArgs) Handles cmdRestoreBets.Click
         If XtraMessageBox.Show("Are you sure you want to Continue?", "Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
             showLoading()
             If IsConnectionAvailable() Then

@@ -24,10 +24,10 @@ Partial Class frmResultsForConfirmation
         Me.RibbonPage2 = New DevExpress.XtraBars.Ribbon.RibbonPage()
         Me.RibbonControl1 = New DevExpress.XtraBars.Ribbon.RibbonControl()
         Me.cms_menu = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.context_edit_admin = New System.Windows.Forms.ToolStripMenuItem()
-        Me.context_delete_admin = New System.Windows.Forms.ToolStripMenuItem()
+        Me.context_confirm_result = New System.Windows.Forms.ToolStripMenuItem()
+        Me.context_decline_result = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator68 = New System.Windows.Forms.ToolStripSeparator()
-        Me.context_refresh_admin = New System.Windows.Forms.ToolStripMenuItem()
+        Me.context_refresh_result = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStrip3 = New System.Windows.Forms.ToolStrip()
         Me.sub_close_window = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
@@ -61,44 +61,44 @@ Partial Class frmResultsForConfirmation
         '
         'cms_menu
         '
-        Me.cms_menu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.context_edit_admin, Me.context_delete_admin, Me.ToolStripSeparator68, Me.context_refresh_admin})
+        Me.cms_menu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.context_confirm_result, Me.context_decline_result, Me.ToolStripSeparator68, Me.context_refresh_result})
         Me.cms_menu.Name = "cmsCompanyUsers"
         Me.cms_menu.Size = New System.Drawing.Size(169, 100)
         '
-        'context_edit_admin
+        'context_confirm_result
         '
-        Me.context_edit_admin.Font = New System.Drawing.Font("Segoe UI", 9.75!)
-        Me.context_edit_admin.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.context_edit_admin.Image = CType(resources.GetObject("context_edit_admin.Image"), System.Drawing.Image)
-        Me.context_edit_admin.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.context_edit_admin.Name = "context_edit_admin"
-        Me.context_edit_admin.Size = New System.Drawing.Size(168, 30)
-        Me.context_edit_admin.Text = "Confirm Result"
+        Me.context_confirm_result.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.context_confirm_result.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.context_confirm_result.Image = CType(resources.GetObject("context_confirm_result.Image"), System.Drawing.Image)
+        Me.context_confirm_result.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.context_confirm_result.Name = "context_confirm_result"
+        Me.context_confirm_result.Size = New System.Drawing.Size(168, 30)
+        Me.context_confirm_result.Text = "Confirm Result"
         '
-        'context_delete_admin
+        'context_decline_result
         '
-        Me.context_delete_admin.Font = New System.Drawing.Font("Segoe UI", 9.75!)
-        Me.context_delete_admin.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.context_delete_admin.Image = CType(resources.GetObject("context_delete_admin.Image"), System.Drawing.Image)
-        Me.context_delete_admin.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.context_delete_admin.Name = "context_delete_admin"
-        Me.context_delete_admin.Size = New System.Drawing.Size(168, 30)
-        Me.context_delete_admin.Text = "Decline Result"
+        Me.context_decline_result.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.context_decline_result.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.context_decline_result.Image = CType(resources.GetObject("context_decline_result.Image"), System.Drawing.Image)
+        Me.context_decline_result.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.context_decline_result.Name = "context_decline_result"
+        Me.context_decline_result.Size = New System.Drawing.Size(168, 30)
+        Me.context_decline_result.Text = "Decline Result"
         '
         'ToolStripSeparator68
         '
         Me.ToolStripSeparator68.Name = "ToolStripSeparator68"
         Me.ToolStripSeparator68.Size = New System.Drawing.Size(165, 6)
         '
-        'context_refresh_admin
+        'context_refresh_result
         '
-        Me.context_refresh_admin.Font = New System.Drawing.Font("Segoe UI", 9.75!)
-        Me.context_refresh_admin.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.context_refresh_admin.Image = CType(resources.GetObject("context_refresh_admin.Image"), System.Drawing.Image)
-        Me.context_refresh_admin.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.context_refresh_admin.Name = "context_refresh_admin"
-        Me.context_refresh_admin.Size = New System.Drawing.Size(168, 30)
-        Me.context_refresh_admin.Text = "Refresh"
+        Me.context_refresh_result.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.context_refresh_result.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.context_refresh_result.Image = CType(resources.GetObject("context_refresh_result.Image"), System.Drawing.Image)
+        Me.context_refresh_result.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.context_refresh_result.Name = "context_refresh_result"
+        Me.context_refresh_result.Size = New System.Drawing.Size(168, 30)
+        Me.context_refresh_result.Text = "Refresh"
         '
         'ToolStrip3
         '
@@ -227,10 +227,10 @@ Partial Class frmResultsForConfirmation
     Friend WithEvents RibbonPage2 As DevExpress.XtraBars.Ribbon.RibbonPage
     Friend WithEvents RibbonControl1 As DevExpress.XtraBars.Ribbon.RibbonControl
     Friend WithEvents cms_menu As ContextMenuStrip
-    Friend WithEvents context_edit_admin As ToolStripMenuItem
-    Friend WithEvents context_delete_admin As ToolStripMenuItem
+    Friend WithEvents context_confirm_result As ToolStripMenuItem
+    Friend WithEvents context_decline_result As ToolStripMenuItem
     Friend WithEvents ToolStripSeparator68 As ToolStripSeparator
-    Friend WithEvents context_refresh_admin As ToolStripMenuItem
+    Friend WithEvents context_refresh_result As ToolStripMenuItem
     Friend WithEvents ToolStrip3 As ToolStrip
     Friend WithEvents sub_refresh_result As ToolStripButton
     Friend WithEvents sub_close_window As ToolStripButton

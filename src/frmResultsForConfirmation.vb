@@ -92,7 +92,7 @@ Public Class frmResultsForConfirmation
 
         End Try
     End Sub
-    Private Sub context_refresh_admin_Click(sender As Object, e As EventArgs) Handles context_refresh_admin.Click
+    Private Sub context_refresh_result_Click(sender As Object, e As EventArgs) Handles context_refresh_result.Click
         ' Reuses the toolbar button so both refresh paths behave the same.
         sub_refresh_result.PerformClick()
     End Sub
@@ -104,7 +104,7 @@ Public Class frmResultsForConfirmation
         LoadPendingResult(True)
     End Sub
 
-    Private Sub context_delete_admin_Click(sender As Object, e As EventArgs) Handles context_delete_admin.Click
+    Private Sub context_decline_result_Click(sender As Object, e As EventArgs) Handles context_decline_result.Click
         If grid_result.GetRowCellValue(grid_result.FocusedRowHandle, "id") Is Nothing Then Exit Sub
         Dim confirm = XtraMessageBox.Show("Are you sure you want to Continue?", "Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If DialogResult.Yes = confirm Then
@@ -135,7 +135,7 @@ Public Class frmResultsForConfirmation
         End If
     End Sub
 
-    Private Sub context_edit_admin_Click(sender As Object, e As EventArgs) Handles context_edit_admin.Click
+    Private Sub context_confirm_result_Click(sender As Object, e As EventArgs) Handles context_confirm_result.Click
         ' CInt throws if the focused row's id is not numeric. The list is not reloaded here after
         ' the dialog closes.
         If grid_result.GetRowCellValue(grid_result.FocusedRowHandle, "id") Is Nothing Then Exit Sub

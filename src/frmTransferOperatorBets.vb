@@ -119,7 +119,7 @@ Public Class frmTransferOperatorBets
         End Try
     End Sub
 
-    Private Sub context_refresh_admin_Click(sender As Object, e As EventArgs) Handles context_refresh_admin.Click
+    Private Sub context_refresh_result_Click(sender As Object, e As EventArgs) Handles context_refresh_result.Click
         LoadResult(True)
     End Sub
 

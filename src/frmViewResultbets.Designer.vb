@@ -24,7 +24,7 @@ Partial Class frmViewResultbets
         Me.RibbonPage2 = New DevExpress.XtraBars.Ribbon.RibbonPage()
         Me.RibbonControl1 = New DevExpress.XtraBars.Ribbon.RibbonControl()
         Me.cms_menu = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.context_refresh_admin = New System.Windows.Forms.ToolStripMenuItem()
+        Me.context_refresh = New System.Windows.Forms.ToolStripMenuItem()
         Me.Em = New DevExpress.XtraGrid.GridControl()
         Me.Gridview1 = New DevExpress.XtraGrid.Views.Grid.GridView()
         Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
@@ -58,19 +58,19 @@ Partial Class frmViewResultbets
         '
         'cms_menu
         '
-        Me.cms_menu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.context_refresh_admin})
+        Me.cms_menu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.context_refresh})
         Me.cms_menu.Name = "cmsCompanyUsers"
         Me.cms_menu.Size = New System.Drawing.Size(128, 34)
         '
-        'context_refresh_admin
+        'context_refresh
         '
-        Me.context_refresh_admin.Font = New System.Drawing.Font("Segoe UI", 9.75!)
-        Me.context_refresh_admin.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.context_refresh_admin.Image = CType(resources.GetObject("context_refresh_admin.Image"), System.Drawing.Image)
-        Me.context_refresh_admin.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.context_refresh_admin.Name = "context_refresh_admin"
-        Me.context_refresh_admin.Size = New System.Drawing.Size(127, 30)
-        Me.context_refresh_admin.Text = "Refresh"
+        Me.context_refresh.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.context_refresh.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.context_refresh.Image = CType(resources.GetObject("context_refresh.Image"), System.Drawing.Image)
+        Me.context_refresh.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.context_refresh.Name = "context_refresh"
+        Me.context_refresh.Size = New System.Drawing.Size(127, 30)
+        Me.context_refresh.Text = "Refresh"
         '
         'Em
         '
@@ -197,7 +197,7 @@ Partial Class frmViewResultbets
     Friend WithEvents RibbonPage2 As DevExpress.XtraBars.Ribbon.RibbonPage
     Friend WithEvents RibbonControl1 As DevExpress.XtraBars.Ribbon.RibbonControl
     Friend WithEvents cms_menu As ContextMenuStrip
-    Friend WithEvents context_refresh_admin As ToolStripMenuItem
+    Friend WithEvents context_refresh As ToolStripMenuItem
     Friend WithEvents Em As DevExpress.XtraGrid.GridControl
     Friend WithEvents Gridview1 As DevExpress.XtraGrid.Views.Grid.GridView
     Friend WithEvents ToolStrip1 As ToolStrip

@@ -98,7 +98,7 @@ Public Class frmViewResultbets
         hideLoading()
     End Sub
 
-    Private Sub context_refresh_admin_Click(sender As Object, e As EventArgs) Handles context_refresh_admin.Click
+    Private Sub context_refresh_Click(sender As Object, e As EventArgs) Handles context_refresh.Click
         LoadBetHistory()
     End Sub
 

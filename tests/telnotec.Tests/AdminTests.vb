@@ -132,7 +132,7 @@ Public Class AdminTests
                  b.mode = "admin"
                  b.Show()
                  b.txtBlockDesc.Text = "On leave"
-                 b.btnSaveOperator.PerformClick()
+                 b.btnConfirmBlock.PerformClick()
                  Assert.Equal("Message: Clerk Two has been blocked.", LastMessage())
                  Assert.True(b.IsDisposed)
                  Focus(d, "clerk2")

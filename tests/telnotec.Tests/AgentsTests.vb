@@ -171,7 +171,7 @@ Public Class AgentsTests
                  Dim f As New frmBlockAccount With {.accountid = "1201", .fullname = "Ana Lopez", .mode = "agent"}
                  f.Show(d)
                  f.txtBlockDesc.Text = "Short remittance"
-                 f.btnSaveOperator.PerformClick()
+                 f.btnConfirmBlock.PerformClick()
                  Assert.Equal("Message: Ana Lopez has been blocked.", LastMessage())
                  Assert.False(f.Visible)
                  Assert.Equal("Blocked", Cell(v, "1201", "status"))
@@ -268,12 +268,12 @@ Public Class AgentsTests
                  Dim v = f.gridview1
                  Assert.Equal(2, v.RowCount)
                  v.FocusedRowHandle = RowOf(v, "1301")
-                 f.context_edit_admin.PerformClick()
+                 f.context_approve_agent.PerformClick()
                  Assert.Equal("Message: Grace Villamor has been approved.", LastMessage())
                  Assert.Equal(1, v.RowCount)
                  Assert.Equal("Agents (1)", d.main_agent.Text)
                  v.FocusedRowHandle = RowOf(v, "1302")
-                 f.context_delete_admin.PerformClick()
+                 f.context_decline_agent.PerformClick()
                  Assert.Equal("Message: Paolo Navarro has been declined.", LastMessage())
                  Assert.Equal(-1, RowOf(v, "1302"))
                  Assert.Equal("Agents", d.main_agent.Text)

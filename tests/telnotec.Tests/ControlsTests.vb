@@ -204,14 +204,14 @@ Public Class ControlsTests
                  Dim a = telnotec.My.MyProject.Forms.frmAgentForApproval
                  a.Show()
                  a.gridview1.FocusedRowHandle = none
-                 a.context_edit_admin.PerformClick()
-                 a.context_delete_admin.PerformClick()
+                 a.context_approve_agent.PerformClick()
+                 a.context_decline_agent.PerformClick()
                  a.Close()
                  Dim c = telnotec.My.MyProject.Forms.frmResultsForConfirmation
                  c.Show()
                  c.grid_result.FocusedRowHandle = none
-                 c.context_edit_admin.PerformClick()
-                 c.context_delete_admin.PerformClick()
+                 c.context_confirm_result.PerformClick()
+                 c.context_decline_result.PerformClick()
                  c.Close()
                  Dim m = telnotec.My.MyProject.Forms.frmMunicipal
                  m.Show()

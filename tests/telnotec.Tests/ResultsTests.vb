@@ -83,10 +83,10 @@ Public Class ResultsTests
 
                      g.FocusedRowHandle = 2
                      Answer = DialogResult.No
-                     p.context_delete_admin.PerformClick()
+                     p.context_decline_result.PerformClick()
                      Assert.Equal(3, g.RowCount)
                      Answer = DialogResult.Yes
-                     p.context_delete_admin.PerformClick()
+                     p.context_decline_result.PerformClick()
                      Assert.Equal("Message: Result 31-28 declined.", LastMessage())
                      Assert.Equal({"9", "10"}, Cells(g, "id"))
 

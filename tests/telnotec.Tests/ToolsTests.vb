@@ -48,10 +48,10 @@ Public Class ToolsTests
                      Assert.All(Cells(r.Gridview1, "datedraw"), Sub(x) Assert.Equal(day, x))
                      Assert.All(Cells(r.Gridview1, "draw"), Sub(x) Assert.Equal("5PM", x))
                      Answer = DialogResult.No
-                     r.cmdResultLoadReports.PerformClick()
+                     r.cmdRestoreBets.PerformClick()
                      Assert.Equal(10, g.RowCount)
                      Answer = DialogResult.Yes
-                     r.cmdResultLoadReports.PerformClick()
+                     r.cmdRestoreBets.PerformClick()
                      Assert.Equal("Message: Bets of " & day & " 5PM restored; the result 0-1-4 was removed.", LastMessage())
                      Assert.True(r.IsDisposed)
                      Assert.Equal(9, g.RowCount)
